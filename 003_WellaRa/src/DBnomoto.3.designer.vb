@@ -1,0 +1,55 @@
+Partial Class DBnomoto
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Text備考 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Buttonリンク４ As System.Windows.Forms.Button
+    Friend WithEvents Buttonリンク３ As System.Windows.Forms.Button
+    Friend WithEvents Buttonリンク２ As System.Windows.Forms.Button
+    Friend WithEvents Textリンク４ As System.Windows.Forms.TextBox
+    Friend WithEvents Textリンク３ As System.Windows.Forms.TextBox
+    Friend WithEvents Textリンク２ As System.Windows.Forms.TextBox
+    Friend WithEvents Textリンク１ As System.Windows.Forms.TextBox
+    Friend WithEvents Buttonリンク１ As System.Windows.Forms.Button
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Button工事施工 As System.Windows.Forms.Button
+    Friend WithEvents Button設計元請 As System.Windows.Forms.Button
+    Friend WithEvents Text工事施工電話 As System.Windows.Forms.TextBox
+    Friend WithEvents Text設計元請電話 As System.Windows.Forms.TextBox
+    Friend WithEvents Text工事施工名 As System.Windows.Forms.TextBox
+    Friend WithEvents Text設計元請名 As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Text報酬金額 As System.Windows.Forms.TextBox
+    Friend WithEvents Textその他 As System.Windows.Forms.TextBox
+    Friend WithEvents Checkその他 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check構造計算 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check積算 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check工事監理 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check申請手続 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check実施設計 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check基本設計 As System.Windows.Forms.CheckBox
+    Friend WithEvents Check調査企画 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Text容積率 As System.Windows.Forms.TextBox
+    Friend WithEvents Text建ぺい率 As System.Windows.Forms.TextBox
+    Friend WithEvents Text延申請面積 As System.Windows.Forms.TextBox
+    Friend WithEvents Text延申請以外 As System.Windows.Forms.TextBox
+    Friend WithEvents Text建申請以外 As System.Windows.Forms.TextBox
+    Friend WithEvents Text建合計面積 As System.Windows.Forms.TextBox
+    Friend WithEvents Text延合計面積 As System.Windows.Forms.TextBox
+    Friend WithEvents Text建申請面積 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class DBnomoto
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Text現場監督１ As System.Windows.Forms.TextBox
+    Friend WithEvents Text工事監理２ As System.Windows.Forms.TextBox
+    Friend WithEvents Text工事監理１ As System.Windows.Forms.TextBox
+    Friend WithEvents Text設計その他 As System.Windows.Forms.TextBox
+    Friend WithEvents Text設計空調 As System.Windows.Forms.TextBox
+    Friend WithEvents Text設計給排 As System.Windows.Forms.TextBox
+    Friend WithEvents Text設計電気 As System.Windows.Forms.TextBox
+    Friend WithEvents Text設計積算 As System.Windows.Forms.TextBox
+    Friend WithEvents Text設計構造 As System.Windows.Forms.TextBox
+    Friend WithEvents Text設計意匠 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Text設計総括 As System.Windows.Forms.TextBox
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents LineShape6 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents LineShape5 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Text建築主電番 As System.Windows.Forms.TextBox
+    Friend WithEvents Text建築主郵番 As System.Windows.Forms.TextBox
+    Friend WithEvents Text建築主氏名 As System.Windows.Forms.TextBox
+    Friend WithEvents Text建築主住所 As System.Windows.Forms.TextBox
+    Friend WithEvents FileListBox1 As Microsoft.VisualBasic.Compatibility.VB6.FileListBox
+    Friend WithEvents Panel編集 As System.Windows.Forms.Panel
+    Friend WithEvents Button編集戻る As System.Windows.Forms.Button
+    Friend WithEvents Button編集削除 As System.Windows.Forms.Button
+    Friend WithEvents Button編集読込 As System.Windows.Forms.Button
+    Friend WithEvents ListView編集 As System.Windows.Forms.ListView
+    Friend WithEvents Comboプリンター As System.Windows.Forms.ComboBox
+    Friend WithEvents プリンター列挙List As System.Windows.Forms.ListBox
+    Friend WithEvents Panel印刷 As System.Windows.Forms.Panel
+    Friend WithEvents Button戻る As System.Windows.Forms.Button
+    Friend WithEvents Button印刷 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio表示プレビュー As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio表示印刷 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class HoEtuHen
+    Inherits System.Windows.Forms.Form
+
+End Class

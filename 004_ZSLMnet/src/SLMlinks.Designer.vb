@@ -1,0 +1,55 @@
+Partial Class SLMlinks
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents FileListBox1 As Microsoft.VisualBasic.Compatibility.VB6.FileListBox
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents ListBox3 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox4 As System.Windows.Forms.ListBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Check画像 As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio降順 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio昇順 As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Radio日付 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio名前 As System.Windows.Forms.RadioButton
+    Friend WithEvents Buttonフォーム As System.Windows.Forms.Button
+    Friend WithEvents Check表示前後 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button削除 As System.Windows.Forms.Button
+    Friend WithEvents Button終了 As System.Windows.Forms.Button
+    Friend WithEvents Buttonリフレッシュ As System.Windows.Forms.Button
+    Friend WithEvents Buttonリネーム As System.Windows.Forms.Button
+    Friend WithEvents Button選択 As System.Windows.Forms.Button
+    Friend WithEvents DirListBox1 As Microsoft.VisualBasic.Compatibility.VB6.DirListBox
+    Friend WithEvents DriveListBox1 As Microsoft.VisualBasic.Compatibility.VB6.DriveListBox
+    Friend WithEvents Textフォルダ名 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents Button20 As System.Windows.Forms.Button
+    Friend WithEvents Button19 As System.Windows.Forms.Button
+    Friend WithEvents Button18 As System.Windows.Forms.Button
+    Friend WithEvents Button17 As System.Windows.Forms.Button
+    Friend WithEvents Button16 As System.Windows.Forms.Button
+    Friend WithEvents Button15 As System.Windows.Forms.Button
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents Radio10 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio9 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio8 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio7 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio6 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio5 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio4 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio3 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio2 As System.Windows.Forms.RadioButton
+    Friend WithEvents Radio1 As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+End Class
