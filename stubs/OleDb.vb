@@ -1,0 +1,1 @@
+' Stand-in for System.Data.OleDb (Jet) over Mono.Data.Sqlite: to be written.
