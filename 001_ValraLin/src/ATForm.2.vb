@@ -17,15 +17,15 @@ Partial Public Class ATForm
     ''' </summary>
     Private LeL As Integer
     Private ToL As Integer
-    Private LabelNagasa As Double()
+    Private LabelNagasa(4) As Double
 
     ''' <summary>
     ''' Six rows of four text columns: font name, size, Left and Top.
     ''' </summary>
-    Private SyuturyokuSettei As String(,)
+    Private SyuturyokuSettei(5, 3) As String
     Private TopPrnHosei As Single
     Private LeftPrnHosei As Single
-    Private HSyuturyokuSettei As String(,)
+    Private HSyuturyokuSettei(5, 3) As String
     Private HTopPrnHosei As Single
     Private HLeftPrnHosei As Single
     Private MMPI As Single

@@ -11,12 +11,12 @@ Partial Public Class ATForm
     ''' </summary>
     Dim DATADRIVE As String
     Dim DATADRIVEIN As String
-    Dim DefDATA() As String
+    Dim DefDATA(9) As String
     ''' <summary>
     ''' The handlers here use rows 0 to 500. Columns are 0 name 1, 1 name 2, 2 postal code, 3
     ''' address 1, 4 address 2 and 5 honorific. TextBox4, 5, 1, 2 and 3 show columns 0 to 4.
     ''' </summary>
-    Dim InsatuDATA(,) As String
+    Dim InsatuDATA(500, 5) As String
     ''' <summary>
     ''' True when the text boxes hold a new entry not yet counted in InsatuCount. The navigation
     ''' handlers count it once and then clear the flag.
@@ -352,13 +352,14 @@ Partial Public Class ATForm
             '** ドライブ名と、タイトル分離 **
             DATADRIVE = ""
             MeiNushi = OpenFileDialog1.FileName
-            ' Splits at up to 11 backslashes. "C:\Data\a.atd" gives DATADRIVE "C:\Data" once the
-            ' trailing backslash is removed, and FileName "a.atd". Any further separators stay in
-            ' FileName, and DATADRIVE & "\" & FileName still rebuilds the full path.
+            ' Splits at up to 11 separators, "\" or "/" (the file dialogs under Mono). "C:\Data\a.atd"
+            ' gives DATADRIVE "C:\Data" once the trailing separator is removed, and FileName "a.atd".
+            ' Any further separators stay in FileName, and DATADRIVE & "\" & FileName still rebuilds
+            ' the full path.
             For pace = 0 To 10
-                If InStr(MeiNushi, "\") > 0 Then
-                    DATADRIVE = DATADRIVE + Strings.Left(MeiNushi, InStr(MeiNushi, "\"))
-                    MeiNushi = Mid(MeiNushi, InStr(MeiNushi, "\") + 1)
+                If InStr(Replace(MeiNushi, "/", "\"), "\") > 0 Then
+                    DATADRIVE = DATADRIVE + Strings.Left(MeiNushi, InStr(Replace(MeiNushi, "/", "\"), "\"))
+                    MeiNushi = Mid(MeiNushi, InStr(Replace(MeiNushi, "/", "\"), "\") + 1)
                 Else
                     Exit For
                 End If
@@ -452,12 +453,12 @@ LP_読込まず:
                     GoTo LP_PROBLEM
                 Else
                     Meiten = CStr(MoziWk(0))
-                    ' Only the first line picks the layout. Exactly two commas, as in "a,b,c",
-                    ' jump to LP_3項目. One, three or more commas, as in "a,b,c,d", keep the
-                    ' five-column layout.
+                    ' Only the first line picks the layout. Exactly three commas (four fields:
+                    ' 名前２・郵便番号・住所１・住所２), as in "a,b,c,d", jump to LP_3項目. Any other
+                    ' count, as in "a,b,c,d,e", keeps the five-column layout.
                     For i = 1 To 4
                         If InStr(Meiten, ",") = 0 Then
-                            If i = 3 Then
+                            If i = 4 Then
                                 GoTo LP_3項目
 
                             Else
@@ -557,9 +558,9 @@ LP_交換:
             Dim MeiNushi As String = OpenFileDialog1.FileName
             Dim pace As Integer
             For pace = 0 To 10
-                If InStr(MeiNushi, "\") > 0 Then
-                    DATADRIVEIN = DATADRIVEIN + Strings.Left(MeiNushi, InStr(MeiNushi, "\"))
-                    MeiNushi = Mid(MeiNushi, InStr(MeiNushi, "\") + 1)
+                If InStr(Replace(MeiNushi, "/", "\"), "\") > 0 Then
+                    DATADRIVEIN = DATADRIVEIN + Strings.Left(MeiNushi, InStr(Replace(MeiNushi, "/", "\"), "\"))
+                    MeiNushi = Mid(MeiNushi, InStr(Replace(MeiNushi, "/", "\"), "\") + 1)
                 Else
                     Exit For
                 End If

@@ -93,15 +93,16 @@ Partial Public Class ATForm
             Dim wFILENAME As String = SaveFileDialog1.FileName
             Dim i As Integer
 
-            ' Splits the chosen path into folder and name. "C:\Data\list.atd" gives DATADRIVE
-            ' "C:\Data\", which becomes "C:\Data" once the trailing backslash is dropped, and
-            ' FileName "list.atd". Only the first 11 separators are taken.
+            ' Splits the chosen path into folder and name at "\" or "/" (the file dialogs under
+            ' Mono). "C:\Data\list.atd" gives DATADRIVE "C:\Data\", which becomes "C:\Data" once
+            ' the trailing separator is dropped, and FileName "list.atd". Only the first 11
+            ' separators are taken.
             For i = 0 To 10
 
-                If InStr(wFILENAME, "\") > 0 Then
+                If InStr(Replace(wFILENAME, "/", "\"), "\") > 0 Then
 
-                    DATADRIVE += Strings.Left(wFILENAME, InStr(wFILENAME, "\"))
-                    wFILENAME = Mid(wFILENAME, InStr(wFILENAME, "\") + 1)
+                    DATADRIVE += Strings.Left(wFILENAME, InStr(Replace(wFILENAME, "/", "\"), "\"))
+                    wFILENAME = Mid(wFILENAME, InStr(Replace(wFILENAME, "/", "\"), "\") + 1)
 
                 Else
 
@@ -659,17 +660,18 @@ L3:
             If RadioButton1.Checked = True Or RadioButton4.Checked = True Then
 
 
-                ' Single-sheet mode prints one page only. PeNo is capped when the records, shifted
-                ' by the start slot and the current record, would run past 12 labels. For start
-                ' slot 3, record 1 and 20 records: 20 + 3 + 1 - 3 = 21 > 12, so PeNo = 12 - 3 - 1
-                ' + 2 = 10.
-                If InsatuCount + DfLabelInsatuNO + InsatuNO - 3 > 12 Then
+                ' Single-sheet mode prints one page only, from record InsatuNO on. PeNo is capped
+                ' when the records left, InsatuCount - InsatuNO + 1, would run past slot 12. For
+                ' start slot 3, record 1 and 20 records: 20 - 1 + 3 = 22 > 12, so PeNo = 12 - 3 = 9
+                ' (slots 3 to 12). For slot 1, record 15 and 20 records: 20 - 15 + 1 = 6, not over
+                ' 12, so PeNo = 20 - 15 = 5 (records 15 to 20).
+                If InsatuCount - InsatuNO + DfLabelInsatuNO > 12 Then
 
-                    PeNo = 12 - DfLabelInsatuNO - InsatuNO + 2
+                    PeNo = 12 - DfLabelInsatuNO
 
                 Else
 
-                    PeNo = InsatuCount - 1
+                    PeNo = InsatuCount - InsatuNO
 
                 End If
 

@@ -145,6 +145,7 @@ Partial Public Class ATForm
 
                 '１－３の印刷(住所１)
                 FontSize5 = Val(ComboBox3.Text)
+                F1 = New Font(Label15.Text, FontSize5, FontStyle.Regular)
                 S1 = Math.Round((wk_ZureYoko + (Label32.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
                 S2 = Math.Round((wk_ZureTate + (Label32.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
                 g.DrawString(Label32.Text, F1, Brushes.Black, S1, S2)
@@ -313,6 +314,7 @@ Partial Public Class ATForm
 
             '１－３の印刷(住所１)
             FontSize5 = Val(ComboBox3.Text)
+            F1 = New Font(Label15.Text, FontSize5, FontStyle.Regular)
             S1 = Math.Round((wk_ZureYoko + (Label32.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
             S2 = Math.Round((wk_ZureTate + (Label32.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
             g.DrawString(Label32.Text, F1, Brushes.Black, S1, S2)
@@ -523,6 +525,7 @@ Partial Public Class ATForm
 
         '１－３の印刷(住所１)
         FontSize5 = Val(ComboBox3.Text)
+        F1 = New Font(Label15.Text, FontSize5, FontStyle.Regular)
         S1 = Math.Round((wk_ZureYoko + (Label64.Left * MMPI - 1) / 0.5 + 0.5) / MMinch, 0)
         S2 = Math.Round((wk_ZureTate + (Label64.Top * MMPI - 1) / 0.5 + 0.5) / MMinch, 0)
         g.DrawString(Label64.Text, F1, Brushes.Black, S1, S2)
@@ -730,6 +733,21 @@ Partial Public Class ATForm
     Private Sub TextBox3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
         If e.KeyChar = Chr(13) Then
             TextBox4.Focus()
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
+        If e.KeyChar = Chr(13) Then
+            TextBox5.Focus()
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
+        ' The last box goes back to the first, as the Down key does.
+        If e.KeyChar = Chr(13) Then
+            TextBox1.Focus()
             e.Handled = True
         End If
     End Sub

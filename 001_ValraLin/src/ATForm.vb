@@ -37,6 +37,10 @@ Partial Public Class ATForm
         Module1._tabPageManager.ChangeTabPageVisible(2, False)
         Panel1.Left = (TabControl1.Width - Panel1.Width) / 2
         Panel1.Top = (TabControl1.Height - Panel1.Height) / 2
+        ''画面の1ピクセルあたりのmm（プレビューの位置・大きさの換算）
+        Dim DpiG As Graphics = Me.CreateGraphics()
+        MMPI = 25.4 / DpiG.DpiX
+        DpiG.Dispose()
 
         ''初期値
         InsatuNO = 0

@@ -42,7 +42,7 @@ Public Class GyomuNippoh
         Dim bb As Integer
         Version = "Ver 1.02"
         Text = Text & "   " & Version
-        KihonFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\CalbenoDB3"
+        KihonFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\ZootDB3"
 
         Dim kd As Date
         Dim dbhunbetu As String '業務日報DBファイル判断用
@@ -237,7 +237,7 @@ L1:
         If dbhunbetu = "" Then
             NippoUMUchk = False
             日報読込１()
-            DataGrid日報.DataSource = ""
+            DataGrid日報.DataSource = Nothing
             GroupBox2.Text = ""
             GroupBox3.Text = ""
             GroupBox2.Enabled = False
@@ -719,7 +719,7 @@ L0:
         DbMarkname = DataGrid業務ＤＢ.Rows(GGGGG).Cells(1).Value.ToString
         angojikanwork = Dir(DATADRIVE & "\DBG" & DbMark & ".mdb", FileAttribute.Normal)
         ' Only the holder of the main lock may create a missing project database, by copying the
-        ' template 業務日報3DF.mdb from KihonFolder. Other hosts just see the report side disabled.
+        ' template 業務日報3DF.mdb from the start folder. Other hosts just see the report side disabled.
         If angojikanwork = "" Then
             '業務日報の確認 なし
             If HayaiMonoGati1 = False Then
@@ -729,14 +729,14 @@ L0:
                 Text日報.Text = ""
                 Combo記入者.Text = ""
                 Combo表題.Text = ""
-                DataGrid日報.DataSource = ""
+                DataGrid日報.DataSource = Nothing
                 GroupBox2.Text = ""
                 GroupBox3.Text = ""
                 GroupBox2.Enabled = False
                 GroupBox3.Enabled = False
             Else
                 If MessageBox.Show("ここには、選択された業務日報の" & vbCr & "データーベースがありません。" & vbCr & vbCr & "作成しますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
-                    Agwork = Dir(KihonFolder & "\業務日報3DF.mdb", FileAttribute.Normal)
+                    Agwork = Dir(Application.StartupPath & "\業務日報3DF.mdb", FileAttribute.Normal)
                     If Agwork = "" Then
                         MessageBox.Show("WellaRa.exeの起動フォルダの中に、" & vbCr & "業務日報3DF.mdbが無いので、作成できません。" & vbCr & vbCr & "インストール時には、同じフォルダに入っています。" & vbCr & "もう一度、探してみてください。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                         NippoUMUchk = False
@@ -744,7 +744,7 @@ L0:
                         Text日報.Text = ""
                         Combo記入者.Text = ""
                         Combo表題.Text = ""
-                        DataGrid日報.DataSource = ""
+                        DataGrid日報.DataSource = Nothing
                         GroupBox2.Text = ""
                         GroupBox3.Text = ""
                         GroupBox2.Enabled = False
@@ -752,7 +752,7 @@ L0:
                         Exit Sub
                     End If
 
-                    FileCopy(KihonFolder & "\業務日報3DF.mdb", DATADRIVE & "\DBG" & DbMark & ".mdb")
+                    FileCopy(Application.StartupPath & "\業務日報3DF.mdb", DATADRIVE & "\DBG" & DbMark & ".mdb")
                     NippoUMUchk = True
                     業務日報読込()
                     日報読込１()
@@ -762,7 +762,7 @@ L0:
                     Text日報.Text = ""
                     Combo記入者.Text = ""
                     Combo表題.Text = ""
-                    DataGrid日報.DataSource = ""
+                    DataGrid日報.DataSource = Nothing
                     GroupBox2.Text = ""
                     GroupBox3.Text = ""
                     GroupBox2.Enabled = False
@@ -802,7 +802,7 @@ L0:
                 Cmd.Dispose()
                 OCon.Dispose()
 
-                DataGrid日報.DataSource = ""
+                DataGrid日報.DataSource = Nothing
                 GroupBox2.Text = DbMarkname
                 GroupBox3.Text = DbMarkname
                 Exit Sub
@@ -930,6 +930,12 @@ L0:
             MessageBox.Show("ＤＡＴＡを更新しました。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
         業務日報読込()
+        If Tuika_chk = True Then
+            ' The new entry has the highest ID: the next DATA更新 or DATA削除 acts on it.
+            For Each r As DataGridViewRow In DataGrid日報.Rows
+                bMark = Math.Max(bMark, Val(r.Cells(0).Value.ToString))
+            Next
+        End If
         ' The grid has been reloaded, so add mode ends here.
         Tuika_chk = False
         Exit Sub
@@ -1767,6 +1773,8 @@ L1:
         Else
             Radio降順１.Checked = True
         End If
+        ' The radio's change event does not fire when it is already checked: reload the list here.
+        DataGrid業務ＤＢソート(Nothing, Nothing)
 
         ' After deletion the last project row is chosen, or DbMark is cleared when none remain.
         If DataGrid業務ＤＢ.Rows.Count > 0 Then

@@ -246,22 +246,22 @@ Partial Public Class DBkankyo
                     ' If the new folder already holds one, the old folder's lock is deleted
                     ' and this PC drops HAYAIMONOGATI. Otherwise the lock moves with the
                     ' database.
-                    If Dir(DATADRIVE & "\CalbenoDB3.$$$", FileAttribute.Hidden) <> "" Then
+                    If Dir(DATADRIVE & "\ZootDB3.$$$", FileAttribute.Hidden) <> "" Then
                         '　変更後フォルダに、異常ファイルが有る
-                        SetAttr(DummyFolder & "\CalbenoDB3.$$$", FileAttribute.Normal)
-                        Kill(DummyFolder & "\CalbenoDB3.$$$")
+                        SetAttr(DummyFolder & "\ZootDB3.$$$", FileAttribute.Normal)
+                        Kill(DummyFolder & "\ZootDB3.$$$")
                         HAYAIMONOGATI = False
                     Else
                         '　変更後フォルダに、異常ファイルが無い
-                        SetAttr(DummyFolder & "\CalbenoDB3.$$$", FileAttribute.Normal)
+                        SetAttr(DummyFolder & "\ZootDB3.$$$", FileAttribute.Normal)
                         ' No overwrite flag is passed. This branch runs only when Dir found no
                         ' lock file in the new folder.
-                        System.IO.File.Copy(DummyFolder & "\CalbenoDB3.$$$", DATADRIVE & "\CalbenoDB3.$$$")
+                        System.IO.File.Copy(DummyFolder & "\ZootDB3.$$$", DATADRIVE & "\ZootDB3.$$$")
                         ' The copied lock is hidden again so later Dir calls with
                         ' FileAttribute.Hidden still find it and plain listings skip it.
-                        SetAttr(DATADRIVE & "\CalbenoDB3.$$$", FileAttribute.Hidden)
-                        SetAttr(DummyFolder & "\CalbenoDB3.$$$", FileAttribute.Normal)
-                        Kill(DummyFolder & "\CalbenoDB3.$$$")
+                        SetAttr(DATADRIVE & "\ZootDB3.$$$", FileAttribute.Hidden)
+                        SetAttr(DummyFolder & "\ZootDB3.$$$", FileAttribute.Normal)
+                        Kill(DummyFolder & "\ZootDB3.$$$")
 
                         '　データベースファイルのコピーはプログラムに任せ、
                         ' 使用者にコピー元として、変更前フォルダと、変更後フォルダ内の
@@ -471,28 +471,28 @@ Partial Public Class DBkankyo
                                  MessageBoxButtons.YesNo, MessageBoxIcon.Question,
                                  MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
 
-        '　CalbenoDB3.$$$が存在している場合使用者を確認するため
+        '　ZootDB3.$$$が存在している場合使用者を確認するため
         ' FileOpenする必要がある場合に使用
-        Keisetu = Dir(DATADRIVE & "\CalbenoDB3.$$$", FileAttribute.Hidden)
+        Keisetu = Dir(DATADRIVE & "\ZootDB3.$$$", FileAttribute.Hidden)
 
         If Keisetu <> "" Then
             ' The attributes are cleared before reading. Each branch below either hides the
             ' file again or deletes it.
-            SetAttr(DATADRIVE & "\CalbenoDB3.$$$", 0)
+            SetAttr(DATADRIVE & "\ZootDB3.$$$", 0)
             ' The lock file holds the PC name on line one and the start time on line two.
-            FileOpen(1, DATADRIVE & "\CalbenoDB3.$$$", OpenMode.Input)
+            FileOpen(1, DATADRIVE & "\ZootDB3.$$$", OpenMode.Input)
             ss(0) = LineInput(1) 'ＰＣネーム取得
             ss(1) = LineInput(1) '起動時間取得
             FileClose(1)
             ' A matching name and start time means the lock belongs to this running session,
             ' so it is kept.
             If ss(0) = Hostname And ss(1) = KidoTime Then
-                '　異常ファイル（CalbenoDB3.$$$）の使用者は、ホストコンピュータと判定
-                SetAttr(DATADRIVE & "\CalbenoDB3.$$$", vbHidden)
+                '　異常ファイル（ZootDB3.$$$）の使用者は、ホストコンピュータと判定
+                SetAttr(DATADRIVE & "\ZootDB3.$$$", vbHidden)
             ElseIf ss(0) = Hostname Then
                 '　　起動時間が一致しないが、ホスト名が一致した場合、異常終了の跡
-                Kill(DATADRIVE & "\CalbenoDB3.$$$")
-                MessageBox.Show("異常ファイル「CalbenoDB3.$$$」を、削除しました。" & vbCr &
+                Kill(DATADRIVE & "\ZootDB3.$$$")
+                MessageBox.Show("異常ファイル「ZootDB3.$$$」を、削除しました。" & vbCr &
                  vbCr &
                  "削除作業を続けます。",
                   "異常事態回避", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -501,9 +501,9 @@ Partial Public Class DBkankyo
                 FCount = 1
 
             Else
-                '　　異常ファイル（CalbenoDB3.$$$）の使用者は、ホストコンピュータでなく
+                '　　異常ファイル（ZootDB3.$$$）の使用者は、ホストコンピュータでなく
                 ' クライアントコンピュータと判定
-                SetAttr(DATADRIVE & "\CalbenoDB3.$$$", vbHidden)
+                SetAttr(DATADRIVE & "\ZootDB3.$$$", vbHidden)
                 MessageBox.Show(ss(0) & "　のユーザーに、管理権があります。" & vbCr &
                          "ここからは回避できません。" & vbCr & vbCr &
                          "管理権のあるユーザーから、実行してください。",

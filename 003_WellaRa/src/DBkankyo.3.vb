@@ -2,6 +2,32 @@ Partial Public Class DBkankyo
     Inherits System.Windows.Forms.Form
 
 #Region "データベース追加 Ｖer15"
+    Private Sub ＤＢ１追加()            '業務記録（WorkData の番号 = 列の番号）
+        Dim CN As System.Data.OleDb.OleDbConnection
+        On Error GoTo ErrorTrap
+        For i2 As Integer = 0 To 88
+            If IsDBNull(WorkData(i2)) = True Then
+                WorkDbData(i2) = ""
+            Else
+                WorkDbData(i2) = WorkData(i2)
+            End If
+        Next i2
+
+        CN = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DATADRIVE & "\業務記録3.mdb")
+        Dim Kensaku As System.Data.OleDb.OleDbCommand = CN.CreateCommand()
+
+        DBnomoto.業務記録追加準備(Kensaku, WorkDbData)
+        CN.Open()
+        Kensaku.ExecuteNonQuery()
+        CN.Close()
+        Kensaku.Dispose()
+        CN.Dispose()
+
+        Exit Sub
+ErrorTrap:
+        HenkanChk = True
+    End Sub
+
     Private Sub ＤＢ２追加()            '元請業者名簿        Ver14    2013.04.11)
         Dim CN As System.Data.OleDb.OleDbConnection
         On Error GoTo ErrorTrap

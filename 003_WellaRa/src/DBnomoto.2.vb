@@ -18,6 +18,6 @@ Partial Public Class DBnomoto
     ''' when EnableRaisingEvents is True, and unless SynchronizingObject is set it arrives on a
     ''' thread-pool thread, so form controls must not be touched directly from that handler.
     ''' </summary>
-    Private WithEvents objProcess As Process    '// Processクラスの作成
+    Private WithEvents objProcess As New Process    '// Processクラスの作成
 
 End Class

@@ -649,5 +649,91 @@ Partial Public Class DBnomoto
 
     End Sub
 
+#Region " ＤＢ追加・ＤＢ更新 "
+    ''' <summary>
+    ''' 業務記録の列名。添字は WorkDbData の番号（SELECT * の列の順）と同じ。
+    ''' </summary>
+    Friend Shared ReadOnly 業務記録列() As String = { _
+        "ID", "設計番号", "工事名称", "受付年月日", "完了年月日", "中断年月日", "建築主郵番", "建築主住所", "建築主氏名", "建築主電番", _
+        "建築場所", "住居表示", "敷地面積", "用途地域", "防火地域", "日影規制", "高度地区", "その他地区", "主要用途", "主要構造", _
+        "工事種別", "工事金額", "建築面積_申請", "建築面積_以外", "延べ面積_申請", "延べ面積_以外", "調査企画", "基本設計", "実施設計", "申請手続", _
+        "工事監理", "積算", "構造計算", "その他", "その他内容", "報酬金額", "元請業者", "設計元請電話", "施工業者", "工事施工電話", _
+        "設計総括", "設計意匠", "設計構造", "設計積算", "設計電気", "設計給排", "設計空調", "設計その他", "工事監理１", "工事監理２", _
+        "現場監督１", "現場監督２", "備考", "契約月日", "基本着月日", "基本完月日", "実施着月日", "実施完月日", "工事着月日", "工事完月日", _
+        "確認番号", "確認月日", "計変確認番号１", "計変月日１", "計変確認番号２", "計変月日２", "計変確認番号３", "計変月日３", "中間検査番号１", "中間交付月日１", _
+        "中間検査月日１", "中間検査番号２", "中間交付月日２", "中間検査月日２", "中間検査番号３", "中間交付月日３", "中間検査月日３", "完了検査番号", "完了交付月日", "完了検査月日", _
+        "設計INDEX", "予備１", "予備２", "予備３", "予備４", "リンク１", "リンク２", "リンク３", "リンク４"}
+
+    ''' <summary>
+    ''' 業務記録に一件追加する insert 文と値を Kensaku に入れる。Data の 1-80 と 85-88 を同じ番号の列へ
+    ''' （0 の ID は自動採番、81-84 は使わない）。空の受付・完了・中断年月日は 1900/01/01（日付なし）。
+    ''' </summary>
+    Friend Shared Sub 業務記録追加準備(ByVal Kensaku As System.Data.OleDb.OleDbCommand, ByVal Data() As Object)
+        Dim Retu As String = ""
+        Dim Atai As String = ""
+        For p As Integer = 1 To 88
+            If p < 81 Or p > 84 Then
+                If Retu <> "" Then
+                    Retu = Retu & ", "
+                    Atai = Atai & ", "
+                End If
+                Retu = Retu & 業務記録列(p)
+                Atai = Atai & "?"
+                Kensaku.Parameters.AddWithValue("?", 業務記録値(Data, p))
+            End If
+        Next p
+        Kensaku.CommandText = "insert into 業務記録 ( " & Retu & ") values ( " & Atai & ")"
+    End Sub
+
+    Private Shared Function 業務記録値(ByVal Data() As Object, ByVal p As Integer) As Object
+        If p >= 3 And p <= 5 And Data(p) & "" = "" Then
+            Return "1900/01/01"
+        End If
+        Return Data(p)
+    End Function
+
+    ''' <summary>
+    ''' ＤＢ変更で WorkDbData に移した画面の内容を、業務記録に一件追加する。
+    ''' </summary>
+    Private Sub ＤＢ追加()
+        Dim CN As System.Data.OleDb.OleDbConnection
+
+        CN = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DATADRIVE & "\業務記録3.mdb")
+        Dim Kensaku As System.Data.OleDb.OleDbCommand = CN.CreateCommand()
+
+        業務記録追加準備(Kensaku, WorkDbData)
+        CN.Open()
+        Kensaku.ExecuteNonQuery()
+        CN.Close()
+        Kensaku.Dispose()
+        CN.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' ＤＢ変更で WorkDbData に移した画面の内容で、設計INDEX が画面のものと同じ業務記録を更新する。
+    ''' </summary>
+    Private Sub ＤＢ更新()
+        Dim CN As System.Data.OleDb.OleDbConnection
+        Dim Retu As String = ""
+
+        CN = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & DATADRIVE & "\業務記録3.mdb")
+        Dim Kensaku As System.Data.OleDb.OleDbCommand = CN.CreateCommand()
+
+        For p As Integer = 1 To 88
+            If p < 81 Or p > 84 Then
+                If Retu <> "" Then Retu = Retu & ", "
+                Retu = Retu & 業務記録列(p) & " = ?"
+                Kensaku.Parameters.AddWithValue("?", 業務記録値(WorkDbData, p))
+            End If
+        Next p
+        Kensaku.CommandText = "update 業務記録 set " & Retu & " where 設計INDEX = ?"
+        Kensaku.Parameters.AddWithValue("?", Val(Text設計INDEX.Text))
+        CN.Open()
+        Kensaku.ExecuteNonQuery()
+        CN.Close()
+        Kensaku.Dispose()
+        CN.Dispose()
+    End Sub
+#End Region
 
 End Class

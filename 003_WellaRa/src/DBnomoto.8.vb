@@ -1,8 +1,6 @@
 Partial Public Class DBnomoto
     Inherits System.Windows.Forms.Form
 
-    Private Property objProcess As System.Diagnostics.Process
-
     Private Sub Button編集読込_Click(sender As Object, e As EventArgs) Handles Button編集読込.Click
 
         Dim strTopDir As String     'ファイル名

@@ -173,7 +173,7 @@ Partial Public Class HoEtuHen
                     PrintTextY = InjiTop - (strSize.Height / 2)
                     g.DrawString(textstr, HoFont8, Brushes.Black, PrintTextX, PrintTextY)
                 ElseIf Len(HoWorkData(i, 2)) <= 14 Then
-                    textstr2 = Left(HoWorkData(i, 2), 8)
+                    textstr2 = Strings.Left(HoWorkData(i, 2), 8)
                     textstr3 = Mid(HoWorkData(i, 2), 9)
 
                     textstr = textstr2
@@ -318,10 +318,10 @@ Partial Public Class HoEtuHen
                 ' its first full-width space. Text before the space goes on the upper line and
                 ' text after it on the lower.
                 If InStr(HoWorkData(i, 6), " ") > 0 Then
-                    textstr2 = Left(HoWorkData(i, 6), InStr(HoWorkData(i, 6), " ") - 1)
+                    textstr2 = Strings.Left(HoWorkData(i, 6), InStr(HoWorkData(i, 6), " ") - 1)
                     textstr3 = Mid(HoWorkData(i, 6), InStr(HoWorkData(i, 6), " ") + 1)
                 ElseIf InStr(HoWorkData(i, 6), "　") > 0 Then
-                    textstr2 = Left(HoWorkData(i, 6), InStr(HoWorkData(i, 6), "　") - 1)
+                    textstr2 = Strings.Left(HoWorkData(i, 6), InStr(HoWorkData(i, 6), "　") - 1)
                     textstr3 = Mid(HoWorkData(i, 6), InStr(HoWorkData(i, 6), "　") + 1)
                 Else
                     '分割不可能の場合

@@ -277,7 +277,7 @@ Partial Public Class HoEtuHen
         End If
     End Sub
     ''' <summary>
-    ''' Overwrites the current file after the same edit and sort checks as import. ＦｉｌｅＣｈｋ is set to
+    ''' Overwrites the current file after the same edit and sort checks as import. FileChk is set to
     ''' 1 before savefileALL, while save-as uses 2.
     ''' </summary>
     Private Sub 上書保存ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 上書保存ToolStripMenuItem.Click
@@ -302,7 +302,7 @@ Partial Public Class HoEtuHen
             If System.Windows.Forms.MessageBox.Show("上書き保存します。" & vbCr & vbCr & "よろしいですか？", _
                      "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) _
                     = Windows.Forms.DialogResult.No Then Exit Sub
-            ＦｉｌｅＣｈｋ = 1
+            FileChk = 1
             savefileALL()
             ' Both flags are cleared only after savefileALL returns.
             HozonChk = False
@@ -340,7 +340,7 @@ Partial Public Class HoEtuHen
             MenuStrip1.Enabled = False
             DataGrid報告閲覧.Enabled = False
             GroupBox1.Enabled = False
-            ＦｉｌｅＣｈｋ = 2
+            FileChk = 2
             SaveFileDialog1.OverwritePrompt = True
             savedir = KihonFolder
             ' The dialog starts in HoEtuDRIVE if it is set, else in KihonFolder if that folder

@@ -5,8 +5,13 @@ Public Class M_Menu
     Dim KankyoFileChk As Boolean = False
     Dim WithEvents objProcess As New Process   'プロセス宣言
     Dim TempPath As String = Path.GetTempPath
+    Dim LoadChk As Boolean = False  '起動処理済み
 
     Private Sub M_Menu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time the window is re-created (ShowInTaskbar changes): the
+        ' start runs once, as on Windows.
+        If LoadChk = True Then Exit Sub
+        LoadChk = True
         '二重起動チェック
         Dim SubName As String = Process.GetCurrentProcess.ProcessName
         ' GetProcessesByName includes this process, so a count above 1 means another copy with the

@@ -49,9 +49,9 @@ Module Module1
     Public Seigen As Boolean             '制限したものを使用するためのフラグ(開発社のみON!)
     Public Tugi_app As Boolean             '次に立ち上げるシステム
     '＊2011.7.29パスワードの管理
-    Public PassM As String = "PASSWORD_M_PLACEHOLDER" 'SELECT_OPEN用
-    Public PassS As String = "PASSWORD_S_PLACEHOLDER" 'SELECT_OPEN用
-    Public PassY As String = "PASSWORD_Y_PLACEHOLDER"       '寄贈用
+    Public PassM As String = "NDk1MTU1NTMzNQ==" 'SELECT_OPEN用
+    Public PassS As String = "OTA2ODY2Nzg2OTg0" 'SELECT_OPEN用
+    Public PassY As String = "NTI1NjUwNTQ1Nw=="       '寄贈用
     '2010.10.26追加
     Public KanriPCname As String    'システムドライブのマネージャー名
     'クラス　MainMenuListでのコンピータ名の取得

@@ -252,11 +252,10 @@ set_folda:
                 ' The drive change resets the folder list to the drive root, and refreshing there
                 ' would list the wrong folder first.
                 DIRsaisyoChk = True
-                ' The first two characters are the drive and Mid from 3 is the remainder. For
-                ' example, C:\Work gives C: and \Work.
+                ' The first two characters give the drive; the folder list takes the whole path.
                 DriveListBox1.Drive = Strings.Left(KojiFolda(sender.tag - 11, 1), 2)
                 DIRsaisyoChk = False
-                DirListBox1.Path = Mid(KojiFolda(sender.tag - 11, 1), 3)
+                DirListBox1.Path = KojiFolda(sender.tag - 11, 1)
             End If
         Else
             DriveListBox1.Drive = Application.StartupPath
@@ -338,7 +337,7 @@ L0:     MessageBox.Show("環境設定の読込に不具合が生じました。"
                 DIRsaisyoChk = True
                 DriveListBox1.Drive = Strings.Left(KojiFolda(sender.tag, 1), 2)
                 DIRsaisyoChk = False
-                DirListBox1.Path = Mid(KojiFolda(sender.tag, 1), 3)
+                DirListBox1.Path = KojiFolda(sender.tag, 1)
 
                 WORKdrive = sender.tag
                 Textフォルダ名.Text = KojiFolda(sender.tag, 1)

@@ -282,6 +282,9 @@ L0:
 
     'ファイルのコピー
 
+    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Left Then mouseDownPoint = New Point(e.X, e.Y)
+    End Sub
     Private Sub ListView1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseUp
         mouseDownPoint = Point.Empty
     End Sub
@@ -296,6 +299,9 @@ L0:
         ' FileDrop data is an array of full paths, one per dropped item.
         FileName = e.Data.GetData(DataFormats.FileDrop, False)   '(ファイル名を取得)
 
+        ' Paths on this host are separated by "/"; the code below splits on "\", so the dropped
+        ' paths and the target folder are given "\" (MONO_IOMAP maps it back).
+        FileName = Array.ConvertAll(FileName, Function(f) f.Replace("/", "\"))
         ListBox4.Items.AddRange(FileName)
 
         If ListBox4.Items.Count = 0 Then Exit Sub
@@ -308,6 +314,7 @@ L0:
         Else
             strCopyTo = Me.DirListBox1.Path
         End If
+        strCopyTo = strCopyTo.Replace("/", "\")
 
         '------------------------------------------------------------
         '選択されたフォルダ(ディレクトリ)がドロップされたファイルの
