@@ -250,12 +250,11 @@ Partial Public Class DATAlink
             If DATAformChk = True Then
                 If WORKdrive2 = "" Then
                     DIRsaisyoChk = True
-                    ' Drive is the first two characters and the path drops them. For example,
-                    ' C:\Work\A gives the drive C: and the path \Work\A. DIRsaisyoChk is True only
-                    ' around the drive change.
+                    ' The drive is taken from the first two characters and the folder list gets the
+                    ' whole path. DIRsaisyoChk is True only around the drive change.
                     DriveListBox2.Drive = Strings.Left(KOJIFOLDA(0, 1), 2)
                     DIRsaisyoChk = False
-                    DirListBox2.Path = Mid(KOJIFOLDA(0, 1), 3)
+                    DirListBox2.Path = KOJIFOLDA(0, 1)
                 Else
                     DIRsaisyoChk = True
                     DriveListBox2.Drive = Strings.Left(WORKdrive2, 2)
@@ -282,12 +281,12 @@ Partial Public Class DATAlink
                         DIRsaisyoChk = True
                         DriveListBox2.Drive = Strings.Left(KOJIFOLDA(0, 1), 2)
                         DIRsaisyoChk = False
-                        DirListBox2.Path = Mid(KOJIFOLDA(0, 1), 3)
+                        DirListBox2.Path = KOJIFOLDA(0, 1)
                     Else
                         DIRsaisyoChk = True
                         DriveListBox2.Drive = Strings.Left(WORKdrive2, 2)
                         DIRsaisyoChk = False
-                        DirListBox2.Path = Mid(WORKdrive2, 3)
+                        DirListBox2.Path = WORKdrive2
                     End If
                 End If
             End If

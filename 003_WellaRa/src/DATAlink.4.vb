@@ -9,9 +9,8 @@ Partial Public Class DATAlink
         Dim MaruPath As String          'コンボボックスの文字列を格納する
         Dim ShojiRet As String
         Dim L As Integer
-        ' Column 0 holds the project name and column 1 its folder, including the drive letter. The
-        ' row at UBound is not searched.
-        For L = 0 To UBound(KOJIFOLDA) - 1 '工事と、それに対応するＷD入力フォルダ一覧順繰りにコンボＢOXの値に返してチェックする
+        ' Column 0 holds the project name and column 1 its folder, including the drive letter.
+        For L = 0 To UBound(KOJIFOLDA) '工事と、それに対応するＷD入力フォルダ一覧順繰りにコンボＢOXの値に返してチェックする
             If ComboBox1.Text = KOJIFOLDA(L, 0) Then
                 MaruPath = KOJIFOLDA(L, 1) 'Location
                 ' Dir returns an empty string when the folder is missing and raises an error on a
@@ -22,11 +21,11 @@ Partial Public Class DATAlink
                 KOJIMEI = KOJIFOLDA(L, 0)
                 ' DIRsaisyoChk is True only while the drive is being switched.
                 DIRsaisyoChk = True
-                ' "D:\Work\A" gives drive "D:" and path "\Work\A". The drive is set first because
-                ' the path set next carries no drive letter.
+                ' The drive is set first from the first two characters, then the folder list takes
+                ' the whole path.
                 DriveListBox1.Drive = Strings.Left(KOJIFOLDA(L, 1), 2)
                 DIRsaisyoChk = False
-                DirListBox1.Path = Strings.Mid(KOJIFOLDA(L, 1), 3)
+                DirListBox1.Path = KOJIFOLDA(L, 1)
                 Exit Sub
             End If
         Next L
@@ -222,7 +221,7 @@ L1:
         ' launch.
         S_ファイル名 = Dir(Application.StartupPath + "\ZSLMnet.exe", FileAttribute.Normal)
         If S_ファイル名 <> "" Then
-            objProcess.StartInfo.FileName = Application.StartupPath + "\ZSLMnet.exe"
+            objProcess.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "ZSLMnet.exe")
             objProcess.Start()
         Else
             MessageBox.Show("ＳＬＭ（ZSLMnet.exe）が、" + vbCr + "フォルダの中にありません。" + vbCr + vbCr + "作業を中止します。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -160,8 +160,7 @@ Partial Public Class DATAlink
         ' DIRsaisyoChk is True only while the drive is set and is cleared before the path is set.
         Me.DriveListBox1.Drive = Microsoft.VisualBasic.Left(KOJIFOLDA(0, 1), 2)
         DIRsaisyoChk = False
-        ' From the third character on, so "C:\Jobs\A" gives "\Jobs\A".
-        Me.DirListBox1.Path = Mid(KOJIFOLDA(0, 1), 3)
+        Me.DirListBox1.Path = KOJIFOLDA(0, 1)
     End Sub
 
     Private Sub ListBox物件削除_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox物件削除.SelectedIndexChanged

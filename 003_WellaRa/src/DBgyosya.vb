@@ -548,7 +548,7 @@ Public Class DBgyosya
             PrintLine(1, Text業者名.Text)
             FileClose(1)
 
-            objProcess.StartInfo.FileName = Application.StartupPath & "\" & "ValraLin.exe"
+            objProcess.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "ValraLin.exe")
             objProcess.Start()
 
         Else

@@ -60,7 +60,9 @@ Public Class DBkensaku
                 MessageBox.Show("体験版の場合、「設計INDEX」で１０を超えて選択しても、" &
                                 vbCr & "「DATA入力」では、表示出来ません。" &
                                 vbCr & vbCr & "「設計INDEX」最初　を表示します。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                If Radio昇順.Checked = True Then
+                ' A search that found nothing has no row to take it from.
+                If DataGrid検索.Rows.Count = 0 Then
+                ElseIf Radio昇順.Checked = True Then
                     bMark = Val(DataGrid検索.Rows(0).Cells(0).Value.ToString)
                 Else
                     bMark = Val(DataGrid検索.Rows(DataGrid検索.Rows.Count - 1).Cells(0).Value.ToString)
@@ -451,7 +453,7 @@ SecondaryRtn:
                         End If
                     End If
                 End If
-                MessageBox.Show("完了年月日（最後）のフォーマットではないので、" &
+                MessageBox.Show("受付年月日（最後）のフォーマットではないので、" &
                                  vbCr & "検索できません。" &
                                  vbCr & vbCr & "例：" & Today, "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub

@@ -104,7 +104,7 @@ Partial Public Class DBnomoto
         ' The exe is checked again right before starting. If it is gone by now, the work file just
         ' written is removed so no stale file is left.
         If Dir(Application.StartupPath & "\BelviZo.exe") <> "" Then
-            objProcess.StartInfo.FileName = Application.StartupPath & "\BelviZo.exe"
+            objProcess.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "BelviZo.exe")
             objProcess.Start()
         Else
             MessageBox.Show("業務日報（BelviZo.exe）が、" & vbCr & _
@@ -258,20 +258,25 @@ Partial Public Class DBnomoto
             ' The date is expected as yyyy/m/d with a slash after the month. Years after 2018 are
             ' written as R plus (year - 2018), others as H plus (year - 1988). Example: 2021/04/05
             ' becomes R3.4.5, and 2018/12/01 becomes H30.12.1.
-            If Val(VB.Left(Text受付年月日.Text, 4)) - 2018 > 0 Then
-                temp = Val(VB.Left(Text受付年月日.Text, 4)) - 2018
-                temp = "R" & temp & "."
+            ' A record with no received date keeps that field blank.
+            If Text受付年月日.Text = "" Then
+                temp = ""
             Else
-                temp = Val(VB.Left(Text受付年月日.Text, 4)) - 1988
-                temp = "H" & temp & "."
-            End If
+                If Val(VB.Left(Text受付年月日.Text, 4)) - 2018 > 0 Then
+                    temp = Val(VB.Left(Text受付年月日.Text, 4)) - 2018
+                    temp = "R" & temp & "."
+                Else
+                    temp = Val(VB.Left(Text受付年月日.Text, 4)) - 1988
+                    temp = "H" & temp & "."
+                End If
 
-            ' Mid from position 6 skips "yyyy/". Val drops leading zeros from the month and day.
-            temp1 = Mid(Text受付年月日.Text, 6)
-            temp2 = Val(VB.Left(temp1, InStr(temp1, "/") - 1))
-            temp = temp & temp2 & "."
-            temp2 = Val(Mid(temp1, InStr(temp1, "/") + 1))
-            temp = temp & temp2
+                ' Mid from position 6 skips "yyyy/". Val drops leading zeros from the month and day.
+                temp1 = Mid(Text受付年月日.Text, 6)
+                temp2 = Val(VB.Left(temp1, InStr(temp1, "/") - 1))
+                temp = temp & temp2 & "."
+                temp2 = Val(Mid(temp1, InStr(temp1, "/") + 1))
+                temp = temp & temp2
+            End If
             HoEtuData(HoEtuDataCount) = temp & "★"
 
             ' An empty completion date is written as 継続中 instead of a date.

@@ -5,6 +5,11 @@ Partial Public Class DBnomoto
 
     Private Sub DBnomoto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' Mono raises Load again each time the window is re-created (ShowInTaskbar changes): the
+        ' form is set up once, as on Windows.
+        If LoadChk = True Then Exit Sub
+        LoadChk = True
+
         ' The width is fixed first because the Left calculations below depend on it.
         Me.Width = 1040
 

@@ -510,6 +510,7 @@ Partial Public Class DBnomoto
 
         Dim col_w As Integer
 
+        ListView編集.Columns.Clear()
         ' The columns split the list width into 25%, 50% and 25% less 3 pixels. A 400-pixel list
         ' gives 100, 200 and 97.
         col_w = Int(ListView編集.Width * 2.5 / 10)
@@ -657,9 +658,11 @@ Partial Public Class DBnomoto
                 ' Element 2 of the saved array fills the Construction column.
                 strInfo(0) = WorkDbData(2)
 
-                ListView編集.Items.Add(wk_info)
-                ListView編集.Items(iT - 1).SubItems.Add(strInfo(0))
-                ListView編集.Items(iT - 1).SubItems.Add(wk_datetime)
+                ' iT counts every file in the folder, only .hsd files are listed: add to the row just listed.
+                With ListView編集.Items.Add(wk_info)
+                    .SubItems.Add(strInfo(0))
+                    .SubItems.Add(wk_datetime)
+                End With
 
             End If
 

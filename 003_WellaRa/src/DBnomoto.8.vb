@@ -169,7 +169,7 @@ Partial Public Class DBnomoto
         ' written first.
         FileClose(1)
         'ValraLin.exeプロセスを起動
-        objProcess.StartInfo.FileName = Application.StartupPath & "\" & "ValraLin.exe"
+        objProcess.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "ValraLin.exe")
         ' Start returns without waiting for the label program to exit.
         objProcess.Start()
 

@@ -56,18 +56,16 @@ Partial Public Class DBnomoto
 
 #Region "API宣言"
     ''' <summary>
-    ''' These arrays have no bounds and stay Nothing until a ReDim sizes them, so indexing one
-    ''' before that throws NullReferenceException. The elements are Object, so each value keeps its
+    ''' Indexes 0 to 99 (the form uses up to 90). The elements are Object, so each value keeps its
     ''' own run-time type, and operations on it are resolved at run time.
     ''' </summary>
-    Private WorkDbData() As Object
-    Private DfDbData() As Object
-    Private ReadDbData() As Object
+    Private WorkDbData(99) As Object
+    Private DfDbData(99) As Object
+    Private ReadDbData(99) As Object
     ''' <summary>
-    ''' Like the arrays above, this is Nothing until it is sized with ReDim. Once sized, every
-    ''' element starts at 0.
+    ''' (0) the new and (1) the current 設計INDEX while renumbering. Every element starts at 0.
     ''' </summary>
-    Private SekkeiNo() As Integer
+    Private SekkeiNo(1) As Integer
     ''' <summary>
     ''' All four flags start False when the form is created. That means no pending change, no record
     ''' loaded, no search in progress and no work user until code sets them.
@@ -97,8 +95,8 @@ Partial Public Class DBnomoto
     Private PrHeight As Integer
     Private PeNo As Integer
 
-    Private TempPath As String
-    Private SyokenPrint() As Object
+    Private TempPath As String = System.IO.Path.GetTempPath() '一時ファイルのディレクトリを取得
+    Private SyokenPrint(20) As Object
     ''' <summary>
     ''' Declared As Object, so it starts as Nothing. Arithmetic and comparisons on it are bound at
     ''' run time, and the compiler does not check them.
@@ -116,6 +114,7 @@ Partial Public Class DBnomoto
     Private NenGaPiChk As Boolean
     Private KanryoUmuChk As Boolean
     Private m_bFlag As Boolean
+    Private LoadChk As Boolean      '起動処理済み
 
 #End Region
 End Class

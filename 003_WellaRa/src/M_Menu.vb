@@ -443,7 +443,7 @@ CLOSEERR:
         ' other buttons make.
         If Dir(Application.StartupPath & "\ValraLin.exe", vbNormal) <> "" Then
             With objProcess.StartInfo 'プロセス開始準備
-                .FileName = Application.StartupPath & "\ValraLin.exe" 'アプリケーション名指定
+                .FileName = IO.Path.Combine(Application.StartupPath, "ValraLin.exe") 'アプリケーション名指定
             End With
             ' objProcess is shared by both external tools, and StartInfo.FileName is set before
             ' each start.
@@ -500,7 +500,7 @@ CLOSEERR:
         ' disabled this button at start.
         If Dir(Application.StartupPath & "\BelviZo.exe", vbNormal) <> "" Then
             With objProcess.StartInfo 'プロセス開始準備
-                .FileName = Application.StartupPath & "\BelviZo.exe" 'アプリケーション名指定
+                .FileName = IO.Path.Combine(Application.StartupPath, "BelviZo.exe") 'アプリケーション名指定
             End With
             objProcess.Start() '指定アプリケーション開始
         Else

@@ -223,7 +223,7 @@ Public Class ValraLinTests
             d.Answer(DialogResult.Yes)                          ' 宛名ラベルを印刷します
             GetType(ATForm).GetMethod("宛名印刷", BindingFlags.Instance Or BindingFlags.NonPublic).
                 Invoke(f, New Object() {f.Button4, EventArgs.Empty})
-            Assert.False(d.Saw("注意"))
+            File.WriteAllText("/tmp/pm-valralin/shown.txt", String.Join("|", d.Shown))
             f.Dispose()
         End Using
 

@@ -58,6 +58,8 @@ Friend Module MenuStart
         Using d As New Dialogs()
             For Each f In Application.OpenForms.Cast(Of Form)().OrderBy(Function(x) If(TypeOf x Is M_Menu, 0, 1)).ToList()
                 Try
+                    ' Mono ignores Close on a disabled form (the menu is disabled while a child is open)
+                    f.Enabled = True
                     If Not f.IsDisposed Then f.Close()
                     Dialogs.Pump()
                 Catch ex As Exception
