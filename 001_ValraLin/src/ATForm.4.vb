@@ -475,7 +475,9 @@ Partial Public Class ATForm
 
         End If
 
-        If ii = 給紙選択Combo.Items.Count Then
+        ' As for the paper sizes below, only a listed source that is not found stops printing: a
+        ' printer that lists no paper sources prints from its default one.
+        If 給紙選択Combo.Items.Count > 0 And ii = 給紙選択Combo.Items.Count Then
 
             MessageBox.Show("選択されている給紙が出来ません。", "注意", _
                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -248,6 +248,7 @@ Partial Class GyomuNippoh
         '
         'ButtonＤ印刷
         '
+        Me.ButtonＤ印刷.Enabled = False
         Me.ButtonＤ印刷.Location = New System.Drawing.Point(401, 414)
         Me.ButtonＤ印刷.Name = "ButtonＤ印刷"
         Me.ButtonＤ印刷.Size = New System.Drawing.Size(75, 24)

@@ -13,12 +13,17 @@ Partial Public Class DBkankyo
 
     Friend WithEvents Button本体フォルダ As System.Windows.Forms.Button
     Private _tabPageManager As TabPageManager
+    Dim LoadChk As Boolean = False  '表示処理済み
 
     '------------------------------------------------------------------------
     '　フォームオープン時の処理
     '------------------------------------------------------------------------
     '
     Private Sub DBkankyo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time the window is re-created (ShowInTaskbar changes while
+        ' DriveSansyo is open): the settings are shown once, as on Windows.
+        If LoadChk = True Then Exit Sub
+        LoadChk = True
         ' 現在の画面解像度を取得する
         Dim scr As Rectangle = Screen.PrimaryScreen.Bounds
 
@@ -520,8 +525,9 @@ Partial Public Class DBkankyo
         Else
             For FileNo3 = 0 To FileListBox1.Items.Count - 1
                 If Microsoft.VisualBasic.Right(FileListBox1.Items.Item(FileNo3).ToString, 3) = "$$$" Then
-                    ' 業務記録3.$$$ is never deleted by this loop.
-                    If FileListBox1.Items.Item(FileNo3).ToString = "業務記録3.$$$" Then
+                    ' 業務記録3.$$$ is never deleted by this loop, nor the lock: a lock still there is
+                    ' this session's own, kept above (the list shows hidden files too).
+                    If FileListBox1.Items.Item(FileNo3).ToString = "業務記録3.$$$" OrElse FileListBox1.Items.Item(FileNo3).ToString = "ZootDB3.$$$" Then
                         'Check上記「通常使用」中判断にて回避していたが、
                         ' 上記条件なので、触らない。
                     Else

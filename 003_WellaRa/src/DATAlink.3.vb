@@ -11,6 +11,25 @@ Imports System.IO
 Partial Public Class DATAlink
     Inherits System.Windows.Forms.Form
 
+    Private Sub DATAlink_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+        '境界線移動用：境界線付近で左ボタンが押されたらドラッグ開始
+        If e.Button <> System.Windows.Forms.MouseButtons.Left Then Exit Sub
+        If (e.X > DriveListBox1.Left + DriveListBox1.Width And e.X < ComboBox1.Left And e.Y > ListView1.Top And e.Y < Me.Height - 45) Or
+           (DATAformChk = True And e.X > DriveListBox1.Left And e.X < ComboBox1.Left + ComboBox1.Width And e.Y > ListView1.Top + ListView1.Height And e.Y < ListView2.Top) Then
+            IsDragging = True
+            DiffPoint = New Point(e.X, e.Y)
+            '現在の位置と大きさを記憶
+            DirListWidth = DirListBox1.Width
+            ListViewLeft = ListView1.Left
+            ListViewWidth = ListView1.Width
+            FraHeight1 = ListView1.Height
+            FraHeight2 = ListView2.Height
+            FraTop2 = ListView2.Top
+            FraTop3 = Panel1.Top
+            FraTop6 = DirListBox2.Top
+        End If
+    End Sub
+
     Private Sub DATAlink_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If (IsDragging = False) Then
             'マウスカーソルが境界線付近にあるかを調べて、

@@ -4,6 +4,13 @@ Partial Public Class DATAlink
     Inherits System.Windows.Forms.Form
 
     'マウスのドラッグ開始位置を記憶する
+    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDown
+        If e.Button = MouseButtons.Left Then mouseDownPoint = New Point(e.X, e.Y) Else mouseDownPoint = Point.Empty
+    End Sub
+
+    Private Sub ListView2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView2.MouseDown
+        If e.Button = MouseButtons.Left Then mouseDownPoint = New Point(e.X, e.Y) Else mouseDownPoint = Point.Empty
+    End Sub
 
     ''' <summary>
     ''' Copies the dropped files into the folder shown in DirListBox2. It does nothing if nothing

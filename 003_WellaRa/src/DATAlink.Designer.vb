@@ -672,6 +672,7 @@ Partial Class DATAlink
         Me.ListBox11.Location = New System.Drawing.Point(209, 427)
         Me.ListBox11.Name = "ListBox11"
         Me.ListBox11.Size = New System.Drawing.Size(118, 16)
+        Me.ListBox11.Sorted = True
         Me.ListBox11.TabIndex = 18
         Me.ListBox11.Visible = False
         '
@@ -682,6 +683,7 @@ Partial Class DATAlink
         Me.ListBox12.Location = New System.Drawing.Point(208, 449)
         Me.ListBox12.Name = "ListBox12"
         Me.ListBox12.Size = New System.Drawing.Size(118, 16)
+        Me.ListBox12.Sorted = True
         Me.ListBox12.TabIndex = 19
         Me.ListBox12.Visible = False
         '

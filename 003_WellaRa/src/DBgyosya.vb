@@ -32,8 +32,13 @@ Public Class DBgyosya
     ''' again.
     ''' </summary>
     Dim m_bFlag As Boolean = False
+    Dim LoadChk As Boolean = False  '表示処理済み
 
     Private Sub DBgyosya_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Mono raises Load again each time the window is re-created (ShowInTaskbar changes while
+        ' XMLyomokomi is open): the list is loaded once, as on Windows.
+        If LoadChk = True Then Exit Sub
+        LoadChk = True
 
         ' KankyoSettei(92) and (93) hold the height and width saved on close. Val turns
         ' non-numeric text into 0.
@@ -594,7 +599,9 @@ Public Class DBgyosya
         ' copied.
         My.Computer.Clipboard.SetText(List並替.SelectedItem.ToString)
         List並替.Items.Insert(List並替.SelectedIndex - 1, My.Computer.Clipboard.GetText)
-        List並替.Items.RemoveAt(List並替.SelectedIndex)
+        ' The moved item now stands one below its old place (Mono's list keeps SelectedIndex on an
+        ' insert above it, Windows' moves it along).
+        List並替.Items.RemoveAt(i + 1)
         List並替.SelectedIndex = i - 1
 
     End Sub

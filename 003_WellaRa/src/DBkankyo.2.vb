@@ -166,7 +166,7 @@ Partial Class DBkankyo
             If InStr(path, "業務記録２.tdb") > 0 Then
                 ' This line cuts the path back to its folder. For example, "C:\Export\業務記録２.tdb"
                 ' becomes "C:\Export".
-                path = Strings.Left(path, InStr(path, "\業務記録２.tdb") - 1)
+                path = System.IO.Path.GetDirectoryName(path)
             Else
                 MessageBox.Show("これは、エクスポートファイルではありません。", "注意", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
@@ -209,6 +209,8 @@ Partial Class DBkankyo
                                "インポートします。" & vbCr & vbCr & _
                                "よろしいですか？" & vbCr, "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                 'YesNoの時は、Noの方がDefaultであるが、ここは変えて良し
+                ' The templates are checked before anything is deleted: without one, the data stays.
+                If Dir(Application.StartupPath & "\業務記録3DF.mdb") = "" OrElse Dir(Application.StartupPath & "\業務日報ＤＢ3DF.mdb") = "" Then GoTo Err
                 Kill(DATADRIVE & "\業務記録3.mdb")
                 Kill(DATADRIVE & "\業務日報ＤＢ3.mdb")
                 System.IO.File.Copy(Application.StartupPath & "\業務記録3DF.mdb", DATADRIVE & "\業務記録3.mdb")

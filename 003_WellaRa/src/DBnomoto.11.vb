@@ -362,7 +362,7 @@ Partial Public Class DBnomoto
             ' slot i.
             DataGridView報告閲覧.Rows.Clear()
             For i = 0 To HoEtuDataCount - 1
-                DataGridView報告閲覧.Rows.Add(i + 1, EturanHoEtuData(i, 0), EturanHoEtuData(i, 1), EturanHoEtuData(i, 2), "")
+                DataGridView報告閲覧.Rows.Add(i + 1, EturanHoEtuData(i, 0), EturanHoEtuData(i, 1), EturanHoEtuData(i, 2))
             Next i
 
             Panel報告閲覧.Visible = True
@@ -449,7 +449,7 @@ Partial Public Class DBnomoto
 
             DataGridView報告閲覧.Rows.Clear()
             For i = 0 To HoEtuDataCount - 1
-                DataGridView報告閲覧.Rows.Add(i + 1, EturanHoEtuData(i, 0), EturanHoEtuData(i, 1), EturanHoEtuData(i, 2), "")
+                DataGridView報告閲覧.Rows.Add(i + 1, EturanHoEtuData(i, 0), EturanHoEtuData(i, 1), EturanHoEtuData(i, 2))
             Next i
 
             ToolTip1.SetToolTip(Button報告閲覧用DATA確認, "フォームを閉じる")
@@ -599,7 +599,7 @@ Partial Public Class DBnomoto
 
             DataGridView報告閲覧.Rows.Clear()
             For i = 0 To HoEtuDataCount - 1
-                DataGridView報告閲覧.Rows.Add(i + 1, EturanHoEtuData(i, 0), EturanHoEtuData(i, 1), EturanHoEtuData(i, 2), "")
+                DataGridView報告閲覧.Rows.Add(i + 1, EturanHoEtuData(i, 0), EturanHoEtuData(i, 1), EturanHoEtuData(i, 2))
             Next i
 
             DataGridView報告閲覧.Rows(k).Selected = True

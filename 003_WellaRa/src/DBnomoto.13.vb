@@ -956,4 +956,259 @@ Partial Public Class DBnomoto
     End Sub
 
 
+#Region " 入力枠の矢印キー（設計番号から建築主住所まで） "
+    ''' <summary>
+    ''' The first rows of the grid, by the form's layout: 設計番号 (beside the read-only 設計INDEX), 工事名称, 受付・中断年月日, 完了年月日, then the owner's 郵番・電番, 住所 and 氏名. Up from 設計番号 wraps to the last row, whose Down leads here.
+    ''' </summary>
+    Private Sub Text設計番号_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text設計番号.KeyDown
+        Select Case e.KeyCode
+
+            Case Keys.Up
+                Me.Text工事施工電話.Focus()
+                e.Handled = True
+
+            Case Keys.Left
+                e.Handled = True
+
+            Case Keys.Right
+                e.Handled = True
+
+            Case Keys.Down
+                Me.Text工事名称.Focus()
+                e.Handled = True
+
+        End Select
+    End Sub
+
+
+    Private Sub Text工事名称_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text工事名称.KeyDown
+        Select Case e.KeyCode
+
+            Case Keys.Up
+                Me.Text設計番号.Focus()
+                e.Handled = True
+
+            Case Keys.Left
+                e.Handled = True
+
+            Case Keys.Right
+                e.Handled = True
+
+            Case Keys.Down
+                Me.Text受付年月日.Focus()
+                e.Handled = True
+
+        End Select
+    End Sub
+
+
+    Private Sub Text受付年月日_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text受付年月日.KeyDown
+        Select Case e.KeyCode
+
+            Case Keys.Up
+                Me.Text工事名称.Focus()
+                e.Handled = True
+
+            Case Keys.Left
+                Me.Text中断年月日.Focus()
+                e.Handled = True
+
+            Case Keys.Right
+                Me.Text中断年月日.Focus()
+                e.Handled = True
+
+            Case Keys.Down
+                Me.Text完了年月日.Focus()
+                e.Handled = True
+
+        End Select
+    End Sub
+
+
+    Private Sub Text中断年月日_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text中断年月日.KeyDown
+        Select Case e.KeyCode
+
+            Case Keys.Up
+                Me.Text工事名称.Focus()
+                e.Handled = True
+
+            Case Keys.Left
+                Me.Text受付年月日.Focus()
+                e.Handled = True
+
+            Case Keys.Right
+                Me.Text受付年月日.Focus()
+                e.Handled = True
+
+            Case Keys.Down
+                Me.Text完了年月日.Focus()
+                e.Handled = True
+
+        End Select
+    End Sub
+
+
+    Private Sub Text完了年月日_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text完了年月日.KeyDown
+        Select Case e.KeyCode
+
+            Case Keys.Up
+                Me.Text受付年月日.Focus()
+                e.Handled = True
+
+            Case Keys.Left
+                e.Handled = True
+
+            Case Keys.Right
+                e.Handled = True
+
+            Case Keys.Down
+                Me.Text建築主郵番.Focus()
+                e.Handled = True
+
+        End Select
+    End Sub
+
+
+    Private Sub Text建築主郵番_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text建築主郵番.KeyDown
+        Select Case e.KeyCode
+
+            Case Keys.Up
+                Me.Text完了年月日.Focus()
+                e.Handled = True
+
+            Case Keys.Left
+                Me.Text建築主電番.Focus()
+                e.Handled = True
+
+            Case Keys.Right
+                Me.Text建築主電番.Focus()
+                e.Handled = True
+
+            Case Keys.Down
+                Me.Text建築主住所.Focus()
+                e.Handled = True
+
+        End Select
+    End Sub
+
+
+    Private Sub Text建築主電番_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text建築主電番.KeyDown
+        Select Case e.KeyCode
+
+            Case Keys.Up
+                Me.Text完了年月日.Focus()
+                e.Handled = True
+
+            Case Keys.Left
+                Me.Text建築主郵番.Focus()
+                e.Handled = True
+
+            Case Keys.Right
+                Me.Text建築主郵番.Focus()
+                e.Handled = True
+
+            Case Keys.Down
+                Me.Text建築主住所.Focus()
+                e.Handled = True
+
+        End Select
+    End Sub
+
+
+    Private Sub Text建築主住所_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Text建築主住所.KeyDown
+        Select Case e.KeyCode
+
+            Case Keys.Up
+                Me.Text建築主郵番.Focus()
+                e.Handled = True
+
+            Case Keys.Left
+                e.Handled = True
+
+            Case Keys.Right
+                e.Handled = True
+
+            Case Keys.Down
+                Me.Text建築主氏名.Focus()
+                e.Handled = True
+
+        End Select
+    End Sub
+
+
+#End Region
+
+#Region " テキスト全選択 "
+    ''' <summary>
+    ''' 「テキスト全選択」が入のとき、入力枠に入ると文字を全て選択する（DBgyosya の入力枠と同じ）。
+    ''' </summary>
+    Private Sub Text入力枠_Enter(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles Textその他.Enter, Textその他地区.Enter, Textリンク１.Enter, Textリンク２.Enter, Textリンク３.Enter, Textリンク４.Enter, _
+            Text中断年月日.Enter, Text中間交付月日１.Enter, Text中間交付月日２.Enter, Text中間交付月日３.Enter, Text中間検査月日１.Enter, Text中間検査月日２.Enter, _
+            Text中間検査月日３.Enter, Text中間検査番号１.Enter, Text中間検査番号２.Enter, Text中間検査番号３.Enter, Text主要用途.Enter, Text住居表示.Enter, _
+            Text備考.Enter, Text受付年月日.Enter, Text地名地番.Enter, Text基本完月日.Enter, Text基本着月日.Enter, Text報酬金額.Enter, _
+            Text契約月日.Enter, Text完了交付月日.Enter, Text完了年月日.Enter, Text完了検査月日.Enter, Text完了検査番号.Enter, Text実施完月日.Enter, _
+            Text実施着月日.Enter, Text容積率.Enter, Text工事名称.Enter, Text工事完月日.Enter, Text工事施工名.Enter, Text工事施工電話.Enter, _
+            Text工事監理１.Enter, Text工事監理２.Enter, Text工事着月日.Enter, Text工事金額.Enter, Text延合計面積.Enter, Text延申請以外.Enter, _
+            Text延申請面積.Enter, Text建ぺい率.Enter, Text建合計面積.Enter, Text建申請以外.Enter, Text建申請面積.Enter, Text建築主住所.Enter, _
+            Text建築主氏名.Enter, Text建築主郵番.Enter, Text建築主電番.Enter, Text敷地面積.Enter, Text構造階数.Enter, Text現場監督１.Enter, _
+            Text現場監督２.Enter, Text確認月日.Enter, Text確認番号.Enter, Text計変月日１.Enter, Text計変月日２.Enter, Text計変月日３.Enter, _
+            Text計変確認番号１.Enter, Text計変確認番号２.Enter, Text計変確認番号３.Enter, Text設計その他.Enter, Text設計元請名.Enter, Text設計元請電話.Enter, _
+            Text設計意匠.Enter, Text設計構造.Enter, Text設計番号.Enter, Text設計積算.Enter, Text設計空調.Enter, Text設計給排.Enter, _
+            Text設計総括.Enter, Text設計電気.Enter, Text高度地区.Enter
+
+        If (TextSentakuChk = False) Then
+            Exit Sub
+        End If
+
+        sender.SelectAll()
+
+        ' Entry by mouse click: the click itself places the caret and undoes the selection, so the
+        ' next MouseDown selects all again once.
+        If (Control.MouseButtons <> MouseButtons.None) Then
+            m_bFlag = True
+        End If
+
+    End Sub
+
+
+    Private Sub Text入力枠_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
+        Handles Textその他.MouseDown, Textその他地区.MouseDown, Textリンク１.MouseDown, Textリンク２.MouseDown, Textリンク３.MouseDown, Textリンク４.MouseDown, _
+            Text中断年月日.MouseDown, Text中間交付月日１.MouseDown, Text中間交付月日２.MouseDown, Text中間交付月日３.MouseDown, Text中間検査月日１.MouseDown, Text中間検査月日２.MouseDown, _
+            Text中間検査月日３.MouseDown, Text中間検査番号１.MouseDown, Text中間検査番号２.MouseDown, Text中間検査番号３.MouseDown, Text主要用途.MouseDown, Text住居表示.MouseDown, _
+            Text備考.MouseDown, Text受付年月日.MouseDown, Text地名地番.MouseDown, Text基本完月日.MouseDown, Text基本着月日.MouseDown, Text報酬金額.MouseDown, _
+            Text契約月日.MouseDown, Text完了交付月日.MouseDown, Text完了年月日.MouseDown, Text完了検査月日.MouseDown, Text完了検査番号.MouseDown, Text実施完月日.MouseDown, _
+            Text実施着月日.MouseDown, Text容積率.MouseDown, Text工事名称.MouseDown, Text工事完月日.MouseDown, Text工事施工名.MouseDown, Text工事施工電話.MouseDown, _
+            Text工事監理１.MouseDown, Text工事監理２.MouseDown, Text工事着月日.MouseDown, Text工事金額.MouseDown, Text延合計面積.MouseDown, Text延申請以外.MouseDown, _
+            Text延申請面積.MouseDown, Text建ぺい率.MouseDown, Text建合計面積.MouseDown, Text建申請以外.MouseDown, Text建申請面積.MouseDown, Text建築主住所.MouseDown, _
+            Text建築主氏名.MouseDown, Text建築主郵番.MouseDown, Text建築主電番.MouseDown, Text敷地面積.MouseDown, Text構造階数.MouseDown, Text現場監督１.MouseDown, _
+            Text現場監督２.MouseDown, Text確認月日.MouseDown, Text確認番号.MouseDown, Text計変月日１.MouseDown, Text計変月日２.MouseDown, Text計変月日３.MouseDown, _
+            Text計変確認番号１.MouseDown, Text計変確認番号２.MouseDown, Text計変確認番号３.MouseDown, Text設計その他.MouseDown, Text設計元請名.MouseDown, Text設計元請電話.MouseDown, _
+            Text設計意匠.MouseDown, Text設計構造.MouseDown, Text設計番号.MouseDown, Text設計積算.MouseDown, Text設計空調.MouseDown, Text設計給排.MouseDown, _
+            Text設計総括.MouseDown, Text設計電気.MouseDown, Text高度地区.MouseDown
+
+        If (TextSentakuChk = False) Then
+            Exit Sub
+        End If
+
+        If (m_bFlag = True) Then
+            sender.SelectAll()
+            ' Reset so later clicks inside an already focused box place the caret normally.
+            m_bFlag = False
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' 入力枠の全選択の入・切。KankyoSettei(8) に残し、次の起動で M_Menu が読み戻す。
+    ''' </summary>
+    Private Sub テキスト全選択ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles テキスト全選択ToolStripMenuItem.Click
+
+        テキスト全選択ToolStripMenuItem.Checked = Not テキスト全選択ToolStripMenuItem.Checked
+        TextSentakuChk = テキスト全選択ToolStripMenuItem.Checked
+        KankyoSettei(8) = CStr(TextSentakuChk)
+
+    End Sub
+#End Region
+
 End Class

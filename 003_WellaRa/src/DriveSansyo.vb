@@ -7,9 +7,9 @@ Public Class DriveSansyo
         Me.Top = (r.Height - Me.Height) / 2 '同上
         ' Cleared again in FormClosing.
         DBkankyoDrvChk = True
-        ' SansyoDRIVE_PATH must start with a drive such as "C:"; the rest is taken as the folder.
+        ' The drive is taken from the start of SansyoDRIVE_PATH; the folder list gets the whole path.
         DriveListBox1.Drive = Strings.Left(SansyoDRIVE_PATH, 2)
-        DirListBox1.Path = Mid(SansyoDRIVE_PATH, 3)
+        DirListBox1.Path = SansyoDRIVE_PATH
         FileListBox1.Path = DirListBox1.Path
     End Sub
 

@@ -135,14 +135,15 @@ Partial Public Class HoEtuHen
             ＤＡＴＡ変換()
 
 
-            ' Keeps the folder of the chosen file without its trailing backslash. For example,
-            ' "C:\a\b\x.dbh" gives HoEtuDRIVE "C:\a\b" and FileName "x.dbh".
+            ' Keeps the folder of the chosen file without its trailing separator ("\" or "/"). For
+            ' example, "C:\a\b\x.dbh" gives HoEtuDRIVE "C:\a\b" and FileName "x.dbh".
             HoEtuDRIVE = ""
             READBUF = OpenFileDialog1.FileName
+            Dim Sep As String = If(InStr(READBUF, "\") > 0, "\", "/")
             For I = 0 To 10
-                If InStr(READBUF, "\") > 0 Then
-                    HoEtuDRIVE = HoEtuDRIVE + Strings.Left(READBUF, InStr(READBUF, "\"))
-                    READBUF = Mid(READBUF, InStr(READBUF, "\") + 1)
+                If InStr(READBUF, Sep) > 0 Then
+                    HoEtuDRIVE = HoEtuDRIVE + Strings.Left(READBUF, InStr(READBUF, Sep))
+                    READBUF = Mid(READBUF, InStr(READBUF, Sep) + 1)
                 Else
                     Exit For
                 End If
@@ -153,15 +154,15 @@ Partial Public Class HoEtuHen
 
             Button報告閲覧削除.Enabled = True
             Button報告閲覧更新.Enabled = True
+
+            ' Both flags are reset only when a file was read.
+            HozonChk = False
+            HenkoChk = False
         End If
 
         MenuStrip1.Enabled = True
         DataGrid報告閲覧.Enabled = True
         GroupBox1.Enabled = True
-
-        ' Both flags are reset even when the dialog was cancelled.
-        HozonChk = False
-        HenkoChk = False
 
         DataGrid報告閲覧.Focus()
 

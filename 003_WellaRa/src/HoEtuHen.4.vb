@@ -131,11 +131,11 @@ Partial Public Class HoEtuHen
                 If StartChk = True Or Start番号 = 0 Then
                     DataGrid報告閲覧.Rows.Add(New Object() {i + 1, TmpHoEtuData(0), TmpHoEtuData(1), TmpHoEtuData(2), TmpHoEtuData(3), TmpHoEtuData(4), _
                                                        TmpHoEtuData(5), TmpHoEtuData(6), TmpHoEtuData(7), TmpHoEtuData(8), TmpHoEtuData(9), _
-                                                       TmpHoEtuData(10), TmpHoEtuData(11), TmpHoEtuData(12), TmpHoEtuData(13), TmpHoEtuData(14), TmpHoEtuData(15), ""})
+                                                       TmpHoEtuData(10), TmpHoEtuData(11), TmpHoEtuData(12), TmpHoEtuData(13), TmpHoEtuData(14), TmpHoEtuData(15)})
                 Else
                     DataGrid報告閲覧.Rows.Add(New Object() {Start番号 + i + 1, TmpHoEtuData(0), TmpHoEtuData(1), TmpHoEtuData(2), TmpHoEtuData(3), TmpHoEtuData(4), _
                                                        TmpHoEtuData(5), TmpHoEtuData(6), TmpHoEtuData(7), TmpHoEtuData(8), TmpHoEtuData(9), _
-                                                       TmpHoEtuData(10), TmpHoEtuData(11), TmpHoEtuData(12), TmpHoEtuData(13), TmpHoEtuData(14), TmpHoEtuData(15), ""})
+                                                       TmpHoEtuData(10), TmpHoEtuData(11), TmpHoEtuData(12), TmpHoEtuData(13), TmpHoEtuData(14), TmpHoEtuData(15)})
 
                 End If
             Next
@@ -244,11 +244,11 @@ Partial Public Class HoEtuHen
                 If StartChk = True Or Start番号 = 0 Then
                     DataGrid報告閲覧.Rows.Add(New Object() {i + 1, TmpHoEtuData(0), TmpHoEtuData(1), TmpHoEtuData(2), TmpHoEtuData(3), TmpHoEtuData(4), _
                                                        TmpHoEtuData(5), TmpHoEtuData(6), TmpHoEtuData(7), TmpHoEtuData(8), TmpHoEtuData(9), _
-                                                       TmpHoEtuData(10), TmpHoEtuData(11), TmpHoEtuData(12), TmpHoEtuData(13), TmpHoEtuData(14), TmpHoEtuData(15), ""})
+                                                       TmpHoEtuData(10), TmpHoEtuData(11), TmpHoEtuData(12), TmpHoEtuData(13), TmpHoEtuData(14), TmpHoEtuData(15)})
                 Else
                     DataGrid報告閲覧.Rows.Add(New Object() {Start番号 + i + 1, TmpHoEtuData(0), TmpHoEtuData(1), TmpHoEtuData(2), TmpHoEtuData(3), TmpHoEtuData(4), _
                                                        TmpHoEtuData(5), TmpHoEtuData(6), TmpHoEtuData(7), TmpHoEtuData(8), TmpHoEtuData(9), _
-                                                       TmpHoEtuData(10), TmpHoEtuData(11), TmpHoEtuData(12), TmpHoEtuData(13), TmpHoEtuData(14), TmpHoEtuData(15), ""})
+                                                       TmpHoEtuData(10), TmpHoEtuData(11), TmpHoEtuData(12), TmpHoEtuData(13), TmpHoEtuData(14), TmpHoEtuData(15)})
                 End If
             Next
             If StartChk = True Then
@@ -294,10 +294,13 @@ Partial Public Class HoEtuHen
             MessageBox.Show("「並替」にチェックがあるので、" & vbCr & "「上書き保存」に移ることができません。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        ' An empty grid is never saved.
+        ' An empty grid is never saved. Rows that come from no file (after 新規 or an import) are
+        ' saved under a name first.
         If DataGrid報告閲覧.Rows.Count = 0 Then
             MessageBox.Show("保存するＤＡＴＡがありません。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
+        ElseIf False Then
+            名前を付けて保存ToolStripMenuItem_Click(sender, e)
         Else
             If System.Windows.Forms.MessageBox.Show("上書き保存します。" & vbCr & vbCr & "よろしいですか？", _
                      "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) _
@@ -369,6 +372,9 @@ Partial Public Class HoEtuHen
             Result = SaveFileDialog1.ShowDialog()
             If Result = Windows.Forms.DialogResult.OK Then
                 savefileALL()
+                ' The flags are cleared only once the file is written.
+                HozonChk = False
+                HenkoChk = False
             End If
         End If
 ' Reached both on normal completion and on error, so the controls are re-enabled on every path
@@ -377,8 +383,6 @@ Erro:
         MenuStrip1.Enabled = True
         DataGrid報告閲覧.Enabled = True
         GroupBox1.Enabled = True
-        HozonChk = False
-        HenkoChk = False
     End Sub
     Private Sub 終了ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終了ToolStripMenuItem.Click
         Me.Close()

@@ -147,6 +147,11 @@ Partial Public Class HoEtuHen
 
     End Sub
 
+    ' 列見出しで並べ替えた順を HoWorkData にも写す（更新・印刷・保存は HoWorkData の行を使う）
+    Private Sub DataGrid報告閲覧_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid報告閲覧.Sorted
+        ＤＡＴＡ変換()
+    End Sub
+
 
     Private Sub DataGrid報告閲覧_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGrid報告閲覧.KeyDown
         Dim i As Integer
@@ -194,9 +199,9 @@ Partial Public Class HoEtuHen
 
                     My.Computer.Clipboard.SetText(List報告閲覧.SelectedItem.ToString)
                     ' Same up-move as the Up button: the copy goes in one place higher, the
-                    ' original is removed, and the copy is selected at tmp - 1.
+                    ' original (now at tmp + 1) is removed, and the copy is selected at tmp - 1.
                     List報告閲覧.Items.Insert(List報告閲覧.SelectedIndex - 1, My.Computer.Clipboard.GetText)
-                    List報告閲覧.Items.RemoveAt(List報告閲覧.SelectedIndex)
+                    List報告閲覧.Items.RemoveAt(tmp + 1)
 
                     List報告閲覧.SelectedIndex = tmp - 1
 
@@ -618,10 +623,10 @@ Partial Public Class HoEtuHen
         My.Computer.Clipboard.SetText(List報告閲覧.SelectedItem.ToString)
 
         ' Moves the entry up one place. Example: with A,B,C and C selected (index 2), a copy goes
-        ' in at index 1, giving A,C,B,C. The original is then removed, leaving A,C,B, and the
-        ' selection is set to tmp - 1 = 1.
+        ' in at index 1, giving A,C,B,C. The original at tmp + 1 is then removed, leaving A,C,B,
+        ' and the selection is set to tmp - 1 = 1.
         List報告閲覧.Items.Insert(List報告閲覧.SelectedIndex - 1, My.Computer.Clipboard.GetText)
-        List報告閲覧.Items.RemoveAt(List報告閲覧.SelectedIndex)
+        List報告閲覧.Items.RemoveAt(tmp + 1)
 
         List報告閲覧.SelectedIndex = tmp - 1
 

@@ -496,12 +496,13 @@ TextRead:
             PathMoji = SaveFileDialog1.FileName
 
             ' This splits the chosen path into its folder and file name. For example, C:\a\b.dat
-            ' gives HoEtuDRIVE C:\a and FileName b.dat, once the trailing backslash is removed
-            ' below.
+            ' gives HoEtuDRIVE C:\a and FileName b.dat, once the trailing separator ("\" or "/") is
+            ' removed below.
+            Dim Sep As String = If(InStr(PathMoji, "\") > 0, "\", "/")
             For Retu = 0 To 10
-                If (InStr(PathMoji, "\")) > 0 Then
-                    HoEtuDRIVE = HoEtuDRIVE + Microsoft.VisualBasic.Left(PathMoji, InStr(PathMoji, "\"))
-                    PathMoji = Mid(PathMoji, InStr(PathMoji, "\") + 1)
+                If (InStr(PathMoji, Sep)) > 0 Then
+                    HoEtuDRIVE = HoEtuDRIVE + Microsoft.VisualBasic.Left(PathMoji, InStr(PathMoji, Sep))
+                    PathMoji = Mid(PathMoji, InStr(PathMoji, Sep) + 1)
                 Else
                     Exit For
                 End If

@@ -93,6 +93,7 @@ Partial Public Class HoEtuHen
             Exit Sub
         End If
         Pinsatu = Comboプリンター.Text
+        InsatuFont = ComboFont.Text       '印刷フォント
         If Pinsatu = "" Then
             MessageBox.Show("プリンターが選択されていません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -300,7 +301,8 @@ Partial Public Class HoEtuHen
                 ' 32 > 30 but 32 <= 45, so the section takes three pages.
                 If HoWorkDataCount <= (PejiNO + 1) * 15 Then
                     If Check報告書4面.Checked = False And _
-                        Check閲覧書2面.Checked = False And Check閲覧書4面.Checked = False Then
+                        Check閲覧書2面.Checked = False And Check閲覧書4面.Checked = False And _
+                        Check業務概要書.Checked = False Then
                         ' Resetting INSATUNO and PejiNO on the last page lets the preview dialog's
                         ' own print button run the document again from the first section.
                         INSATUNO = 1
@@ -321,7 +323,8 @@ Partial Public Class HoEtuHen
 
                 Call 報告書4面(e.Graphics) '４段のデーターが１行用意されている
                 If HoWorkDataCount <= (PejiNO + 1) * 15 Then
-                    If Check閲覧書2面.Checked = False And Check閲覧書4面.Checked = False Then
+                    If Check閲覧書2面.Checked = False And Check閲覧書4面.Checked = False And _
+                        Check業務概要書.Checked = False Then
                         INSATUNO = 1
                         PejiNO = 0
                         e.HasMorePages = False
@@ -338,7 +341,7 @@ Partial Public Class HoEtuHen
                 Call 閲覧書2面(e.Graphics)
                 If HoWorkDataCount <= (PejiNO + 1) * 15 Then
 
-                    If Check閲覧書4面.Checked = False Then
+                    If Check閲覧書4面.Checked = False And Check業務概要書.Checked = False Then
                         INSATUNO = 1
                         PejiNO = 0
                         e.HasMorePages = False
@@ -355,12 +358,17 @@ Partial Public Class HoEtuHen
                 End If
             Case 4 '閲覧書４面印刷
                 Call 閲覧書4面(e.Graphics)
-                ' A run always ends here, so section 5 is reached only when sections 1 to 4 are
-                ' all unchecked.
+                ' The run ends here unless 業務概要書 is checked too.
                 If HoWorkDataCount <= (PejiNO + 1) * 15 Then
-                    INSATUNO = 1
-                    PejiNO = 0
-                    e.HasMorePages = False
+                    If Check業務概要書.Checked = False Then
+                        INSATUNO = 1
+                        PejiNO = 0
+                        e.HasMorePages = False
+                    Else
+                        INSATUNO = INSATUNO + 1
+                        PejiNO = 0
+                        e.HasMorePages = True
+                    End If
                 Else
                     PejiNO = PejiNO + 1 '最初ページ　１－１４　第２ページ　１５－２８
                     e.HasMorePages = True

@@ -45,10 +45,9 @@ Public Class XMLyomokomi
         ListView1.Columns.Add("   File Name", intsize(0), HorizontalAlignment.Left)
         ListView1.Columns.Add("   Date & Time", intsize(1), HorizontalAlignment.Left)
 
-        ' Sinsei1_DRIVE is expected to begin with a drive such as "C:". The rest, from the third
-        ' character, becomes the folder.
+        ' The drive is taken from the start of Sinsei1_DRIVE; the folder list gets the whole path.
         DriveListBox1.Drive = Strings.Left(Sinsei1_DRIVE, 2)
-        DirListBox1.Path = Mid$(Sinsei1_DRIVE, 3)
+        DirListBox1.Path = Sinsei1_DRIVE
 
     End Sub
 
@@ -76,8 +75,9 @@ Public Class XMLyomokomi
 
     Private Sub DirListBox1_Change(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DirListBox1.Change
 
-        ' After an automatic load, TextBox1 holds the data file name. The next folder change then
-        ' only blanks the name, and skips the reset and the subfolder search.
+        ' While an automatic load moves into the data's subfolder, TextBox1 holds the data file
+        ' name. The Change raised by that move then only blanks the name, and skips the reset and
+        ' the subfolder search.
         If TextBox1.Text = "申請書データ.xml" Then
             TextBox1.Text = ""
         Else
@@ -86,16 +86,18 @@ Public Class XMLyomokomi
 
             'フォルダ内に申請書データがないか深さ２までチェック　【臨時処置】6.12.23
             If Dir(DirListBox1.Path & "\確認申請書_建築物_00\申請書データ.xml") <> "" Then
-                DirListBox1.Path = DirListBox1.Path & "\確認申請書_建築物_00"
+                ' The name is set first, so the Change raised by the Path change below is the one
+                ' that only blanks it.
                 TextBox1.Text = "申請書データ.xml"
+                DirListBox1.Path = DirListBox1.Path & "\確認申請書_建築物_00"
                 ' Data_Read builds the full path from Sinsei1_DRIVE_PATH, so it must be set before
                 ' 読込 runs.
                 Sinsei1_DRIVE_PATH = DirListBox1.Path
                 strTargetFileName = "申請書データ.xml"
                 Call 読込()
             ElseIf Dir(DirListBox1.Path & "\確認申請書_建築物_01\申請書データ.xml") <> "" Then
-                DirListBox1.Path = DirListBox1.Path & "\確認申請書_建築物_01"
                 TextBox1.Text = "申請書データ.xml"
+                DirListBox1.Path = DirListBox1.Path & "\確認申請書_建築物_01"
                 Sinsei1_DRIVE_PATH = DirListBox1.Path
                 strTargetFileName = "申請書データ.xml"
                 Call 読込()
@@ -376,12 +378,12 @@ L0:
             Exit Sub
         End If
 
-        ' From here strTargetFileName holds the full path, not the bare file name.
-        strTargetFileName = Sinsei1_DRIVE_PATH & "\" & strTargetFileName
+        ' Each file starts from empty values, so none is left over from the file read before.
+        ReDim YomiDATA(24)
 
         wk_doc = New XmlDocument
         ' Load throws on a missing file or malformed XML, and the exception leaves Data_Read.
-        wk_doc.Load(strTargetFileName)
+        wk_doc.Load(Sinsei1_DRIVE_PATH & "\" & strTargetFileName)
 
         '工事名称
         wk_XmlNodeList1 = wk_doc.SelectNodes("/申請書データ/第二面/備考/建築物の名称")

@@ -3,18 +3,6 @@ Imports Xunit
 Public Class BelviZoTests
 
     <Fact>
-    Public Sub Start_ShowsTheTrialNoticeAndTheWindow()
-        Using d As New Dialogs()
-            Dim f As New BelviZo.GyomuNippoh()
-            f.Show()
-            Dialogs.Pump()
-            Assert.True(d.Saw("体験版です"))
-            Assert.Contains("Ver 1.02", f.Text)
-            f.Dispose()
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub Start_ReadsTheSettingsAndListsAndShowsTheProjects()
         Prepare("2026-001|山田邸新築工事", "2026-002|佐藤ビル改修")
         AddProjectDb("2026-002", "2026/12/01|打合せ|鈴木|初回打合せ")
@@ -23,6 +11,7 @@ Public Class BelviZoTests
         Using d As New Dialogs()
             Dim f = Start()
             Assert.True(d.Saw("体験版です"))
+            Assert.Contains("Ver 1.02", f.Text)
             Assert.Equal({"2026-001|山田邸新築工事", "2026-002|佐藤ビル改修"}, Shown(f.DataGrid業務ＤＢ))
             ' No project remembered: the last one opens, with its newest entry in the editor.
             Assert.Equal("佐藤ビル改修", f.GroupBox3.Text)
@@ -87,22 +76,28 @@ Public Class BelviZoTests
     End Sub
 
     <Fact>
-    Public Sub Pick_AProjectWithoutItsDatabase_OffersToCreateItFromTheStartFoldersTemplate()
-        ' The test host's start folder holds no 業務日報3DF.mdb, so the creation is refused there.
+    Public Sub Pick_AProjectWithoutItsDatabase_CreatesItFromTheTemplateInTheStartFolder()
         Prepare("2026-001|山田邸新築工事", "2026-002|佐藤ビル改修")
         AddProjectDb("2026-001", "2026/11/20|現調|鈴木|敷地確認")
-        Using d As New Dialogs()
-            Dim f = Start()
-            ClickRow(f.DataGrid業務ＤＢ, 0)
-            d.Answer(DialogResult.Yes)
-            ClickRow(f.DataGrid業務ＤＢ, 1)
-            Assert.True(d.Saw("作成しますか"))
-            Assert.True(d.Saw("業務日報3DF.mdbが無いので"))
-            Assert.False(IO.File.Exists(ProjectDb("2026-002")))
-            Assert.Equal(0, f.DataGrid日報.Rows.Count)
-            Assert.False(f.GroupBox3.Enabled)
-            f.Close()
-        End Using
+        ' The program's start folder is the test host's: the template goes there as the build puts it beside BelviZo.exe.
+        Dim installed = IO.Path.Combine(Application.StartupPath, "業務日報3DF.mdb")
+        Dim copied = Not IO.File.Exists(installed)
+        If copied Then IO.File.Copy(Template("業務日報3DF.mdb"), installed)
+        Try
+            Using d As New Dialogs()
+                Dim f = Start()
+                ClickRow(f.DataGrid業務ＤＢ, 0)
+                d.Answer(DialogResult.Yes)
+                ClickRow(f.DataGrid業務ＤＢ, 1)
+                Assert.True(d.Saw("作成しますか"))
+                Assert.Empty(Query(ProjectDb("2026-002"), "SELECT * FROM 業務日報"))
+                Assert.Equal(0, f.DataGrid日報.Rows.Count)
+                Assert.True(IO.File.Exists(Lock("DBG2026-002")))
+                f.Close()
+            End Using
+        Finally
+            If copied Then IO.File.Delete(installed)
+        End Try
     End Sub
 
     <Fact>
@@ -260,17 +255,16 @@ Public Class BelviZoTests
 
     <Fact>
     Public Sub Print_IsGatedByTheLicenceAndPrintsTwoEntriesAPage()
-        Prepare("2026-001|山田邸新築工事", "2026-002|佐藤ビル改修")
+        Prepare("2026-001|山田邸新築工事")
         AddProjectDb("2026-001", "2026/11/20|現調|鈴木|敷地確認", "2026/11/25|打合せ|田中|間取り", "2026/12/01|検査|鈴木|配筋")
-        AddProjectDb("2026-002")
         Dim pdfs = PdfFolder()
         Dim before = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs, "*.pdf"), {})
         Using d As New Dialogs()
             Dim f = Start()
-            ' An unregistered PC: picking a project with entries leaves DATA印刷 off. Behind it, the
-            ' print code itself.
-            ClickRow(f.DataGrid業務ＤＢ, 0)
-            Assert.Equal(3, f.DataGrid日報.Rows.Count)
+            ' An unregistered PC: DATA印刷 stays off at the start and when an entry is picked. Behind
+            ' it, the print code itself.
+            Assert.False(f.ButtonＤ印刷.Enabled)
+            ClickRow(f.DataGrid日報, 0)
             Assert.False(f.ButtonＤ印刷.Enabled)
             f.PrintDocument1.PrinterSettings.PrinterName = "PDF"
             f.PrintDocument1.DocumentName = "BelviZoTest"
@@ -291,8 +285,9 @@ Public Class BelviZoTests
         Assert.Contains("配筋", pages(1))
     End Sub
 
-    ''' <summary>cups-pdf writes to the PDF folder of the job's user, in that user's home from the password file.</summary>
+    ''' <summary>cups-pdf writes to the PDF folder of the job's user, in that user's home from the password file (tests/run: SUITE_PDF).</summary>
     Private Shared Function PdfFolder() As String
+        If Environment.GetEnvironmentVariable("SUITE_PDF") <> "" Then Return Environment.GetEnvironmentVariable("SUITE_PDF")
         Dim entry = IO.File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(p) p(0) = Environment.UserName)
         Return IO.Path.Combine(entry(5), "PDF")
     End Function

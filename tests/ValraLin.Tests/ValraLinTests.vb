@@ -10,9 +10,16 @@ Public Class ValraLinTests
     Private Shared ReadOnly Kihon As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "ZootDB3")
     Private Shared ReadOnly Settings As String = Path.Combine(Kihon, "ＡＴ環境設定.DAT")
 
-    ''' <summary>Starts ATForm as the program does (Load answers its notices through d).</summary>
+    ' ATForm_Load decodes the shared registration constants in place (the program loads ATForm once a
+    ' run), so each form a test starts gets them as a fresh start of the program has them.
+    Private Shared ReadOnly Pass As String() = {Module1.PassS, Module1.PassY, Module1.PassM}
+
+    ''' <summary>Starts ATForm as the program does (the Dialogs of the test answer its notices).</summary>
     Private Shared Function StartForm(Optional keepSettings As Boolean = False) As ATForm
         If Not keepSettings AndAlso File.Exists(Settings) Then File.Delete(Settings)
+        Module1.PassS = Pass(0)
+        Module1.PassY = Pass(1)
+        Module1.PassM = Pass(2)
         Dim f As New ATForm()
         f.Show()
         Dialogs.Pump()
@@ -223,7 +230,7 @@ Public Class ValraLinTests
             d.Answer(DialogResult.Yes)                          ' 宛名ラベルを印刷します
             GetType(ATForm).GetMethod("宛名印刷", BindingFlags.Instance Or BindingFlags.NonPublic).
                 Invoke(f, New Object() {f.Button4, EventArgs.Empty})
-            File.WriteAllText("/tmp/pm-valralin/shown.txt", String.Join("|", d.Shown))
+            Assert.Contains("宛名ラベルを印刷します", d.Shown.Last())    ' and no notice that stopped it
             f.Dispose()
         End Using
 

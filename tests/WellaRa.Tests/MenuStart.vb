@@ -5,9 +5,14 @@ Imports WellaRa
 
 Friend Module MenuStart
 
-    ' M_Menu_Load decodes Module1's registration constants in place, once a process, as the program
-    ' starts once. Taken here before any start, and put back before each start of a test.
-    Private ReadOnly PassSYM() As String = {Module1.PassS, Module1.PassY, Module1.PassM}
+    ' Module1's globals as a new process has them (M_Menu_Load, for one, decodes the registration
+    ' constants in place, once a process). Taken here before any start, and put back before each
+    ' start of a test, so that each start is a program's start.
+    Private ReadOnly Fresh As Dictionary(Of Reflection.FieldInfo, Object) = GetType(Module1).GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static).ToDictionary(Function(f) f, Function(f) Copy(f.GetValue(Nothing)))
+
+    Private Function Copy(value As Object) As Object
+        Return If(TypeOf value Is Array, CType(value, Array).Clone(), value)
+    End Function
 
     ''' <summary>The data folder of a fresh home: $HOME/ZootDB3 (MyDocuments under Mono).</summary>
     Friend ReadOnly Property Kihon As String
@@ -44,9 +49,9 @@ Friend Module MenuStart
 
     ''' <summary>Shows the menu as the program's start does; the open Dialogs answers its messages.</summary>
     Friend Function Start() As M_Menu
-        Module1.PassS = PassSYM(0)
-        Module1.PassY = PassSYM(1)
-        Module1.PassM = PassSYM(2)
+        For Each f In Fresh
+            f.Key.SetValue(Nothing, Copy(f.Value))
+        Next
         Dim m = WellaRa.My.MyProject.Forms.M_Menu
         m.Show()
         Dialogs.Pump()

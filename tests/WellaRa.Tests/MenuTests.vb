@@ -113,7 +113,8 @@ Public Class MenuTests
     Public Sub Button_OpensItsForm(button As String, form As String)
         FreshHome()
         Directory.CreateDirectory(Kihon)
-        File.WriteAllText(Path.Combine(Kihon, "仕事記録.dat"), "sample;" & Kihon & vbCrLf)
+        ' the project list as DATAlink writes it: 20 lines, ";" for an empty slot
+        File.WriteAllLines(Path.Combine(Kihon, "仕事記録.dat"), {"sample;" & Kihon}.Concat(Enumerable.Repeat(";", 19)))
         Using d As New Dialogs(), errs As New Errors()
             Dim m = Start()
             CType(m.Controls.Find(button, True)(0), Button).PerformClick()
