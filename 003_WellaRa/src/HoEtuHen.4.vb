@@ -299,7 +299,7 @@ Partial Public Class HoEtuHen
         If DataGrid報告閲覧.Rows.Count = 0 Then
             MessageBox.Show("保存するＤＡＴＡがありません。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
-        ElseIf False Then
+        ElseIf FileName = "" Then
             名前を付けて保存ToolStripMenuItem_Click(sender, e)
         Else
             If System.Windows.Forms.MessageBox.Show("上書き保存します。" & vbCr & vbCr & "よろしいですか？", _

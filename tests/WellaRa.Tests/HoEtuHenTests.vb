@@ -206,6 +206,7 @@ Public Class HoEtuHenTests
         FreshHome()
         Dim a = Path.Combine(Kihon, "a.dbh")
         Dim b = Path.Combine(Kihon, "b.dbh")
+        Dim c = Path.Combine(Kihon, "c.dbh")
         Using d As New Dialogs(), errs As New Errors()
             Dim h = OpenHES(d, 2, DialogResult.Yes)
             Using f As New FileAnswers(h.SaveFileDialog1, a)
@@ -232,8 +233,13 @@ Public Class HoEtuHenTests
             h.Close()
             Quit()
 
-            h = OpenHES(d, 0)
+            h = OpenHES(d, 1, DialogResult.Yes)
+            Using f As New FileAnswers(h.SaveFileDialog1, c)
+                h.上書保存ToolStripMenuItem.PerformClick()        ' the imported job is in no file yet
+            End Using
+            Assert.True(File.Exists(c))
             Using f As New FileAnswers(h.OpenFileDialog1, a, b, b)
+                d.Answer(DialogResult.Yes)                       ' 破棄して、新規に読込
                 h.開くToolStripMenuItem.PerformClick()
                 Assert.Equal({"邸1", "邸2"}, Column(h, 4))
                 Assert.Equal("a.dbh", FileName)

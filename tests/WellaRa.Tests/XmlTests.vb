@@ -41,13 +41,13 @@ Public Class XmlTests
         Dim root = doc.AppendChild(doc.CreateElement("申請書データ"))
         Dim all = Paths.Zip(values, Function(p, v) Tuple.Create(p, v)).ToList()
         If floors IsNot Nothing Then all.Add(Tuple.Create("第三面1/建築物の高さ等/階数/地上/申請に係る建築物", floors))
-        For Each pv In all
-            If pv.Item2 Is Nothing Then Continue For
+        For Each entry In all
+            If entry.Item2 Is Nothing Then Continue For
             Dim node As XmlNode = root
-            For Each name In pv.Item1.Split("/"c)
+            For Each name In entry.Item1.Split("/"c)
                 node = If(node.SelectSingleNode(name), node.AppendChild(doc.CreateElement(name)))
             Next
-            node.InnerText = pv.Item2
+            node.InnerText = entry.Item2
         Next
         Directory.CreateDirectory(Path.GetDirectoryName(file))
         doc.Save(file)
@@ -58,9 +58,10 @@ Public Class XmlTests
         Return x.ListView2.Items.Cast(Of ListViewItem)().Select(Function(r) If(r.SubItems.Count > 1, r.SubItems(1).Text, Nothing)).ToArray()
     End Function
 
-    ''' <summary>DBgyosya (施工業者) opened from DBnomoto, then its 新確認読.</summary>
-    Private Shared Function FromGyosya(d As Dialogs, ByRef g As DBgyosya) As XMLyomokomi
+    ''' <summary>DBgyosya (施工業者) opened from DBnomoto, then its 新確認読, with the 新確認申請 folder set.</summary>
+    Private Shared Function FromGyosya(d As Dialogs, ByRef g As DBgyosya, folder As String) As XMLyomokomi
         g = Sekou(Nomoto(d), "", "")
+        Sinsei1_DRIVE = folder           '環境設定 KankyoSettei(11), as 登録 sets it
         g.Button読込XML.PerformClick()
         Dialogs.Pump()
         Return WellaRa.My.MyProject.Forms.XMLyomokomi
@@ -78,8 +79,7 @@ Public Class XmlTests
         WriteXml(Path.Combine(bukken, "鈴木邸", "確認申請書_建築物_01", "申請書データ.xml"), fewer)
         Using d As New Dialogs()
             Dim g As DBgyosya = Nothing
-            Sinsei1_DRIVE = bukken           'KankyoSettei(11), the 新確認申請 folder of the settings
-            Dim x = FromGyosya(d, g)
+            Dim x = FromGyosya(d, g, bukken)
             Assert.False(g.Enabled)
             Assert.Equal(bukken, x.DirListBox1.Path)
             Assert.False(x.Button書込DB.Enabled)
@@ -128,8 +128,7 @@ Public Class XmlTests
         WriteXml(Path.Combine(folder, "控え.xml"), Full)
         Using d As New Dialogs()
             Dim g As DBgyosya = Nothing
-            Sinsei1_DRIVE = folder
-            Dim x = FromGyosya(d, g)
+            Dim x = FromGyosya(d, g, folder)
             Assert.Equal({"控え.xml", "申請書データ.xml"}, x.ListView1.Items.Cast(Of ListViewItem)().Select(Function(r) r.Text).OrderBy(Function(n) n).ToArray())
             Dim pick = Sub(name As String)
                            For Each r As ListViewItem In x.ListView1.Items
