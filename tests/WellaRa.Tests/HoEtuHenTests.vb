@@ -231,15 +231,21 @@ Public Class HoEtuHenTests
             h.上書保存ToolStripMenuItem.PerformClick()
             Assert.True(d.Saw("上書き保存します"))
             h.Close()
-            Quit()
 
-            h = OpenHES(d, 1, DialogResult.Yes)
+            HoEtuData(0) = Record(4)                              ' ＨＥＳ again, with a job from the records
+            HoEtuDataCount = 1
+            d.Answer(DialogResult.Yes)
+            WellaRa.My.MyProject.Forms.M_Menu.Button報告閲覧.PerformClick()
+            h = WellaRa.My.MyProject.Forms.HoEtuHen
             Using f As New FileAnswers(h.SaveFileDialog1, c)
-                h.上書保存ToolStripMenuItem.PerformClick()        ' the imported job is in no file yet
+                h.上書保存ToolStripMenuItem.PerformClick()        ' that job is in no file yet
             End Using
             Assert.True(File.Exists(c))
+            h.Close()
+            Quit()
+
+            h = OpenHES(d, 0)
             Using f As New FileAnswers(h.OpenFileDialog1, a, b, b)
-                d.Answer(DialogResult.Yes)                       ' 破棄して、新規に読込
                 h.開くToolStripMenuItem.PerformClick()
                 Assert.Equal({"邸1", "邸2"}, Column(h, 4))
                 Assert.Equal("a.dbh", FileName)

@@ -154,10 +154,14 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub Button_RefusesWhenTheLockOrTheSettingsVanished()
+    Public Sub Button_RefusesWithoutProjectsOrWhenTheLockOrTheSettingsVanished()
         FreshHome()
         Using d As New Dialogs()
             Dim m = Start()
+            m.Buttonワークス.PerformClick()
+            Assert.True(d.Saw("記録されているWORKファイルがありません"))
+            Assert.True(m.Enabled)
+
             File.Delete(Lock)
             m.Button検索.PerformClick()
             Assert.True(d.Saw("異常事態回避後は、使用できません"))
