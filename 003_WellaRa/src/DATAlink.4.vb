@@ -506,6 +506,9 @@ L1:
         ListBox4.Items.Clear()
         'ドラッグアンドドロップされたデータを配列で取得
         Dim data() As String = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
+        ' Paths on this host are separated by "/"; the code below splits on "\", so the dropped
+        ' paths and the target folder are given "\" (MONO_IOMAP maps it back).
+        data = Array.ConvertAll(data, Function(f) f.Replace("/", "\"))
         ListBox4.Items.AddRange(data)
         'データの無い場合は、中止
         If ListBox4.Items.Count = 0 Then Exit Sub
@@ -515,6 +518,7 @@ L1:
         Else
             filePath = DirListBox1.Path
         End If
+        filePath = filePath.Replace("/", "\")
         '次に、データをフォルダーの分離し単一化する（追加があるときは、改修ができる）
         Dim FolderPath As String
         FolderPath = ListBox4.Items(0).ToString

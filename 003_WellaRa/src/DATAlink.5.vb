@@ -30,6 +30,9 @@ Partial Public Class DATAlink
 
         'ドロップされたすべてのファイル名を取得する
         files = DirectCast(e.Data.GetData(DataFormats.FileDrop, False), String())
+        ' Paths on this host are separated by "/"; the code below splits on "\", so the dropped
+        ' paths and the target folder are given "\" (MONO_IOMAP maps it back).
+        files = Array.ConvertAll(files, Function(f) f.Replace("/", "\"))
         'すべてのファイルのパスを取得
         ListBox14.Items.AddRange(files)
 
@@ -42,6 +45,7 @@ Partial Public Class DATAlink
         Else
             spath = Me.DirListBox2.Path
         End If
+        spath = spath.Replace("/", "\")
 
         fullfile = ListBox14.Items(0).ToString
         filedate = ""

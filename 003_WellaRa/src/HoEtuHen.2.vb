@@ -9,6 +9,8 @@ Partial Public Class HoEtuHen
         Dim j As Int32
         ' The flag stays True while this form is open and is reset just before closing finishes.
         HoEtuHenFormChk = True
+        ' No file is open yet: 上書保存 asks for a name until one is opened or saved.
+        FileName = ""
 
         Width = 1040
         cBACK = System.Windows.Forms.SystemInformation.WorkingArea

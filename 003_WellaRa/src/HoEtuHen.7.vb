@@ -201,6 +201,9 @@ Partial Public Class HoEtuHen
 
 
             ElseIf Radio表示プレビュー.Checked = True Then '最終ページを取得するPreview方法
+                ' Mono のプレビューは自分の PrintController を文書に残すので、閉じた後に元へ戻す
+                Dim Ctrl1 As PrintController = PrintDocument1.PrintController
+                Dim Ctrl2 As PrintController = PrintDocument2.PrintController
 
                 If Check業務記録台帳.Checked = True Then
 
@@ -229,6 +232,8 @@ Partial Public Class HoEtuHen
                     PrintPreviewDialog1.ShowInTaskbar = True
                     PrintPreviewDialog1.ShowDialog()
                 End If
+                PrintDocument1.PrintController = Ctrl1
+                PrintDocument2.PrintController = Ctrl2
 
             End If
 

@@ -154,9 +154,10 @@ Public Class DBnomotoTests
             f.次ToolStripMenuItem.PerformClick()
             f.Button終了.PerformClick()
             Dialogs.Pump()
-            Dim m = WellaRa.My.MyProject.Forms.M_Menu
-            Assert.True(m.Enabled)
-            m.ButtonＤＡＴＡ.PerformClick()
+            Assert.True(WellaRa.My.MyProject.Forms.M_Menu.Enabled)
+            Quit()
+            bMark = 0
+            Start().ButtonＤＡＴＡ.PerformClick()         'the next start reads it back from the settings
             Dialogs.Pump()
             Assert.Equal("A-002", WellaRa.My.MyProject.Forms.DBnomoto.Text設計番号.Text)
         End Using
@@ -552,6 +553,10 @@ Public Class DBnomotoTests
             f.Text工事名称.Focus()
             Dialogs.Pump()
             Assert.Equal(f.Text工事名称.Text.Length, f.Text工事名称.SelectionLength)
+            Quit()
+            Start().ButtonＤＡＴＡ.PerformClick()         'read back from the saved settings
+            Dialogs.Pump()
+            Assert.True(WellaRa.My.MyProject.Forms.DBnomoto.テキスト全選択ToolStripMenuItem.Checked)
         End Using
     End Sub
 

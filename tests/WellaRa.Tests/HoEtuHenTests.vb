@@ -353,8 +353,16 @@ Public Class HoEtuHenTests
             Assert.True(h.Panel印刷.Visible)
             Assert.Equal("PDF", h.Comboプリンター.Text)
             Assert.Equal("ＭＳ 明朝", h.ComboFont.Text)
+            Dim p As New PreviewPrintController
+            h.PrintDocument1.PrintController = p
+            Using t As New Timer With {.Interval = 200}          ' the preview window, closed once shown
+                AddHandler t.Tick, Sub() If h.PrintPreviewDialog1.Visible Then h.PrintPreviewDialog1.Close()
+                t.Start()
+                h.Button印刷.PerformClick()                       ' プレビュー: the panel's default
+            End Using
             h.Radio表示印刷.Checked = True
-            Assert.Equal({8, 0}, Pages(h))                       ' 報告書・閲覧 第二面/第四面, 2 pages each
+            h.Button印刷.PerformClick()                           ' and then 印刷 goes where the document prints
+            Assert.Equal(8, p.GetPreviewPageInfo().Length)        ' 報告書・閲覧 第二面/第四面, 2 pages each
 
             h.Check業務概要書.Checked = True
             Assert.Equal({2, 0}, Pages(h))
