@@ -139,7 +139,9 @@ Partial Public Class HoEtuHen
             ' example, "C:\a\b\x.dbh" gives HoEtuDRIVE "C:\a\b" and FileName "x.dbh".
             HoEtuDRIVE = ""
             READBUF = OpenFileDialog1.FileName
-            Dim Sep As String = If(InStr(READBUF, "\") > 0, "\", "/")
+            ' Mono の場合、フォルダ部分に \ と / が混ざることがあるので / にそろえる
+            If InStr(READBUF, "/") > 0 Then READBUF = Replace(READBUF, "\", "/")
+            Dim Sep As String = If(InStr(READBUF, "/") > 0, "/", "\")
             For I = 0 To 10
                 If InStr(READBUF, Sep) > 0 Then
                     HoEtuDRIVE = HoEtuDRIVE + Strings.Left(READBUF, InStr(READBUF, Sep))

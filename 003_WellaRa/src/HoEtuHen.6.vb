@@ -498,7 +498,9 @@ TextRead:
             ' This splits the chosen path into its folder and file name. For example, C:\a\b.dat
             ' gives HoEtuDRIVE C:\a and FileName b.dat, once the trailing separator ("\" or "/") is
             ' removed below.
-            Dim Sep As String = If(InStr(PathMoji, "\") > 0, "\", "/")
+            ' Mono の場合、フォルダ部分に \ と / が混ざることがあるので / にそろえる
+            If InStr(PathMoji, "/") > 0 Then PathMoji = Replace(PathMoji, "\", "/")
+            Dim Sep As String = If(InStr(PathMoji, "/") > 0, "/", "\")
             For Retu = 0 To 10
                 If (InStr(PathMoji, Sep)) > 0 Then
                     HoEtuDRIVE = HoEtuDRIVE + Microsoft.VisualBasic.Left(PathMoji, InStr(PathMoji, Sep))

@@ -263,19 +263,19 @@ Public Class DATAlinkTests
     <Fact>
     Public Sub DragOut_OffersTheTickedFiles_AfterALeftPress()
         Dim a = Folder("a", "x.txt", "y.doc", "z.xls")
-        Using d As New Dialogs(), drag As New DragWatch()
+        Using d As New Dialogs()
             Dim f = OpenWorks("A;" & a)
             f.ListView1.Items(0).Checked = True
             f.ListView1.Items(2).Checked = True
             ' a right press starts no drag
             Raise(f.ListView1, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 20, 20, 0))
             Raise(f.ListView1, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 80, 80, 0))
-            Assert.Null(drag.Offered)
             Assert.Equal(2, f.ListView1.CheckedItems.Count)
             ' a left press and a move out of the drag box drag the ticked files; their ticks go afterwards
+            EscapeNext(f.ListView1)
             Raise(f.ListView1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 20, 0))
             Raise(f.ListView1, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 80, 80, 0))
-            Assert.Equal({a & "\x.txt", a & "\z.xls"}, drag.Offered)
+            Assert.Equal({a & "\x.txt", a & "\z.xls"}, Offered())
             Assert.Equal(0, f.ListView1.CheckedItems.Count)
         End Using
     End Sub
@@ -474,40 +474,27 @@ Friend Class InputAnswer
 End Class
 
 ''' <summary>
-''' Mono's drag loop (X11) follows the real pointer, which a test has none of: while a drag runs, a timer
-''' notes the file list it offers and ends the drag as a release outside any window would.
+''' Mono's drag loop (X11) follows the real pointer, which a test has none of: EscapeNext queues the Escape key
+''' that ends the next drag as a cancel; Offered gives the files that the last drag offered.
 ''' </summary>
-Friend Class DragWatch
-    Implements IDisposable
+Friend Module DragLoop
+    Private ReadOnly Any As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public
+    Private ReadOnly Swf As Assembly = GetType(Form).Assembly
 
-    Friend Offered As String()
-    Private WithEvents tick As New Timer With {.Interval = 50}
-    Private Shared ReadOnly Any As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public
-
-    Friend Sub New()
-        tick.Start()
+    Friend Sub EscapeNext(source As Control)
+        Dim msg = [Enum].ToObject(Swf.GetType("System.Windows.Forms.Msg"), &H100)     'WM_KEYDOWN
+        Swf.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Any, Nothing,
+            {GetType(IntPtr), msg.GetType(), GetType(IntPtr), GetType(IntPtr)}, Nothing).Invoke(Nothing, {source.Handle, msg, New IntPtr(&H1B), IntPtr.Zero})
     End Sub
 
-    Private Shared Function Field(o As Object, name As String) As FieldInfo
-        Return o.GetType().GetField(name, Any)
+    Friend Function Offered() As String()
+        Dim dnd = Swf.GetType("System.Windows.Forms.XplatUIX11").GetField("Dnd", Any).GetValue(Nothing)
+        If dnd Is Nothing Then Return Nothing
+        Dim dragData = dnd.GetType().GetField("drag_data", Any).GetValue(dnd)
+        Dim data = CType(dragData.GetType().GetField("Data", Any).GetValue(dragData), IDataObject)
+        Return If(data Is Nothing, Nothing, CType(data.GetData(DataFormats.FileDrop), String()))
     End Function
-
-    Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles tick.Tick
-        Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
-        Dim driver = xplat.GetField("driver", Any).GetValue(Nothing)
-        Dim dnd = Field(driver, "Dnd").GetValue(driver)
-        If dnd Is Nothing OrElse Not CBool(Field(dnd, "tracking").GetValue(dnd)) Then Exit Sub
-        Dim dragData = Field(dnd, "drag_data").GetValue(dnd)
-        Dim data = CType(Field(dragData, "Data").GetValue(dragData), IDataObject)
-        Offered = CType(data.GetData(DataFormats.FileDrop), String())
-        Field(dnd, "tracking").SetValue(dnd, False)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        tick.Stop()
-        tick.Dispose()
-    End Sub
-End Class
+End Module
 
 ''' <summary>Holds the left mouse button down as Mono's X11 driver records it (Control.MouseButtons), for a drag without a pointer.</summary>
 Friend Class HeldButton

@@ -209,7 +209,7 @@ Public Class HoEtuHenTests
         Dim c = Path.Combine(Kihon, "c.dbh")
         Using d As New Dialogs(), errs As New Errors()
             Dim h = OpenHES(d, 2, DialogResult.Yes)
-            Using f As New FileAnswers(h.SaveFileDialog1, a)
+            Using f As New FileAnswers(h.SaveFileDialog1, "a.dbh")     ' typed in the data folder, where the dialog starts
                 h.上書保存ToolStripMenuItem.PerformClick()        ' no file yet: asks for a name
             End Using
             Assert.True(File.Exists(a))

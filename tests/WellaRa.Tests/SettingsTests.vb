@@ -350,13 +350,12 @@ Public Class SettingsTests
             Process.Start("sqlite3", """" & Path.Combine(Kihon, "業務記録3.mdb") & """ ""INSERT INTO 業務記録 (設計番号, 設計INDEX) VALUES ('X-999', 1)""").WaitForExit()
 
             ' without the template of the daily-report index nothing is deleted
-            Dim template = Path.Combine(Application.StartupPath, "業務日報ＤＢ3DF.mdb")
-            File.Move(template, template & ".away")
+            File.Delete(Path.Combine(Application.StartupPath, "業務日報ＤＢ3DF.mdb"))
             Try
                 d.Answer(DialogResult.OK, DialogResult.Yes)
                 Import(k, folder)
             Finally
-                File.Move(template & ".away", template)
+                Installed()         'the templates back in the program folder
             End Try
             Assert.True(d.Saw("変換中に、エラーが生じました"))
             Assert.Equal({"X-999"}, Sql("SELECT 設計番号 FROM 業務記録"))
