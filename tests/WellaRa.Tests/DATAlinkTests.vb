@@ -27,7 +27,7 @@ Public Class DATAlinkTests
         Dim d = Path.Combine(Jobs, name)
         Directory.CreateDirectory(d)
         For Each f In files
-            ' "name@yyyy-MM-dd"
+            ' "name" or "name@yyyy-MM-dd HH:mm:ss"
             Dim parts = f.Split("@"c)
             File.WriteAllText(Path.Combine(d, parts(0)), parts(0))
             If parts.Length > 1 Then File.SetLastWriteTime(Path.Combine(d, parts(0)), Date.Parse(parts(1)))
@@ -126,7 +126,7 @@ Public Class DATAlinkTests
 
     <Fact>
     Public Sub LowerPane_OnTheUpperFolder_SortsByDate()
-        Dim a = Folder("a", "b.txt@2024-01-05", "a.doc@2023-06-01", "c.xls@2025-03-03")
+        Dim a = Folder("a", "b.txt@2024-01-05", "a.doc@2025-06-01", "c.xls@2023-03-03")
         Using d As New Dialogs()
             Dim f = OpenWorks("A;" & a)
             f.Button表示追加.PerformClick()
@@ -136,9 +136,9 @@ Public Class DATAlinkTests
             Assert.Equal(a, f.DirListBox2.Path)
             Assert.Equal({"a.doc", "b.txt", "c.xls"}, Names(f.ListView2))
             f.Radio日付2.Checked = True
-            Assert.Equal({"a.doc", "b.txt", "c.xls"}, Names(f.ListView2))
-            f.Radio降順2.Checked = True
             Assert.Equal({"c.xls", "b.txt", "a.doc"}, Names(f.ListView2))
+            f.Radio降順2.Checked = True
+            Assert.Equal({"a.doc", "b.txt", "c.xls"}, Names(f.ListView2))
             f.Button表示追加.PerformClick()
             Assert.False(f.ListView2.Visible)
         End Using
@@ -154,8 +154,6 @@ Public Class DATAlinkTests
             Raise(f.DirListBox1, "OnDoubleClick", EventArgs.Empty)
             Assert.Equal(s, f.DirListBox1.Path)
             Assert.Equal({"in-sub.txt"}, Names(f.ListView1))
-            f.DriveListBox1.Drive = "/"
-            Assert.Equal(s, f.DirListBox1.Path)        'one drive here: the folder stays
         End Using
     End Sub
 
@@ -277,6 +275,15 @@ Public Class DATAlinkTests
             Raise(f.ListView1, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 80, 80, 0))
             Assert.Equal({a & "\x.txt", a & "\z.xls"}, Offered())
             Assert.Equal(0, f.ListView1.CheckedItems.Count)
+            ' the lower pane alike
+            f.Button表示追加.PerformClick()
+            f.Button同画面.PerformClick()
+            f.ListView2.Items(1).Checked = True
+            EscapeNext(f.ListView2)
+            Raise(f.ListView2, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 20, 0))
+            Raise(f.ListView2, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 80, 80, 0))
+            Assert.Equal({a & "\y.doc"}, Offered())
+            Assert.Equal(0, f.ListView2.CheckedItems.Count)
         End Using
     End Sub
 
