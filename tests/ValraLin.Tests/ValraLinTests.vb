@@ -106,7 +106,7 @@ Public Class ValraLinTests
             AddEntry(f, "100-0001", "住所A", "ビル1F", "名前A")
             AddEntry(f, "100-0002", "住所B", "", "名前B")
             f.ToolStripMenuItem1.PerformClick()
-            Using New FileAnswer(f.SaveFileDialog1, atd)
+            Using New FileAnswers(f.SaveFileDialog1, atd)
                 f.名前を付けて保存ToolStripMenuItem.PerformClick()
             End Using
             Assert.True(File.Exists(atd))
@@ -122,7 +122,7 @@ Public Class ValraLinTests
             d.Answer(DialogResult.Yes)
             f.新規ToolStripMenuItem.PerformClick()
             Assert.Equal("0 / 0", f.Label13.Text)
-            Using New FileAnswer(f.OpenFileDialog1, atd)
+            Using New FileAnswers(f.OpenFileDialog1, atd)
                 f.読込ToolStripMenuItem.PerformClick()
             End Using
             Assert.False(d.Saw("読み込みできません"))
@@ -145,7 +145,7 @@ Public Class ValraLinTests
         Using d As New Dialogs()
             Dim f = StartForm()
             d.Answer(DialogResult.Yes)
-            Using New FileAnswer(f.OpenFileDialog1, csv5)
+            Using New FileAnswers(f.OpenFileDialog1, csv5)
                 f.インポートToolStripMenuItem.PerformClick()
             End Using
             Assert.Equal("1 / 2", f.Label13.Text)
@@ -155,7 +155,7 @@ Public Class ValraLinTests
             ' Four columns: 名前２・郵便番号・住所１・住所２, without 名前１.
             d.Answer(DialogResult.Yes, DialogResult.Yes)
             f.新規ToolStripMenuItem.PerformClick()
-            Using New FileAnswer(f.OpenFileDialog1, csv4)
+            Using New FileAnswers(f.OpenFileDialog1, csv4)
                 f.インポートToolStripMenuItem.PerformClick()
             End Using
             Assert.Equal("1 / 2", f.Label13.Text)

@@ -40,45 +40,6 @@ Friend Module SettingsStart
     End Function
 End Module
 
-''' <summary>
-''' Answers the open file dialog that a form shows (Mono's own dialog window) as a user does: types
-''' the path into the file name box and presses Open, or presses Cancel when the path is Nothing.
-''' </summary>
-Friend Class FileDialogAnswer
-    Implements IDisposable
-
-    Private ReadOnly dialog As FileDialog
-    Private ReadOnly answer As String
-    Friend Shown As Integer
-    Private WithEvents tick As New Timer With {.Interval = 50}
-
-    Friend Sub New(dialog As FileDialog, path As String)
-        Me.dialog = dialog
-        answer = path
-        tick.Start()
-    End Sub
-
-    Private Function Part(name As String) As Object
-        Return GetType(FileDialog).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)
-    End Function
-
-    Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles tick.Tick
-        Dim form = TryCast(Part("form"), Form)
-        If form Is Nothing OrElse Not form.Visible Then Return
-        Shown += 1
-        If answer IsNot Nothing AndAlso Shown = 1 Then
-            CType(Part("fileNameComboBox"), ComboBox).Text = answer
-            CType(Part("openSaveButton"), Button).PerformClick()
-        Else
-            CType(Part("cancelButton"), Button).PerformClick()
-        End If
-    End Sub
-
-    Friend Sub Dispose() Implements IDisposable.Dispose
-        tick.Stop()
-        tick.Dispose()
-    End Sub
-End Class
 
 Public Class SettingsTests
     Implements IDisposable
@@ -203,7 +164,7 @@ Public Class SettingsTests
         Using d As New Dialogs()
             Dim k = OpenKankyo()
             For Each b In {k.Button本体フォルダ, k.Buttonデフォルトフォルダ}
-                Using a As New FileDialogAnswer(k.OpenFileDialog1, Nothing)
+                Using a As New FileAnswers(k.OpenFileDialog1, CStr(Nothing))
                     Press(b)
                     Assert.True(a.Shown > 0)
                 End Using
@@ -316,7 +277,7 @@ Public Class SettingsTests
     End Function
 
     Private Shared Sub Import(k As DBkankyo, folder As String)
-        Using a As New FileDialogAnswer(k.OpenFileDialog1, Path.Combine(folder, "業務記録２.tdb"))
+        Using a As New FileAnswers(k.OpenFileDialog1, Path.Combine(folder, "業務記録２.tdb"))
             Press(k.Button変換ＤＢ)
         End Using
     End Sub
