@@ -257,8 +257,7 @@ Public Class BelviZoTests
     Public Sub Print_IsGatedByTheLicenceAndPrintsTwoEntriesAPage()
         Prepare("2026-001|山田邸新築工事")
         AddProjectDb("2026-001", "2026/11/20|現調|鈴木|敷地確認", "2026/11/25|打合せ|田中|間取り", "2026/12/01|検査|鈴木|配筋")
-        Dim pdfs = PdfFolder()
-        Dim before = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs, "*.pdf"), {})
+        Dim before = PrintedPdf.Existing()
         Using d As New Dialogs()
             Dim f = Start()
             ' An unregistered PC: DATA印刷 stays off at the start and when an entry is picked. Behind
@@ -271,31 +270,10 @@ Public Class BelviZoTests
             f.PrintDocument1.Print()
             f.Close()
         End Using
-        Dim pdf As String = Nothing
-        For i = 1 To 100
-            pdf = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs, "*.pdf").Except(before).FirstOrDefault(), Nothing)
-            If pdf IsNot Nothing AndAlso New IO.FileInfo(pdf).Length > 0 Then Exit For
-            Threading.Thread.Sleep(200)
-        Next
-        Assert.NotNull(pdf)
-        Threading.Thread.Sleep(500)
-        Assert.Matches("Pages:\s+2\n", RunTool("pdfinfo", pdf))
-        Dim pages = RunTool("pdftotext", pdf).Split(ChrW(12))
+        Dim pdf = PrintedPdf.Take(before)
+        Assert.Matches("Pages:\s+2\n", pdf.Info)
+        Dim pages = pdf.Pages
         Assert.Contains("間取り", pages(0))
         Assert.Contains("配筋", pages(1))
     End Sub
-
-    ''' <summary>cups-pdf writes to the PDF folder of the job's user, in that user's home from the password file (tests/run: SUITE_PDF).</summary>
-    Private Shared Function PdfFolder() As String
-        If Environment.GetEnvironmentVariable("SUITE_PDF") <> "" Then Return Environment.GetEnvironmentVariable("SUITE_PDF")
-        Dim entry = IO.File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(p) p(0) = Environment.UserName)
-        Return IO.Path.Combine(entry(5), "PDF")
-    End Function
-
-    Private Shared Function RunTool(tool As String, arg As String) As String
-        Dim p = Process.Start(New ProcessStartInfo(tool, """" & arg & """" & If(tool = "pdftotext", " -", "")) With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
-        Dim output = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return output
-    End Function
 End Class

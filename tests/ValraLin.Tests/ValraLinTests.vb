@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Text.RegularExpressions
 Imports Xunit
 Imports ValraLin
 
@@ -25,11 +24,6 @@ Public Class ValraLinTests
         Dialogs.Pump()
         Return f
     End Function
-
-    ''' <summary>Raises a control's event as a click or mouse release on it does.</summary>
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {e})
-    End Sub
 
     ''' <summary>宛名追加, then types one entry into the boxes of the 宛先 tab.</summary>
     Private Shared Sub AddEntry(f As ATForm, postal As String, address1 As String, address2 As String, name2 As String)
@@ -207,7 +201,7 @@ Public Class ValraLinTests
 
     <Fact>
     Public Sub LabelPrinting_BehindTheTrialCheck_PutsTheEntriesFromTheShownOneAtTheChosenSlots()
-        Dim started As Date = Date.Now
+        Dim before = PrintedPdf.Existing()
         Using d As New Dialogs()
             Dim f = StartForm()
             Assert.False(f.Button4.Enabled)                     ' unregistered: the print button stays off
@@ -234,7 +228,7 @@ Public Class ValraLinTests
             f.Dispose()
         End Using
 
-        Dim words = PrintedWords("AddrA15", started)
+        Dim words = PrintedPdf.Take(before).Words
         Dim pageMiddle As Double = 595 / 2
         ' Entries 15 to 20 only, from slot 4 on: 15 right of the middle, 16 in the left column a row lower.
         For i = 15 To 20
@@ -248,41 +242,4 @@ Public Class ValraLinTests
         ' 住所２ is printed at its own size.
         Assert.True(words("AddrB15").Height > words("AddrA15").Height * 1.4)
     End Sub
-
-    ''' <summary>
-    ''' Waits for the PDF printer stand-in's file that holds the text, and returns its words with their
-    ''' position and height (points). cups-pdf writes to the printing user's home folder PDF/.
-    ''' </summary>
-    Private Shared Function PrintedWords(text As String, since As Date) As Dictionary(Of String, RectangleF)
-        Dim folders As New List(Of String) From {
-            Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/root/PDF",
-            "/home/" & Environment.UserName & "/PDF", "/var/spool/cups-pdf/ANONYMOUS"}
-        Dim deadline As Date = Date.Now.AddSeconds(60)
-        Do
-            For Each folder In folders.Where(Function(x) Directory.Exists(x))
-                For Each pdf In Directory.GetFiles(folder, "*.pdf").Where(Function(x) File.GetLastWriteTime(x) >= since.AddSeconds(-1))
-                    Dim bbox As String = Run("pdftotext", "-bbox """ & pdf & """ -")
-                    If bbox.Contains(">" & text & "<") Then
-                        Dim words As New Dictionary(Of String, RectangleF)
-                        For Each m As Match In Regex.Matches(bbox, "<word xMin=""([\d.]+)"" yMin=""([\d.]+)"" xMax=""([\d.]+)"" yMax=""([\d.]+)"">([^<]*)</word>")
-                            Dim x1 = CSng(Val(m.Groups(1).Value)), y1 = CSng(Val(m.Groups(2).Value))
-                            words(m.Groups(5).Value) = New RectangleF(x1, y1, CSng(Val(m.Groups(3).Value)) - x1, CSng(Val(m.Groups(4).Value)) - y1)
-                        Next
-                        Return words
-                    End If
-                Next
-            Next
-            Threading.Thread.Sleep(500)
-        Loop While Date.Now < deadline
-        Throw New Xunit.Sdk.XunitException("no printed PDF holds " & text)
-    End Function
-
-    Private Shared Function Run(exe As String, args As String) As String
-        Dim psi As New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using p = Process.Start(psi)
-            Dim output = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
-        End Using
-    End Function
 End Class

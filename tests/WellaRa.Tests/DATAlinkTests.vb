@@ -53,23 +53,12 @@ Public Class DATAlinkTests
         Return lv.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
     End Function
 
-    ''' <summary>Raises a control's event as Windows Forms does (OnClick, OnMouseDown, OnDragDrop …).</summary>
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {e})
-    End Sub
-
     ''' <summary>Selects the row of the file as a click on it does.</summary>
     Private Shared Sub ClickRow(lv As ListView, name As String)
         For Each i As ListViewItem In lv.Items
             i.Selected = (i.Text = name)
         Next
         Raise(lv, "OnClick", EventArgs.Empty)
-    End Sub
-
-    Private Shared Sub Drop(lv As ListView, ParamArray paths() As String)
-        Dim data As New DataObject(DataFormats.FileDrop, paths)
-        Raise(lv, "OnDragEnter", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
-        Raise(lv, "OnDragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
 
     <Fact>
@@ -402,9 +391,8 @@ Public Class DATAlinkTests
             f.ButtonＳＬＭ.PerformClick()
             Assert.True(d.Saw("ＳＬＭ（ZSLMnet.exe）が"))
             ' a stand-in program in the program folder that notes its start
-            File.WriteAllText(exe, "#!/bin/sh" & vbLf & "touch """ & started & """" & vbLf)
+            StandIn("ZSLMnet.exe", started)
             Try
-                Process.Start("chmod", "+x """ & exe & """").WaitForExit()
                 f.ButtonＳＬＭ.PerformClick()
                 For i = 1 To 50
                     If File.Exists(started) Then Exit For
@@ -448,35 +436,6 @@ Public Class DATAlinkTests
             Assert.True(n.Enabled)
             Assert.Empty(errs.Seen)
         End Using
-    End Sub
-End Class
-
-''' <summary>Answers the InputBox (a modal form with a text box) with the given text and its OK button.</summary>
-Friend Class InputAnswer
-    Implements IDisposable
-
-    Private ReadOnly text As String
-    Private WithEvents tick As New Timer With {.Interval = 50}
-
-    Friend Sub New(answer As String)
-        text = answer
-        tick.Start()
-    End Sub
-
-    Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles tick.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Visible OrElse Not f.Modal OrElse f.GetType().Name = "MessageBoxForm" Then Continue For
-            Dim box = f.Controls.OfType(Of TextBox)().FirstOrDefault()
-            If box Is Nothing Then Continue For
-            box.Text = text
-            Dim ok = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = "OK")
-            If ok IsNot Nothing Then ok.PerformClick() Else f.DialogResult = DialogResult.OK
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        tick.Stop()
-        tick.Dispose()
     End Sub
 End Class
 

@@ -55,10 +55,10 @@ Friend Module NomotoStart
         Return text.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
-    ''' <summary>A stand-in for one of the suite's programs in the program folder: it exits at once.</summary>
-    Friend Function StandIn(program As String) As String
+    ''' <summary>A stand-in for one of the suite's programs in the program folder: it exits at once, touching the marker file if one is given.</summary>
+    Friend Function StandIn(program As String, Optional marker As String = Nothing) As String
         Dim exe = Path.Combine(Application.StartupPath, program)
-        File.WriteAllText(exe, "#!/bin/sh" & vbLf & "exit 0" & vbLf)
+        File.WriteAllText(exe, "#!/bin/sh" & vbLf & If(marker Is Nothing, "exit 0", "touch """ & marker & """") & vbLf)
         Process.Start("chmod", "+x """ & exe & """").WaitForExit()
         Return exe
     End Function
@@ -83,7 +83,7 @@ Friend Module NomotoStart
         Return seen
     End Function
     ''' <summary>Calls one of the form's event handlers (those without a button to click).</summary>
-    Friend Sub Raise(target As Object, handler As String)
+    Friend Sub CallHandler(target As Object, handler As String)
         target.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {target, EventArgs.Empty})
         Dialogs.Pump()
     End Sub
@@ -308,7 +308,7 @@ Public Class DBnomotoTests
             Dialogs.Pump()
             Dim x = WellaRa.My.MyProject.Forms.XMLyomokomi
             x.ListView1.Items(0).Selected = True
-            Raise(x, "ListView1_Click")
+            CallHandler(x, "ListView1_Click")
             x.Button読込.PerformClick()
             d.Answer(DialogResult.Yes)
             x.Button書込DB.PerformClick()
@@ -386,7 +386,7 @@ Public Class DBnomotoTests
             Assert.Equal(3, f.ListView編集.Columns.Count)
             Assert.Equal("山田邸新築工事（変更）", f.ListView編集.Items(0).SubItems(1).Text)
             f.ListView編集.Items(0).Selected = True
-            Raise(f, "ListView編集_Click")
+            CallHandler(f, "ListView編集_Click")
             d.Answer(DialogResult.Yes)
             f.Button編集読込.PerformClick()
             Assert.Equal("山田邸新築工事（変更）", f.Text工事名称.Text)
@@ -434,12 +434,12 @@ Public Class DBnomotoTests
             Assert.Equal(3, f.ListView編集.Columns.Count)
             Assert.Equal(3, f.ListView編集.Items.Count)
             f.ListView編集.Items(1).Selected = True
-            Raise(f, "ListView編集_Click")
+            CallHandler(f, "ListView編集_Click")
             d.Answer(DialogResult.Yes)
             f.Button編集削除.PerformClick()
             Assert.Equal({"00000001.hsd", "00000003.hsd"}, f.ListView編集.Items.Cast(Of ListViewItem).Select(Function(x) x.Text).ToArray())
             f.ListView編集.Items(0).Selected = True
-            Raise(f, "ListView編集_Click")
+            CallHandler(f, "ListView編集_Click")
             d.Answer(DialogResult.Yes)
             f.Button編集読込.PerformClick()
             Assert.Equal("変更1", f.Text備考.Text)

@@ -44,15 +44,6 @@ Friend Module GyosyaStart
         g.GetType().GetMethod("DataGrid業者_CellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
             Invoke(g, {g.DataGrid業者, New DataGridViewCellEventArgs(0, row)})
     End Sub
-
-    ''' <summary>The rows of a query on the data folder's 業務記録3.mdb, as sqlite3 prints them.</summary>
-    Friend Function Rows(query As String) As String()
-        Dim p = Process.Start(New ProcessStartInfo("sqlite3", """" & Path.Combine(DATADRIVE.Replace("\", "/"), "業務記録3.mdb") & """ """ & query & """") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
-        Dim output = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return output.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
-    End Function
 End Module
 
 Public Class GyosyaTests
@@ -86,13 +77,13 @@ Public Class GyosyaTests
             g.Button業者更新.PerformClick()
             Dialogs.Pump()
             Assert.Equal({"乙工務店|06-9999-9999|530-0001|大阪府大阪市", "丙建設|045-333-3333|220-0001|横浜市"},
-                         Rows("SELECT 施工業者名, 電話番号, 郵便番号, 住所 FROM 施工業者"))
+                         Sql("SELECT 施工業者名, 電話番号, 郵便番号, 住所 FROM 施工業者"))
 
             ClickRow(g, 1)
             d.Answer(DialogResult.Yes)
             g.Button業者削除.PerformClick()
             Dialogs.Pump()
-            Assert.Equal({"乙工務店"}, Rows("SELECT 施工業者名 FROM 施工業者"))
+            Assert.Equal({"乙工務店"}, Sql("SELECT 施工業者名 FROM 施工業者"))
             Assert.Equal(1, g.DataGrid業者.Rows.Count)
             Assert.Equal("", g.Text業者名.Text)
         End Using
@@ -116,7 +107,7 @@ Public Class GyosyaTests
             d.Answer(DialogResult.Yes)
             g.Button並替登録.PerformClick()
             Dialogs.Pump()
-            Assert.Equal({"Ｃ建設|03", "Ａ建設|01", "Ｂ建設|02"}, Rows("SELECT 施工業者名, 電話番号 FROM 施工業者"))
+            Assert.Equal({"Ｃ建設|03", "Ａ建設|01", "Ｂ建設|02"}, Sql("SELECT 施工業者名, 電話番号 FROM 施工業者"))
             Assert.True(g.DataGrid業者.Visible)
             Assert.Equal("Ｃ建設", g.DataGrid業者.Rows(0).Cells(0).Value)
         End Using
@@ -134,8 +125,8 @@ Public Class GyosyaTests
             d.Answer(DialogResult.Yes)
             g.Button業者登録.PerformClick()
             Dialogs.Pump()
-            Assert.Equal({"丁建設|03-4444-4444|100-0004|東京都"}, Rows("SELECT 元請業者名, 電話番号, 郵便番号, 住所 FROM 元請業者"))
-            Assert.Equal({"丁建設"}, Rows("SELECT 施工業者名 FROM 施工業者"))
+            Assert.Equal({"丁建設|03-4444-4444|100-0004|東京都"}, Sql("SELECT 元請業者名, 電話番号, 郵便番号, 住所 FROM 元請業者"))
+            Assert.Equal({"丁建設"}, Sql("SELECT 施工業者名 FROM 施工業者"))
         End Using
     End Sub
 
@@ -155,9 +146,8 @@ Public Class GyosyaTests
             Assert.False(File.Exists(handOff))
 
             ' a stand-in for the label program, which ends at once
-            File.WriteAllText(exe, "#!/bin/sh" & vbLf & "exit 0" & vbLf)
+            StandIn("ValraLin.exe")
             Try
-                Process.Start("chmod", "+x """ & exe & """").WaitForExit()
                 d.Answer(DialogResult.Yes)
                 g.Button宛名印刷.PerformClick()
                 Dialogs.Pump()

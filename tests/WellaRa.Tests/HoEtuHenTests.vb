@@ -1,6 +1,5 @@
 ' Issue 12: HoEtuHen (ＨＥＳ), the report and inspection-register editor, opened from the menu.
 Imports System.IO
-Imports System.Reflection
 Imports System.Drawing.Printing
 Imports Xunit
 Imports WellaRa
@@ -51,19 +50,15 @@ Public Class HoEtuHenTests
         Return h.DataGrid報告閲覧.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(c).Value)).ToArray()
     End Function
 
-    ''' <summary>Raises a protected On... event method of a control, as the user's click or key does.</summary>
-    Private Shared Sub Raise(c As Control, method As String, e As EventArgs)
-        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
-        Dialogs.Pump()
-    End Sub
-
     Private Shared Sub ClickRow(h As HoEtuHen, row As Integer)
         h.DataGrid報告閲覧.CurrentCell = h.DataGrid報告閲覧.Rows(row).Cells(1)
         Raise(h.DataGrid報告閲覧, "OnCellClick", New DataGridViewCellEventArgs(1, row))
+        Dialogs.Pump()
     End Sub
 
     Private Shared Sub Key(h As HoEtuHen, k As Keys)
         Raise(h.DataGrid報告閲覧, "OnKeyDown", New KeyEventArgs(k))
+        Dialogs.Pump()
     End Sub
 
     <Fact>

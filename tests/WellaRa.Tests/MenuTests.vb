@@ -133,12 +133,10 @@ Public Class MenuTests
         Directory.CreateDirectory(Kihon)
         File.Copy(Path.Combine(Application.StartupPath, "業務日報3DF.mdb"), Path.Combine(Kihon, "DBG001.mdb"))
         ' a stand-in program in the program folder that notes its start in the home folder
-        Dim exe = Path.Combine(Application.StartupPath, program)
         Dim started = Path.Combine(Environment.GetEnvironmentVariable("HOME"), program & ".started")
         File.Delete(started)
-        File.WriteAllText(exe, "#!/bin/sh" & vbLf & "touch """ & started & """" & vbLf)
+        Dim exe = StandIn(program, started)
         Try
-            Process.Start("chmod", "+x """ & exe & """").WaitForExit()
             Using d As New Dialogs()
                 Dim m = Start()
                 CType(m.Controls.Find(button, True)(0), Button).PerformClick()

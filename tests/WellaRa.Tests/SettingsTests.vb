@@ -2,6 +2,7 @@
 ' as the program does.
 Imports System.IO
 Imports System.Reflection
+Imports Mono.Data.Sqlite
 Imports Xunit
 Imports WellaRa
 
@@ -308,7 +309,13 @@ Public Class SettingsTests
         Dim folder = ExportFolder()
         Using d As New Dialogs()
             Dim k = OpenKankyo()
-            Process.Start("sqlite3", """" & Path.Combine(Kihon, "業務記録3.mdb") & """ ""INSERT INTO 業務記録 (設計番号, 設計INDEX) VALUES ('X-999', 1)""").WaitForExit()
+            Using c As New SqliteConnection("Data Source=" & Path.Combine(Kihon, "業務記録3.mdb")), cmd = c.CreateCommand()
+                c.Open()
+                cmd.CommandText = "INSERT INTO 業務記録 (設計番号, 設計INDEX) VALUES (?, ?)"
+                cmd.Parameters.Add(New SqliteParameter() With {.Value = "X-999"})
+                cmd.Parameters.Add(New SqliteParameter() With {.Value = 1})
+                cmd.ExecuteNonQuery()
+            End Using
 
             ' without the template of the daily-report index nothing is deleted
             File.Delete(Path.Combine(Application.StartupPath, "業務日報ＤＢ3DF.mdb"))

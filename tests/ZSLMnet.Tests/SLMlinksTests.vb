@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports Xunit
 Imports ZSLMnet
 
@@ -52,23 +51,12 @@ Public Class SLMlinksTests
         Return f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
     End Function
 
-    ''' <summary>Raises a control's event as Windows Forms does for user input (OnClick, OnDragDrop …).</summary>
-    Private Shared Sub Raise(c As Control, onEvent As String, e As EventArgs)
-        GetType(Control).GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {e})
-    End Sub
-
     ''' <summary>Selects one row of the list and clicks it.</summary>
     Private Shared Sub ClickRow(f As SLMlinks, name As String)
         For Each i As ListViewItem In f.ListView1.Items
             i.Selected = (i.Text = name)
         Next
         Raise(f.ListView1, "OnClick", EventArgs.Empty)
-    End Sub
-
-    Private Shared Sub Drop(f As SLMlinks, ParamArray paths() As String)
-        Dim data As New DataObject(DataFormats.FileDrop, paths)
-        Raise(f.ListView1, "OnDragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
-        Dialogs.Pump()
     End Sub
 
     <Fact>
@@ -239,20 +227,20 @@ Public Class SLMlinksTests
         SaveShortcuts("Work;" & work)
         Using d As New Dialogs()
             Dim f = Start(d)
-            Drop(f, Path.Combine(src, "new.txt"))
+            Drop(f.ListView1, Path.Combine(src, "new.txt"))
             Assert.Equal("new", File.ReadAllText(Path.Combine(work, "new.txt")))
             Assert.Contains("new.txt", Names(f))
 
             d.Answer(DialogResult.Cancel)
-            Drop(f, Path.Combine(src, "a_new.txt"))
+            Drop(f.ListView1, Path.Combine(src, "a_new.txt"))
             Assert.True(d.Saw("同名のファイルがあります。"))
             Assert.Equal("a_new.txt", File.ReadAllText(Path.Combine(work, "a_new.txt")))
             d.Answer(DialogResult.No)          ' いいえ: overwrite
-            Drop(f, Path.Combine(src, "a_new.txt"))
+            Drop(f.ListView1, Path.Combine(src, "a_new.txt"))
             Assert.Equal("dropped", File.ReadAllText(Path.Combine(work, "a_new.txt")))
 
             Dim seen = d.Shown.Count
-            Drop(f, Path.Combine(work, "c_mid.csv"))   ' from the listed folder itself: ignored
+            Drop(f.ListView1, Path.Combine(work, "c_mid.csv"))   ' from the listed folder itself: ignored
             Assert.Equal(seen, d.Shown.Count)
             f.Dispose()
         End Using
@@ -304,45 +292,5 @@ Public Class SLMlinksTests
             Assert.True(f.ListView1.Items(2).Checked)
             f.Dispose()
         End Using
-    End Sub
-End Class
-
-''' <summary>Answers the InputBox (a modal form with a text box) with the given text and OK.</summary>
-Public Class InputAnswer
-    Implements IDisposable
-
-    Public Prompt As String
-    Private ReadOnly text As String
-    Private WithEvents tick As New Timer With {.Interval = 50}
-
-    Public Sub New(answer As String)
-        text = answer
-        tick.Start()
-    End Sub
-
-    Private Sub Tick_Tick(sender As Object, e As EventArgs) Handles tick.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Not f.Visible Then Continue For
-            Dim all = AllControls(f)
-            Dim box = all.OfType(Of TextBox)().FirstOrDefault()
-            If box Is Nothing Then Continue For
-            Prompt = all.OfType(Of Label)().Select(Function(l) l.Text).FirstOrDefault()
-            box.Text = text
-            f.DialogResult = DialogResult.OK
-        Next
-    End Sub
-
-    Private Shared Function AllControls(c As Control) As List(Of Control)
-        Dim r As New List(Of Control)
-        For Each x As Control In c.Controls
-            r.Add(x)
-            r.AddRange(AllControls(x))
-        Next
-        Return r
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        tick.Stop()
-        tick.Dispose()
     End Sub
 End Class
