@@ -51,14 +51,20 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
             Return p
         End Function
 
+        ''' <summary>The existing folder that a Path value names, in full, without a trailing separator but at a root.</summary>
+        Friend Shared Function Folder(ByVal value As String) As String
+            Dim full As String = IO.Path.GetFullPath(Normalize(value))
+            If full.Length > IO.Path.GetPathRoot(full).Length Then full = full.TrimEnd(IO.Path.DirectorySeparatorChar)
+            If Not Directory.Exists(full) Then Throw New DirectoryNotFoundException("Path not found: " & value)
+            Return full
+        End Function
+
         Public Property Path() As String
             Get
                 Return _path
             End Get
             Set(ByVal value As String)
-                Dim full As String = IO.Path.GetFullPath(Normalize(value))
-                If full.Length > IO.Path.GetPathRoot(full).Length Then full = full.TrimEnd(IO.Path.DirectorySeparatorChar)
-                If Not Directory.Exists(full) Then Throw New DirectoryNotFoundException("Path not found: " & value)
+                Dim full As String = Folder(value)
                 If full = _path Then Return
                 _path = full
                 ReList()
@@ -113,10 +119,7 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
                 Return _path
             End Get
             Set(ByVal value As String)
-                Dim full As String = IO.Path.GetFullPath(DirListBox.Normalize(value))
-                If full.Length > IO.Path.GetPathRoot(full).Length Then full = full.TrimEnd(IO.Path.DirectorySeparatorChar)
-                If Not Directory.Exists(full) Then Throw New DirectoryNotFoundException("Path not found: " & value)
-                _path = full
+                _path = DirListBox.Folder(value)
                 ReList()
             End Set
         End Property
