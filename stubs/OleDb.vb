@@ -68,11 +68,16 @@ Namespace Global.System.Data.OleDb
             Dim cmd As SqliteCommand = Connection.Inner.CreateCommand()
             cmd.CommandText = CommandText
             Dim marks As List(Of Integer) = MarkPositions(CommandText)
-            Dim columns As List(Of String) = MarkColumns(CommandText, marks)
-            Dim dates As List(Of String) = DateColumns(CommandText)
+            Dim columns As List(Of String) = Nothing
+            Dim dates As List(Of String) = Nothing
             For i As Integer = 0 To Math.Min(marks.Count, Parameters.Values.Count) - 1
                 Dim value As Object = Parameters.Values(i)
                 ' Jet stores a string bound for a date column as that date (and refuses one that is none).
+                ' The columns and the table's date columns are looked up once, for the first string bound.
+                If TypeOf value Is String AndAlso columns Is Nothing Then
+                    columns = MarkColumns(CommandText, marks)
+                    dates = DateColumns(CommandText)
+                End If
                 If TypeOf value Is String AndAlso columns(i) IsNot Nothing AndAlso dates.Contains(columns(i)) Then
                     value = CDate(value)
                 End If
