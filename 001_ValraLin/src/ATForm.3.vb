@@ -357,9 +357,10 @@ Partial Public Class ATForm
             ' Any further separators stay in FileName, and DATADRIVE & "\" & FileName still rebuilds
             ' the full path.
             For pace = 0 To 10
-                If InStr(Replace(MeiNushi, "/", "\"), "\") > 0 Then
-                    DATADRIVE = DATADRIVE + Strings.Left(MeiNushi, InStr(Replace(MeiNushi, "/", "\"), "\"))
-                    MeiNushi = Mid(MeiNushi, InStr(Replace(MeiNushi, "/", "\"), "\") + 1)
+                Dim Kugiri As Integer = InStr(Replace(MeiNushi, "/", "\"), "\")
+                If Kugiri > 0 Then
+                    DATADRIVE = DATADRIVE + Strings.Left(MeiNushi, Kugiri)
+                    MeiNushi = Mid(MeiNushi, Kugiri + 1)
                 Else
                     Exit For
                 End If
@@ -558,9 +559,10 @@ LP_交換:
             Dim MeiNushi As String = OpenFileDialog1.FileName
             Dim pace As Integer
             For pace = 0 To 10
-                If InStr(Replace(MeiNushi, "/", "\"), "\") > 0 Then
-                    DATADRIVEIN = DATADRIVEIN + Strings.Left(MeiNushi, InStr(Replace(MeiNushi, "/", "\"), "\"))
-                    MeiNushi = Mid(MeiNushi, InStr(Replace(MeiNushi, "/", "\"), "\") + 1)
+                Dim Kugiri As Integer = InStr(Replace(MeiNushi, "/", "\"), "\")
+                If Kugiri > 0 Then
+                    DATADRIVEIN = DATADRIVEIN + Strings.Left(MeiNushi, Kugiri)
+                    MeiNushi = Mid(MeiNushi, Kugiri + 1)
                 Else
                     Exit For
                 End If

@@ -99,10 +99,11 @@ Partial Public Class ATForm
             ' separators are taken.
             For i = 0 To 10
 
-                If InStr(Replace(wFILENAME, "/", "\"), "\") > 0 Then
+                Dim Kugiri As Integer = InStr(Replace(wFILENAME, "/", "\"), "\")
+                If Kugiri > 0 Then
 
-                    DATADRIVE += Strings.Left(wFILENAME, InStr(Replace(wFILENAME, "/", "\"), "\"))
-                    wFILENAME = Mid(wFILENAME, InStr(Replace(wFILENAME, "/", "\"), "\") + 1)
+                    DATADRIVE += Strings.Left(wFILENAME, Kugiri)
+                    wFILENAME = Mid(wFILENAME, Kugiri + 1)
 
                 Else
 
