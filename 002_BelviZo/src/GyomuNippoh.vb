@@ -894,6 +894,7 @@ L0:
 
         If Text年月日.Text = "" Then
             MessageBox.Show("年月日が書かれていませんので、" & vbCr & "終了します。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
         End If
 
         If Tuika_chk = True Then
@@ -1776,14 +1777,21 @@ L1:
         ' The radio's change event does not fire when it is already checked: reload the list here.
         DataGrid業務ＤＢソート(Nothing, Nothing)
 
-        ' After deletion the last project row is chosen, or DbMark is cleared when none remain.
+        ' After deletion the last project row is chosen and its entries are read as a click on its
+        ' row reads them; the deleted project's unsaved edit is dropped, not written to the chosen one.
+        ' When none remain, DbMark is cleared and the entry side emptied.
         If DataGrid業務ＤＢ.Rows.Count > 0 Then
             DataGrid業務ＤＢ.Rows(DataGrid業務ＤＢ.Rows.Count - 1).Selected = True
             DbMark = DataGrid業務ＤＢ.Rows(DataGrid業務ＤＢ.Rows.Count - 1).Cells(0).Value.ToString
             DbMarkname = DataGrid業務ＤＢ.Rows(DataGrid業務ＤＢ.Rows.Count - 1).Cells(1).Value.ToString
+            NippoUMUchk = False
+            DataGrid業務ＤＢ.CurrentCell = DataGrid業務ＤＢ.Rows(DataGrid業務ＤＢ.Rows.Count - 1).Cells(0)
+            DataGrid業務ＤＢ_CellClick(Nothing, Nothing)
         Else
             DbMark = ""
             DbMarkname = ""
+            日報読込１()
+            DataGrid日報.DataSource = Nothing
         End If
         GroupBox2.Text = DbMarkname
         GroupBox3.Text = DbMarkname

@@ -103,7 +103,7 @@ Public Class BelviZoTests
     <Fact>
     Public Sub AddAndUpdate_StoreTheEntriesAndTheListShowsThemAfterARestart()
         Prepare("2026-001|山田邸新築工事")
-        AddProjectDb("2026-001", "2026/11/20|現調|鈴木|敷地確認")
+        AddProjectDb("2026-001", "1900/01/01|連絡|鈴木|", "2026/11/20|現調|鈴木|敷地確認")
         Using d As New Dialogs()
             Dim f = Start()
             d.Answer(DialogResult.Yes)
@@ -120,18 +120,16 @@ Public Class BelviZoTests
             f.Text日報.Text = "配筋検査 合格"
             d.Answer(DialogResult.Yes, DialogResult.OK)
             f.ButtonＤ更新.PerformClick()
-            ' An entry without date and memo.
+            ' An entry without a date is refused and not stored.
             d.Answer(DialogResult.Yes)
             f.ButtonＤ追加.PerformClick()
             f.Combo表題.Text = "連絡"
             f.Combo記入者.Text = "鈴木"
-            d.Answer(DialogResult.OK, DialogResult.Yes, DialogResult.OK)
             f.ButtonＤ更新.PerformClick()
             Assert.True(d.Saw("年月日が書かれていません"))
             f.Close()
-            Assert.Equal({"1|2026/11/20|現調|鈴木|敷地確認",
-                          "2|" & Date.Today.ToString("yyyy/MM/dd") & "|現場確認|田中|配筋検査 合格",
-                          "3|1900/01/01|連絡|鈴木|"},
+            Assert.Equal({"1|1900/01/01|連絡|鈴木|", "2|2026/11/20|現調|鈴木|敷地確認",
+                          "3|" & Date.Today.ToString("yyyy/MM/dd") & "|現場確認|田中|配筋検査 合格"},
                          Query(ProjectDb("2026-001"), "SELECT ID, 年月日, 表題, 記入者, メモ FROM 業務日報 ORDER BY ID"))
 
             f = Start()
@@ -139,6 +137,22 @@ Public Class BelviZoTests
             ClickRow(f.DataGrid日報, 0)
             Assert.Equal("連絡", f.Combo表題.Text)
             Assert.Equal("", f.Text年月日.Text)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Update_WithoutADate_SaysSoAndWritesNothing()
+        Prepare("2026-001|山田邸新築工事")
+        AddProjectDb("2026-001", "2026/11/20|現調|鈴木|敷地確認")
+        Using d As New Dialogs()
+            Dim f = Start()
+            f.Text年月日.Text = ""
+            f.Text日報.Text = "書き直し"
+            f.ButtonＤ更新.PerformClick()
+            Assert.True(d.Saw("年月日が書かれていません"))
+            Assert.Equal({"2026/11/20|敷地確認"}, Query(ProjectDb("2026-001"), "SELECT 年月日, メモ FROM 業務日報"))
+            Assert.Equal("書き直し", f.Text日報.Text)
             f.Close()
         End Using
     End Sub
@@ -160,9 +174,9 @@ Public Class BelviZoTests
     End Sub
 
     <Fact>
-    Public Sub DeleteProject_RemovesItsRowAndDatabaseAndTheListNoLongerShowsIt()
+    Public Sub DeleteProject_RemovesItsRowAndDatabaseAndShowsTheEntriesOfTheProjectLeft()
         Prepare("2026-001|山田邸新築工事", "2026-002|佐藤ビル改修")
-        AddProjectDb("2026-001")
+        AddProjectDb("2026-001", "2026/11/20|現調|鈴木|敷地確認")
         AddProjectDb("2026-002", "2026/12/01|打合せ|鈴木|初回打合せ")
         Using d As New Dialogs()
             Dim f = Start()
@@ -172,6 +186,17 @@ Public Class BelviZoTests
             Assert.Equal({"2026-001|山田邸新築工事"}, Query(ListDb, "SELECT 設計番号, 工事名称 FROM 業務日報ＤＢ"))
             Assert.False(IO.File.Exists(ProjectDb("2026-002")))
             Assert.Equal({"2026-001|山田邸新築工事"}, Shown(f.DataGrid業務ＤＢ))
+            ' The entry side shows the chosen project's entries; DATA更新 leaves them as they are.
+            Assert.Equal({"敷地確認"}, f.DataGrid日報.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(4).Value.ToString()))
+            Assert.Equal("敷地確認", f.Text日報.Text)
+            d.Answer(DialogResult.Yes, DialogResult.OK)
+            f.ButtonＤ更新.PerformClick()
+            Assert.Equal({"1|2026/11/20|現調|鈴木|敷地確認"}, Query(ProjectDb("2026-001"), "SELECT ID, 年月日, 表題, 記入者, メモ FROM 業務日報"))
+            ' With no project left, the entry side is empty.
+            d.Answer(DialogResult.Yes, DialogResult.OK)
+            f.Button削除.PerformClick()
+            Assert.Equal(0, f.DataGrid日報.Rows.Count)
+            Assert.Equal("", f.Text日報.Text)
             f.Close()
         End Using
     End Sub
