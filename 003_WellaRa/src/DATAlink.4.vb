@@ -480,7 +480,7 @@ L1:
         If ListView1.SelectedItems.Count > 1 Then Exit Sub
         ' Uses the name kept by the preceding Click, and the file opens with its associated
         ' program. Afterwards all checks and selections are cleared.
-        Process.Start(DRIVE_PATH + "\" + strTargetFileName)
+        OpenWithShell(DRIVE_PATH + "\" + strTargetFileName)
 
         Dim L As Integer
         For L = 0 To ListView1.Items.Count - 1
@@ -492,7 +492,7 @@ L1:
     Private Sub ListView2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView2.DoubleClick
         'ファイルを開く
         If ListView2.SelectedItems.Count > 1 Then Exit Sub
-        Process.Start(DRIVE_PATH2 + "\" + strTargetFileName2)
+        OpenWithShell(DRIVE_PATH2 + "\" + strTargetFileName2)
 
         Dim L As Integer
         For L = 0 To ListView2.Items.Count - 1

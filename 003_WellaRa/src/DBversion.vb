@@ -38,7 +38,7 @@ Public Class DBversion
         'リンク先のアドレスを取得
         Dim target As String = LinkLabel1.Links(0).LinkData.ToString()
         'ブラウザを起動
-        System.Diagnostics.Process.Start(target)
+        OpenWithShell(target)
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button登録表示.Click
         ' Toggles the registration area: height 280 when shown, 210 when hidden.

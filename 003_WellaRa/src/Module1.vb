@@ -117,6 +117,18 @@ Module Module1
     Public DATAUMU_chk As Boolean = False                   '判別用　
 
     ''' <summary>
+    ''' Opens a file or an address with its program: Windows' shell, elsewhere the desktop's opener
+    ''' xdg-open (Mono's shell does not), given the "/" path as one quoted argument.
+    ''' </summary>
+    Public Sub OpenWithShell(ByVal target As String)
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then
+            Process.Start(target)
+        Else
+            Process.Start("xdg-open", "'" & target.Replace("\", "/").Replace("'", "'\''") & "'")
+        End If
+    End Sub
+
+    ''' <summary>
     ''' SERVICE本体で使われているクラス
     ''' </summary>
     ''' <remarks></remarks>

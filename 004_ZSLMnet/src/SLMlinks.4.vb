@@ -271,7 +271,13 @@ L0:
 
         ' The shell opens the file with its associated program. The name is the one recorded by
         ' the last single click, not necessarily the row that was double-clicked.
-        System.Diagnostics.Process.Start(Me.DRIVE_PATH + "\" + strTargetFileName)
+        ' Mono's shell does not open a document: elsewhere than on Windows xdg-open does, given the
+        ' "/" path as one quoted argument.
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then
+            System.Diagnostics.Process.Start(Me.DRIVE_PATH + "\" + strTargetFileName)
+        Else
+            System.Diagnostics.Process.Start("xdg-open", "'" & (Me.DRIVE_PATH + "/" + strTargetFileName).Replace("\", "/").Replace("'", "'\''") & "'")
+        End If
 
         ' After opening, all checks and selections are cleared.
         For myCnt = 0 To ListView1.Items.Count - 1

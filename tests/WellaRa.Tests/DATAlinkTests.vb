@@ -201,21 +201,24 @@ Public Class DATAlinkTests
     End Sub
 
     <Fact>
-    Public Sub DoubleClick_OpensTheFile()
-        Dim a = Folder("a")
-        Dim opened = Path.Combine(Jobs, "opened")
-        File.WriteAllText(Path.Combine(a, "open.sh"), "#!/bin/sh" & vbLf & "touch """ & opened & """" & vbLf)
-        Process.Start("chmod", "+x """ & Path.Combine(a, "open.sh") & """").WaitForExit()
-        Using d As New Dialogs()
+    Public Sub DoubleClick_HandsThePlainFileToTheOpener_InEitherPane()
+        Dim a = Folder("a", "作業 報告's.txt", "x.txt"), b = Folder("b", "y.doc")
+        Using d As New Dialogs(), errs As New Errors(), opener As New Opener()
             Dim f = OpenWorks("A;" & a)
-            ClickRow(f.ListView1, "open.sh")
+            ClickRow(f.ListView1, "作業 報告's.txt")
             Raise(f.ListView1, "OnDoubleClick", EventArgs.Empty)
-            For i = 1 To 50
-                If File.Exists(opened) Then Exit For
-                Dialogs.Pump()
-            Next
-            Assert.True(File.Exists(opened))
+            Assert.Equal({Path.Combine(a, "作業 報告's.txt")}, opener.Opened())
             Assert.Empty(f.ListView1.SelectedItems)
+            f.Button表示追加.PerformClick()
+            f.DirListBox2.Path = b
+            ClickRow(f.ListView2, "y.doc")
+            Raise(f.ListView2, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal({Path.Combine(a, "作業 報告's.txt"), Path.Combine(b, "y.doc")}, opener.Opened(2))
+            Assert.Empty(f.ListView2.SelectedItems)
+            Dialogs.Pump()
+            Assert.False(f.IsDisposed)
+            Assert.False(d.Saw("今の設定を保持します"))
+            Assert.Empty(errs.Seen)
         End Using
     End Sub
 

@@ -205,4 +205,19 @@ Public Class MenuTests
             Assert.True(m.Enabled)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Version_TheLinkGoesToTheOpener()
+        FreshHome()
+        Using d As New Dialogs(), errs As New Errors(), opener As New Opener()
+            Dim m = Start()
+            m.Buttonバージョン.PerformClick()
+            Dialogs.Pump()
+            Dim v = WellaRa.My.MyProject.Forms.DBversion
+            Raise(v.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(v.LinkLabel1.Links(0)))
+            Assert.Equal({"www.sample-office.example/index.htm"}, opener.Opened())
+            Assert.False(v.IsDisposed)
+            Assert.Empty(errs.Seen)
+        End Using
+    End Sub
 End Class

@@ -280,7 +280,7 @@ Public Class SLMlinksTests
     <Fact>
     Public Sub OpenAndDragOut_StayLockedOnAnUnregisteredPC()
         SaveShortcuts("Work;" & NewFolder())
-        Using d As New Dialogs()
+        Using d As New Dialogs(), opener As New Opener()
             Dim f = Start(d)
             ClickRow(f, "a_new.txt")
             f.ListView1.Items(2).Checked = True
@@ -290,6 +290,7 @@ Public Class SLMlinksTests
             ' Opening and dragging out both end by clearing selection and ticks; locked, both stay.
             Assert.True(f.ListView1.Items(0).Selected)
             Assert.True(f.ListView1.Items(2).Checked)
+            Assert.Empty(opener.Opened())
             f.Dispose()
         End Using
     End Sub
