@@ -454,12 +454,12 @@ LP_読込まず:
                     GoTo LP_PROBLEM
                 Else
                     Meiten = CStr(MoziWk(0))
-                    ' Only the first line picks the layout. Exactly three commas (four fields:
-                    ' 名前２・郵便番号・住所１・住所２), as in "a,b,c,d", jump to LP_3項目. Any other
-                    ' count, as in "a,b,c,d,e", keeps the five-column layout.
+                    ' Only the first line picks the layout. Exactly two commas, as in "a,b,c",
+                    ' jump to LP_3項目. One, three or more commas, as in "a,b,c,d", keep the
+                    ' five-column layout.
                     For i = 1 To 4
                         If InStr(Meiten, ",") = 0 Then
-                            If i = 4 Then
+                            If i = 3 Then
                                 GoTo LP_3項目
 
                             Else
@@ -481,6 +481,7 @@ LP_読込まず:
                             InsatuCount = k
                             GoTo LP_交換
                         End If
+                        For p = 0 To 4 : InsatuDATA(k, p) = "" : Next
 
                         ' Splits into at most five columns, and text after a fifth comma is
                         ' dropped. Fields after the first lose leading spaces through the Trim of
@@ -521,6 +522,7 @@ LP_3項目:
                             Exit For
                         End If
 
+                        For p = 0 To 4 : InsatuDATA(k, p) = "" : Next
                         For p = 1 To 4
                             If InStr(Meiten, ",") = 0 Then
                                 InsatuDATA(k, p) = Meiten

@@ -33,7 +33,7 @@ Partial Public Class ATForm
         ''タブＣ初期設定
         TabControl1.Left = (Me.Width - TabControl1.Width) / 2
         TabControl1.Top = 27
-        Module1._tabPageManager = New Module1.TabPageManager(TabControl1)
+        Module1._tabPageManager = New TabPageManager(TabControl1)
         Module1._tabPageManager.ChangeTabPageVisible(2, False)
         Panel1.Left = (TabControl1.Width - Panel1.Width) / 2
         Panel1.Top = (TabControl1.Height - Panel1.Height) / 2
@@ -389,11 +389,11 @@ L1:
         MojiB()
         MojiC()
         '
-        Module1.PassWord = GetSetting(Reg1Moji, Reg2Moji, Reg3Moji, "")
+        PassWord = GetSetting(Reg1Moji, Reg2Moji, Reg3Moji, "")
         Pswhenkan()
         ' The registry value is compared after Pswhenkan runs. Any mismatch, including a missing
         ' value, means trial mode and disables Button4.
-        If Module1.PassWord = PassS & PassY & PassM Then
+        If PassWord = PassS & PassY & PassM Then
         Else '体験版
             MessageBox.Show("体験版です。" & vbCr & "各種制限があります。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Button4.Enabled = False

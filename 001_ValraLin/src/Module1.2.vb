@@ -1,5 +1,5 @@
 ''' <summary>
-''' Module1（WellaRa と共用、003_WellaRa/src/Module1.vb）のうち、宛名印刷だけが使う分。
+''' 宛名印刷だけが使う Module1 の分。残り（003_WellaRa/src/Module1.vb）は WellaRa.exe のものを参照する。
 ''' </summary>
 Partial Module Module1
 

@@ -11,14 +11,14 @@ Public Class ValraLinTests
 
     ' ATForm_Load decodes the shared registration constants in place (the program loads ATForm once a
     ' run), so each form a test starts gets them as a fresh start of the program has them.
-    Private Shared ReadOnly Pass As String() = {Module1.PassS, Module1.PassY, Module1.PassM}
+    Private Shared ReadOnly Pass As String() = {WellaRa.Module1.PassS, WellaRa.Module1.PassY, WellaRa.Module1.PassM}
 
     ''' <summary>Starts ATForm as the program does (the Dialogs of the test answer its notices).</summary>
     Private Shared Function StartForm(Optional keepSettings As Boolean = False) As ATForm
         If Not keepSettings AndAlso File.Exists(Settings) Then File.Delete(Settings)
-        Module1.PassS = Pass(0)
-        Module1.PassY = Pass(1)
-        Module1.PassM = Pass(2)
+        WellaRa.Module1.PassS = Pass(0)
+        WellaRa.Module1.PassY = Pass(1)
+        WellaRa.Module1.PassM = Pass(2)
         Dim f As New ATForm()
         f.Show()
         Dialogs.Pump()
@@ -130,30 +130,42 @@ Public Class ValraLinTests
     End Sub
 
     <Fact>
-    Public Sub Import_ReadsCsvOfFiveAndOfFourColumns()
+    Public Sub Import_ReadsCsvOfFiveAndOfThreeColumns_OverAnEarlierList()
         Dim csv5 As String = Path.Combine(Kihon, "five.csv")
-        Dim csv4 As String = Path.Combine(Kihon, "four.csv")
+        Dim csv3 As String = Path.Combine(Kihon, "three.csv")
         Directory.CreateDirectory(Kihon)
-        File.WriteAllLines(csv5, {"名前1a,名前2a,100-0001,住所1a,住所2a", "名前1b,名前2b,100-0002,住所1b,住所2b"})
-        File.WriteAllLines(csv4, {"名前2c,100-0003,住所1c,住所2c", "名前2d,100-0004,住所1d,住所2d"})
+        ' A first line of four fields keeps the five-column layout: 名前１・名前２・郵便番号・住所１.
+        File.WriteAllLines(csv5, {"名前1a,名前2a,100-0001,住所1a", "名前1b,名前2b,100-0002,住所1b,住所2b"})
+        File.WriteAllLines(csv3, {"名前2c,100-0003,住所1c", "名前2d,100-0004,住所1d"})
         Using d As New Dialogs()
             Dim f = StartForm()
+            AddEntry(f, "100-0008", "住所X", "ビルX", "名前X")
+            f.TextBox4.Text = "会社X"
+            AddEntry(f, "100-0009", "住所Y", "ビルY", "名前Y")
+            f.TextBox4.Text = "会社Y"
+            f.ToolStripMenuItem1.PerformClick()         ' <最初
+
             d.Answer(DialogResult.Yes)
             Using New FileAnswers(f.OpenFileDialog1, csv5)
                 f.インポートToolStripMenuItem.PerformClick()
             End Using
             Assert.Equal("1 / 2", f.Label13.Text)
-            Assert.Equal({"名前1a", "名前2a", "100-0001", "住所1a", "住所2a"},
+            Assert.Equal({"名前1a", "名前2a", "100-0001", "住所1a", ""},
+                         {f.TextBox4.Text, f.TextBox5.Text, f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
+            f.ToolStripMenuItem3.PerformClick()         ' 次>
+            Assert.Equal({"名前1b", "名前2b", "100-0002", "住所1b", "住所2b"},
                          {f.TextBox4.Text, f.TextBox5.Text, f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
 
-            ' Four columns: 名前２・郵便番号・住所１・住所２, without 名前１.
-            d.Answer(DialogResult.Yes, DialogResult.Yes)
-            f.新規ToolStripMenuItem.PerformClick()
-            Using New FileAnswers(f.OpenFileDialog1, csv4)
+            ' Three fields: 名前２・郵便番号・住所１, without 名前１.
+            d.Answer(DialogResult.Yes)
+            Using New FileAnswers(f.OpenFileDialog1, csv3)
                 f.インポートToolStripMenuItem.PerformClick()
             End Using
             Assert.Equal("1 / 2", f.Label13.Text)
-            Assert.Equal({"", "名前2c", "100-0003", "住所1c", "住所2c"},
+            Assert.Equal({"", "名前2c", "100-0003", "住所1c", ""},
+                         {f.TextBox4.Text, f.TextBox5.Text, f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
+            f.ToolStripMenuItem3.PerformClick()
+            Assert.Equal({"", "名前2d", "100-0004", "住所1d", ""},
                          {f.TextBox4.Text, f.TextBox5.Text, f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
             Assert.False(d.Saw("ファイルの形式が違います"))
             f.Dispose()
