@@ -22,6 +22,9 @@ Partial Public Class HoEtuHen
 
                     MessageBox.Show("「更新」を押して下さい。", "情報", MessageBoxButtons.OK, _
                                     MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+                    ' Mono selects the clicked row only after this handler returns, so row MotoGyo is
+                    ' made current (and selected) again once the click is done.
+                    Me.BeginInvoke(New MethodInvoker(Sub() Me.DataGrid報告閲覧.CurrentCell = Me.DataGrid報告閲覧.Rows(MotoGyo).Cells(e.ColumnIndex)))
 
                     Exit Sub
                 Else

@@ -50,9 +50,12 @@ Public Class HoEtuHenTests
         Return h.DataGrid報告閲覧.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(c).Value)).ToArray()
     End Function
 
+    ''' <summary>Clicks the row with the mouse: the grid runs CellClick and its own selection, as for a user.</summary>
     Private Shared Sub ClickRow(h As HoEtuHen, row As Integer)
-        h.DataGrid報告閲覧.CurrentCell = h.DataGrid報告閲覧.Rows(row).Cells(1)
-        Raise(h.DataGrid報告閲覧, "OnCellClick", New DataGridViewCellEventArgs(1, row))
+        Dim r = h.DataGrid報告閲覧.GetCellDisplayRectangle(1, row, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + 5, r.Y + 5, 0)
+        Raise(h.DataGrid報告閲覧, "OnMouseDown", e)
+        Raise(h.DataGrid報告閲覧, "OnMouseUp", e)
         Dialogs.Pump()
     End Sub
 
@@ -136,6 +139,31 @@ Public Class HoEtuHenTests
             Assert.Equal({"邸2", "邸3"}, Column(h, 4))
             Assert.Equal({"1", "2"}, Column(h, 0))
             Assert.Equal("邸2", h.Text建築物名称.Text)
+            Assert.Empty(errs.Seen)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditedRow_ClickAnotherRow_Yes_UpdateWritesTheEditedRow_No_LoadsTheClickedRow()
+        FreshHome()
+        Using d As New Dialogs(), errs As New Errors()
+            Dim h = OpenHES(d, 3, DialogResult.Yes)
+            ClickRow(h, 0)
+            h.Combo業務従事者.Text = "山田"
+            d.Answer(DialogResult.Yes)                        ' 更新しますか？, then 「更新」を押して下さい。
+            ClickRow(h, 1)
+            Assert.True(d.Saw("「更新」を押して下さい"))
+            h.Button報告閲覧更新.PerformClick()
+            Assert.Equal({"山田", "", ""}, Column(h, 12))
+            Assert.Equal({"邸1", "邸2", "邸3"}, Column(h, 4))
+
+            ClickRow(h, 0)                                    ' the first click after 更新 asks nothing
+            h.Combo業務従事者.Text = "田中"
+            d.Answer(DialogResult.No)
+            ClickRow(h, 2)
+            Assert.Equal(2, d.Shown.FindAll(Function(s) s.Contains("更新しますか")).Count)
+            Assert.Equal("邸3", h.Text建築物名称.Text)
+            Assert.Equal({"山田", "", ""}, Column(h, 12))
             Assert.Empty(errs.Seen)
         End Using
     End Sub
