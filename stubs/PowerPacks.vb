@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft.VisualBasic.PowerPacks (Shape, LineShape, ShapeContainer), which no registry serves and
-' Mono lacks. A ShapeContainer is a control that paints its shapes; a LineShape is a one-pixel line.
+' Mono lacks. A ShapeContainer is a hidden control that paints its shapes on its parent; a LineShape is a one-pixel line.
 
 Namespace Global.Microsoft.VisualBasic.PowerPacks
 
@@ -25,16 +25,23 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks
 
         Public ReadOnly Property Shapes As New ShapeCollection(Me)
 
+        ' Hidden, it draws its lines on its parent, under the parent's controls: a window as large as its parent would
+        ' cover them wherever Mono stacks it on top, as when it makes a form's windows anew (ShowInTaskbar).
         Public Sub New()
-            SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer, True)
-            BackColor = Color.Transparent
+            Visible = False
         End Sub
 
-        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
+        Protected Overrides Sub OnParentChanged(ByVal e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If Parent IsNot Nothing Then AddHandler Parent.Paint, AddressOf PaintOnParent
+        End Sub
+
+        Private Sub PaintOnParent(ByVal sender As Object, ByVal e As PaintEventArgs)
+            e.Graphics.TranslateTransform(Left, Top)
             For Each s As Shape In Shapes
                 s.Draw(e.Graphics)
             Next
+            e.Graphics.TranslateTransform(-Left, -Top)
         End Sub
     End Class
 

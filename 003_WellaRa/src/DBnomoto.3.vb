@@ -6,8 +6,9 @@ Partial Public Class DBnomoto
     Private Sub DBnomoto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Mono raises Load again each time the window is re-created (ShowInTaskbar changes): the
-        ' form is set up once, as on Windows.
-        If LoadChk = True Then Exit Sub
+        ' form is set up once, as on Windows. Mono then makes the controls' windows anew in the order of
+        ' Controls, each on top of those before: the small buttons' panel, put last, stays above the menu.
+        If LoadChk = True Then Panel上下階枠.SendToBack() : Exit Sub
         LoadChk = True
 
         ' The width is fixed first because the Left calculations below depend on it.

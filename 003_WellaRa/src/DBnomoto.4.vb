@@ -111,6 +111,7 @@ MsgBOX02:
             Call ＤＢ変更()
             ' On update the same pattern is used with ＤＢ更新.
             Call ＤＢ追加()
+            bMark = Val(Text設計INDEX.Text)
             Call ＤＢ変更()
 
             ' Controls are re-enabled only after a successful add; the update path leaves them as

@@ -155,6 +155,10 @@ Partial Public Class DBnomoto
             Else
                 Text延申請以外.Text = Format(Val(buffer(25)), "#,###,##0.00")
             End If
+            ' The totals and ratios are worked out here too: the areas' TextChanged does not fire for a
+            ' box whose text stays the same.
+            Call K_keisan()
+            Call N_keisan()
 
             ' Any non-zero value ticks the box, for example "2" or "-1". ＤＢ変更 writes back only 0
             ' or 1.
@@ -389,6 +393,8 @@ Partial Public Class DBnomoto
         Else
             Text延申請以外.Text = Format(Val(buffer(25)), "#,###,##0.00")
         End If
+        Call K_keisan()
+        Call N_keisan()
 
         ' Any non-zero value ticks the box.
         If Val(buffer(26)) = 0 Then

@@ -17,9 +17,9 @@ Public Class HelpForm
         TextHelp.Select(0, 0)
     End Sub
 
-    'メニュー項目とその下の項目を、字下げして書き出す
+    'メニュー項目とその下の項目を、字下げして書き出す（隠されている項目は除く）
     Private Sub メニュー一覧(ByVal sb As System.Text.StringBuilder, ByVal item As ToolStripItem, ByVal indent As String)
-        If TypeOf item Is ToolStripSeparator Then Exit Sub
+        If TypeOf item Is ToolStripSeparator OrElse Not item.Available Then Exit Sub
         sb.AppendLine(indent & item.Text)
         If TypeOf item Is ToolStripMenuItem Then
             For Each subItem As ToolStripItem In CType(item, ToolStripMenuItem).DropDownItems

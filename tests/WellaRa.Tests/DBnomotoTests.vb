@@ -82,6 +82,15 @@ Friend Module NomotoStart
         End Try
         Return seen
     End Function
+
+    ''' <summary>The colour on the screen at the middle of the control: what the user sees there.</summary>
+    Friend Function OnScreen(c As Control) As Color
+        Dialogs.Pump()
+        Using b As New Bitmap(1, 1), g = Graphics.FromImage(b)
+            g.CopyFromScreen(c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2)), Point.Empty, New Size(1, 1))
+            Return b.GetPixel(0, 0)
+        End Using
+    End Function
     ''' <summary>Calls one of the form's event handlers (those without a button to click).</summary>
     Friend Sub CallHandler(target As Object, handler As String)
         target.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {target, EventArgs.Empty})
@@ -223,6 +232,30 @@ Public Class DBnomotoTests
     End Sub
 
     <Fact>
+    Public Sub Areas_ShownOnARecordOfTheSameAreas()
+        Using d As New Dialogs()
+            Dim f = OpenWithRecords(d)
+            AddRecord(f, d, "Text設計番号=C-020", "Text工事名称=佐藤邸新築工事", "Text受付年月日=2024/07/01", "Text延申請面積=120.5")
+            f.最初ToolStripMenuItem.PerformClick()
+            f.最後ToolStripMenuItem.PerformClick()
+            Assert.Equal("C-020", f.Text設計番号.Text)
+            Assert.Equal("120.50", f.Text延合計面積.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Add_ThenPreviousShowsTheRecordBeforeTheNewOne()
+        Using d As New Dialogs()
+            Dim f = OpenWithRecords(d)
+            f.最初ToolStripMenuItem.PerformClick()
+            f.次ToolStripMenuItem.PerformClick()
+            AddRecord(f, d, "Text設計番号=C-020", "Text工事名称=佐藤邸新築工事", "Text受付年月日=2024/07/01")
+            f.前ToolStripMenuItem.PerformClick()
+            Assert.Equal("B-010", f.Text設計番号.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AddressLabels_HandsTheOwnerToValraLin()
         Dim work = Path.Combine(Path.GetTempPath(), "ValraLinWork.DAT")
         File.Delete(work)
@@ -276,6 +309,7 @@ Public Class DBnomotoTests
     Public Sub Contractor_DBgyosyaHandsNameAndPhoneBack()
         Using d As New Dialogs()
             Dim f = OpenWithRecords(d)
+            Dim seen = {OnScreen(f.Text契約月日), OnScreen(f.Button報告閲覧用DATA確認)}
             f.Button設計元請.PerformClick()
             Dialogs.Pump()
             Dim g = WellaRa.My.MyProject.Forms.DBgyosya
@@ -289,6 +323,7 @@ Public Class DBnomotoTests
             Assert.Equal("丁設計事務所", f.Text設計元請名.Text)
             Assert.Equal("03-1111-2222", f.Text設計元請電話.Text)
             Assert.True(f.Enabled)
+            Assert.Equal(seen, {OnScreen(f.Text契約月日), OnScreen(f.Button報告閲覧用DATA確認)})     'not covered by the ruled lines or the menu
             Assert.Equal({"丁設計事務所|03-1111-2222"}, Sql("SELECT 元請業者名, 電話番号 FROM 元請業者"))
         End Using
     End Sub
@@ -350,6 +385,8 @@ Public Class DBnomotoTests
             Dialogs.Pump()
             Dim h = WellaRa.My.MyProject.Forms.HelpForm
             Assert.True(h.Visible)
+            Assert.Contains("DATA追加", h.TextHelp.Text)
+            Assert.DoesNotContain("業務記録のバックアップ", h.TextHelp.Text)        'hidden by the form
             Assert.False(f.Enabled)
             h.Close()
             Dialogs.Pump()
@@ -390,6 +427,7 @@ Public Class DBnomotoTests
             d.Answer(DialogResult.Yes)
             f.Button編集読込.PerformClick()
             Assert.Equal("山田邸新築工事（変更）", f.Text工事名称.Text)
+            Assert.Equal("120.50", f.Text延合計面積.Text)
             f.デフォルトToolStripMenuItem.PerformClick()
             Assert.Equal("山田邸新築工事", f.Text工事名称.Text)
             f.採用ToolStripMenuItem.PerformClick()
