@@ -124,6 +124,7 @@ Module Module1
         If Environment.OSVersion.Platform <> PlatformID.Unix Then
             Process.Start(target)
         Else
+            If target.StartsWith("www.") Then target = "http://" & target
             Process.Start("xdg-open", "'" & target.Replace("\", "/").Replace("'", "'\''") & "'")
         End If
     End Sub

@@ -215,7 +215,7 @@ Public Class MenuTests
             Dialogs.Pump()
             Dim v = WellaRa.My.MyProject.Forms.DBversion
             Raise(v.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(v.LinkLabel1.Links(0)))
-            Assert.Equal({"www.sample-office.example/index.htm"}, opener.Opened())
+            Assert.Equal({"http://www.sample-office.example/index.htm"}, opener.Opened())
             Assert.False(v.IsDisposed)
             Assert.Empty(errs.Seen)
         End Using
