@@ -55,8 +55,11 @@ Partial Public Class ATForm
         Else
 
             ' Keeps the text before the first dot, so "list.atd" is offered as "list".
-            FileName = Strings.Left(FileName, Strings.InStr(FileName, ".") - 1)
-            SaveFileDialog1.FileName = FileName
+            If Strings.InStr(FileName, ".") > 0 Then
+                SaveFileDialog1.FileName = Strings.Left(FileName, Strings.InStr(FileName, ".") - 1)
+            Else
+                SaveFileDialog1.FileName = FileName
+            End If
 
         End If
 
@@ -422,7 +425,7 @@ Partial Public Class ATForm
         If sender.tag = 11 Then Insatusyurui = 2        '長形３印刷
 
         'データなしでラベル印刷選択在りの場合
-        If RadioButton3.Checked = False And InsatuCount = 0 Then Exit Sub
+        If (RadioButton3.Checked = False Or Insatusyurui = 2) And InsatuCount = 0 Then Exit Sub
 
         ' ii is declared outside the loops on purpose. A For loop that ends without Exit For
         ' leaves ii equal to Items.Count, and the checks below read that as "not found".

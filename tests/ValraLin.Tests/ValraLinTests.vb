@@ -130,6 +130,29 @@ Public Class ValraLinTests
     End Sub
 
     <Fact>
+    Public Sub SaveAs_Cancelled_KeepsTheFileForOverwriteSave()
+        Dim atd As String = Path.Combine(Kihon, "cancel.atd")
+        If File.Exists(atd) Then File.Delete(atd)
+        Using d As New Dialogs()
+            Dim f = StartForm()
+            AddEntry(f, "100-0001", "住所A", "", "名前A")
+            f.ToolStripMenuItem1.PerformClick()
+            Using New FileAnswers(f.SaveFileDialog1, atd, Nothing, Nothing)
+                f.名前を付けて保存ToolStripMenuItem.PerformClick()
+                Dialogs.Pump(10)
+                f.名前を付けて保存ToolStripMenuItem.PerformClick()     ' キャンセル
+                Dialogs.Pump(10)
+                f.名前を付けて保存ToolStripMenuItem.PerformClick()     ' キャンセル again
+            End Using
+            d.Answer(DialogResult.Yes)
+            f.上書き保存ToolStripMenuItem.PerformClick()
+            Assert.False(d.Saw("保存できません"))
+            Assert.EndsWith("cancel.atd", f.Text)
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Import_ReadsCsvOfFiveAndOfThreeColumns_OverAnEarlierList()
         Dim csv5 As String = Path.Combine(Kihon, "five.csv")
         Dim csv3 As String = Path.Combine(Kihon, "three.csv")
