@@ -127,6 +127,7 @@ Partial Public Class ATForm
 
                 '１－１頭書き
                 FontSize5 = Val(ComboBox1.Text)
+                F1.Dispose()
                 F1 = New Font(Label14.Text, FontSize5, FontStyle.Regular)
                 ' Each field keeps its preview position: Left times MMPI, less 5, divided by 0.7,
                 ' plus 0.5, then added to the slot offset and divided by MMinch. If Left × MMPI is
@@ -138,6 +139,7 @@ Partial Public Class ATForm
 
                 '１－２の印刷(郵便番号)*
                 FontSize5 = Val(ComboBox2.Text)
+                F1.Dispose()
                 F1 = New Font(Label15.Text, FontSize5, FontStyle.Regular)
                 S1 = Math.Round((wk_ZureYoko + (Label31.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
                 S2 = Math.Round((wk_ZureTate + (Label31.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -145,6 +147,7 @@ Partial Public Class ATForm
 
                 '１－３の印刷(住所１)
                 FontSize5 = Val(ComboBox3.Text)
+                F1.Dispose()
                 F1 = New Font(Label15.Text, FontSize5, FontStyle.Regular)
                 S1 = Math.Round((wk_ZureYoko + (Label32.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
                 S2 = Math.Round((wk_ZureTate + (Label32.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -152,6 +155,7 @@ Partial Public Class ATForm
 
                 '１－４の印刷(住所２Ｆ建物名）
                 FontSize5 = Val(ComboBox4.Text)
+                F1.Dispose()
                 F1 = New Font(Label16.Text, FontSize5, FontStyle.Regular)
                 S1 = Math.Round((wk_ZureYoko + (Label33.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
                 S2 = Math.Round((wk_ZureTate + (Label33.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -159,6 +163,7 @@ Partial Public Class ATForm
 
                 '２－1の印字(氏名)
                 FontSize5 = Val(ComboBox5.Text)
+                F1.Dispose()
                 F1 = New Font(Label17.Text, FontSize5, FontStyle.Regular)
                 S1 = Math.Round((wk_ZureYoko + (Label34.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
                 S2 = Math.Round((wk_ZureTate + (Label34.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -166,6 +171,7 @@ Partial Public Class ATForm
 
                 '２－2の印字(御中)
                 FontSize5 = Val(ComboBox6.Text)
+                F1.Dispose()
                 F1 = New Font(Label18.Text, FontSize5, FontStyle.Regular)
                 S1 = Math.Round((wk_ZureYoko + (Label35.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
                 S2 = Math.Round((wk_ZureTate + (Label35.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -187,6 +193,7 @@ Partial Public Class ATForm
                 LabelInsatuNO = LabelInsatuNO + 1
 
             Next
+            F1.Dispose()
 
         End If
 
@@ -445,6 +452,7 @@ Partial Public Class ATForm
         X1 = Math.Round((LabelNagasa(2) + LabelNagasa(4)) / MMinch, 0)
         g.DrawLine(myPen, X1, 0, X1, Y1)
 
+        F1.Dispose()
         F1 = New Font("ＭＳ Ｐゴシック", 16, FontStyle.Regular)
 
         sz = g.MeasureString("ヒサゴ　OP861 富士通OASYSタイプ同等品", F1, 1000, sf)
@@ -457,6 +465,9 @@ Partial Public Class ATForm
             LabelNagasa(3) = 42.3 And LabelNagasa(4) = 3.8 Then
             g.DrawString("ヒサゴ　OP861 富士通OASYSタイプ同等品", F1, Brushes.Black, strX, strY)
         End If
+        myPen.Dispose()
+        F1.Dispose()
+        sf.Dispose()
 
     End Sub
     Private Sub 封筒の印刷(ByVal g As Graphics)
