@@ -296,7 +296,9 @@ Partial Public Class ATForm
             ' Data has slots 0 to 30, matching the 31 lines FormClosing writes. File number 1 is
             ' reused for every file in this form, so each file must be closed before the next one
             ' is opened.
+            Err.Clear()
             FileOpen(1, KihonFolder & "\ＡＴ環境設定.DAT", OpenMode.Input)
+            If Err.Number <> 0 Then GoTo DEFSET
             Do While Not EOF(1)
                 Data(N) = LineInput(1)
                 N = N + 1
@@ -308,8 +310,9 @@ Partial Public Class ATForm
             GoTo SYOKI
         End If
 
-        ' DefKankyo runs only when the settings file is absent. The GoTo skips it when the file
-        ' was read.
+        ' DefKankyo runs only when the settings file is absent or cannot be opened. The GoTo skips
+        ' it when the file was read.
+DEFSET:
         Call DefKankyo()    ' AT環境設定ファイルがない時のみ実行
         GoTo L1
 SYOKI:
@@ -459,7 +462,7 @@ L1:
             ' Slots never assigned stay Nothing and are written as empty lines. This keeps the
             ' file at 31 lines, so the indexes line up on the next load.
             Data(23) = DATADRIVEIN
-            Data(24) = Me.Left & "◆" & Me.Top
+            Data(24) = If(Me.WindowState = Windows.Forms.FormWindowState.Normal, Me.Left & "◆" & Me.Top, Me.RestoreBounds.Left & "◆" & Me.RestoreBounds.Top)
             ''書込み
             FileOpen(1, KihonFolder & "\ＡＴ環境設定.DAT", OpenMode.Output)
             For N = 0 To 30
