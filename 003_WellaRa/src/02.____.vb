@@ -276,7 +276,8 @@ Partial Public Class DBkankyo
                         ' 更新日時と、ファイルサイズを提示して、どちらが重要ファイルか？
                         ' コピー元にすれば良いか、判断させる。
                         If Dir(DATADRIVE & "\業務記録3.mdb", FileAttribute.Normal) = "" _
-                        OrElse MessageBox.Show("変更前フォルダ　業務記録3.mdb" & vbCr &
+                        OrElse (Dir(DummyFolder & "\業務記録3.mdb", FileAttribute.Normal) <> "" _
+                        AndAlso MessageBox.Show("変更前フォルダ　業務記録3.mdb" & vbCr &
                                         "更新日時　　　：　" & System.IO.File.GetLastWriteTime(DummyFolder & "\業務記録3.mdb") & vbCr &
                                         "ファイルサイズ：　" & Format(FileLen(DummyFolder & "\業務記録3.mdb"), "0,0") & " Byte" & vbCr &
                                         vbCr &
@@ -290,7 +291,7 @@ Partial Public Class DBkankyo
                                         "変更前から変更後のフォルダに、コピーしますか？",
                                         "コピーの確認",
                                         MessageBoxButtons.YesNo, MessageBoxIcon.Question,
-                                        MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
+                                        MessageBoxDefaultButton.Button2) = DialogResult.Yes) Then
                             'データベースファイルのコピー実行
                             If FileListBox1.Items.Count > 0 Then
                                 For DummyFileNo = 0 To FileListBox1.Items.Count - 1

@@ -115,6 +115,24 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub Register_OnlyTheNewFolderHoldsTheRecords_MovesTheLockAndKeepsThem()
+        Dim other = Path.GetDirectoryName(HomeFile("記録あり", "x"))
+        Using d As New Dialogs()
+            Dim k = OpenKankyo()
+            File.WriteAllText(Path.Combine(other, "業務記録3.mdb"), "records")
+            File.Delete(Path.Combine(Kihon, "業務記録3.mdb"))
+            k.TextＤＢドライブ.Text = other
+            d.Answer(DialogResult.Yes)
+            k.Button登録.PerformClick()
+            Dialogs.Pump()
+            Assert.True(k.IsDisposed)
+            Assert.Equal(other, DATADRIVE)
+            Assert.True(File.Exists(Path.Combine(other, "ZootDB3.$$$")))
+            Assert.Equal("records", File.ReadAllText(Path.Combine(other, "業務記録3.mdb")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Browse_DriveSansyoWritesThePickedFolderIntoItsBox()
         Dim picked = Path.GetDirectoryName(HomeFile("物件データ", "確認申請.txt"))
         File.WriteAllText(Path.Combine(picked, "確認申請.txt"), "")
