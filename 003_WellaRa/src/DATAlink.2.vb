@@ -313,7 +313,7 @@ Partial Public Class DATAlink
             Exit Sub
         End If
 
-        ' Cleared before the confirmation below, so it stays False even if the close is then
+        ' Cleared before the confirmation below, and set back to True if the close is then
         ' cancelled.
         DATAlinkFormChk = False
 
@@ -439,6 +439,7 @@ Partial Public Class DATAlink
 
                 Case Else
                     e.Cancel = True
+                    DATAlinkFormChk = True
                     Exit Sub
             End Select
         End If
@@ -502,7 +503,7 @@ Partial Public Class DATAlink
             ListView1.Width = 305
             DriveListBox2.Width = 177
             DirListBox2.Width = 177
-            ListView2.Top = 395
+            ListView2.Top = DriveListBox2.Top
             ListView2.Left = 191
             ListView2.Width = 305
         Else
