@@ -210,6 +210,7 @@ Partial Public Class DATAlink
                 path_title_sub = DRIVE_PATH & "\" & FileListBox1.Items(X - 1).ToString
                 icon = System.Drawing.Icon.ExtractAssociatedIcon(path_title_sub)
                 ImageList1.Images.Add(icon.ToBitmap)
+                icon.Dispose()
             Next X
         End If
 
@@ -228,7 +229,7 @@ Partial Public Class DATAlink
                 ' comparison of the times then follows time order.
                 FILE_TIME1 = VB.Left(FILE_TIME1, 10) & " 0" & Mid(FILE_TIME1, 12)
             End If
-            ' The name comes first here, for the by-name order. It is split back out at the first
+            ' The name comes first here, for the by-name order. It is split back out at the last
             ' ";".
             FILE_NAME2 = FILE_NAME1 & ";" & FILE_TIME1     'ver1.043
             '通常の並び
@@ -265,22 +266,22 @@ Partial Public Class DATAlink
         If (Radio名前.Checked = True) Then
             If Radio昇順.Checked = True Then
                 For cnt1 = 0 To ListBox1.Items.Count - 1
-                    FileNamex = VB.Left(ListBox1.Items(cnt1).ToString, InStr(ListBox1.Items(cnt1).ToString, ";") - 1)
+                    FileNamex = VB.Left(ListBox1.Items(cnt1).ToString, InStrRev(ListBox1.Items(cnt1).ToString, ";") - 1)
                     ' The icon index is looked up by the same last-4-character key used when the
                     ' icons were loaded. When Check画像 is off, ListBox3 is empty, this returns -1,
                     ' and the item shows no image.
                     Ziku = ListBox3.FindStringExact(VB.Right(FileNamex, 4))
                     ListView1.Items.Add(FileNamex, Ziku)
-                    ListView1.Items(cnt1).SubItems.Add(Mid(ListBox1.Items(cnt1).ToString, InStr(ListBox1.Items(cnt1).ToString, ";") + 1))
+                    ListView1.Items(cnt1).SubItems.Add(Mid(ListBox1.Items(cnt1).ToString, InStrRev(ListBox1.Items(cnt1).ToString, ";") + 1))
                 Next
             ElseIf Radio降順.Checked = True Then
                 ' The loop walks the buffer backwards while the ListView items are appended
                 ' forwards. So the item just added sits at Count - 1 - cnt1, not at cnt1.
                 For cnt1 = ListBox1.Items.Count - 1 To 0 Step -1
-                    FileNamex = VB.Left(ListBox1.Items(cnt1).ToString, InStr(ListBox1.Items(cnt1).ToString, ";") - 1)
+                    FileNamex = VB.Left(ListBox1.Items(cnt1).ToString, InStrRev(ListBox1.Items(cnt1).ToString, ";") - 1)
                     Ziku = ListBox3.FindStringExact(VB.Right(FileNamex, 4))
                     ListView1.Items.Add(FileNamex, Ziku)
-                    ListView1.Items(ListBox1.Items.Count - 1 - cnt1).SubItems.Add(Mid(ListBox1.Items(cnt1).ToString, InStr(ListBox1.Items(cnt1).ToString, ";") + 1))
+                    ListView1.Items(ListBox1.Items.Count - 1 - cnt1).SubItems.Add(Mid(ListBox1.Items(cnt1).ToString, InStrRev(ListBox1.Items(cnt1).ToString, ";") + 1))
                 Next
             End If
         Else
@@ -301,6 +302,7 @@ Partial Public Class DATAlink
             End If
         End If
 L0:
+        If Err.Number <> 0 Then MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
@@ -419,6 +421,7 @@ L0:
                 path_title_sub = DRIVE_PATH2 & "\" & FileListBox2.Items(X - 1).ToString
                 icon = System.Drawing.Icon.ExtractAssociatedIcon(path_title_sub)
                 ImageList3.Images.Add(icon.ToBitmap)
+                icon.Dispose()
             Next X
         End If
         'FileListBox2に "FILE_NAME" 'DirListBox2は ChangeでFileName未だ得られず
@@ -463,17 +466,17 @@ L0:
         If (Radio名前2.Checked = True) Then
             If Radio昇順2.Checked = True Then
                 For cnt1 = 0 To ListBox11.Items.Count - 1
-                    FileNamex = VB.Left(ListBox11.Items(cnt1).ToString, InStr(ListBox11.Items(cnt1).ToString, ";") - 1)
+                    FileNamex = VB.Left(ListBox11.Items(cnt1).ToString, InStrRev(ListBox11.Items(cnt1).ToString, ";") - 1)
                     Ziku = ListBox13.FindStringExact(VB.Right(FileNamex, 4))
                     ListView2.Items.Add(FileNamex, Ziku)
-                    ListView2.Items(cnt1).SubItems.Add(Mid(ListBox11.Items(cnt1).ToString, InStr(ListBox11.Items(cnt1).ToString, ";") + 1))
+                    ListView2.Items(cnt1).SubItems.Add(Mid(ListBox11.Items(cnt1).ToString, InStrRev(ListBox11.Items(cnt1).ToString, ";") + 1))
                 Next
             ElseIf Radio降順2.Checked = True Then
                 For cnt1 = ListBox11.Items.Count - 1 To 0 Step -1
-                    FileNamex = VB.Left(ListBox11.Items(cnt1).ToString, InStr(ListBox11.Items(cnt1).ToString, ";") - 1)
+                    FileNamex = VB.Left(ListBox11.Items(cnt1).ToString, InStrRev(ListBox11.Items(cnt1).ToString, ";") - 1)
                     Ziku = ListBox13.FindStringExact(VB.Right(FileNamex, 4))
                     ListView2.Items.Add(FileNamex, Ziku)
-                    ListView2.Items(ListBox11.Items.Count - 1 - cnt1).SubItems.Add(Mid(ListBox11.Items(cnt1).ToString, InStr(ListBox11.Items(cnt1).ToString, ";") + 1))
+                    ListView2.Items(ListBox11.Items.Count - 1 - cnt1).SubItems.Add(Mid(ListBox11.Items(cnt1).ToString, InStrRev(ListBox11.Items(cnt1).ToString, ";") + 1))
                 Next
             End If
         Else
@@ -494,6 +497,7 @@ L0:
             End If
         End If
 L0:
+        If Err.Number <> 0 Then MsgBox(Err.Description)
     End Sub
 
     ''' <summary>
