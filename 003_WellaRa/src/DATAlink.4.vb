@@ -144,7 +144,12 @@ L1:
                     Exit Sub
                 End If
                 ' RenameFile takes a bare name, not a path, so the file stays in DRIVE_PATH.
-                My.Computer.FileSystem.RenameFile(DRIVE_PATH + "\" + strTargetFileName, FILENAME)
+                Try
+                    My.Computer.FileSystem.RenameFile(DRIVE_PATH + "\" + strTargetFileName, FILENAME)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End Try
                 MessageBox.Show("ファイル名を変更しました。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 re_flesh()
             End If
@@ -188,6 +193,7 @@ L1:
             Exit Sub
         Else
             Dim S_ファイル名 As String
+            If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
             S_ファイル名 = Dir(DRIVE_PATH + "\" + strTargetFileName, FileAttribute.Normal)
             If S_ファイル名 <> "" Then
                 If MessageBox.Show("選択されているファイルを削除します。" + vbCr + vbCr + "よろしいですか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
@@ -554,11 +560,12 @@ L1:
             'ListBox4の内容を単一化する
             FolderPath = ListBox4.Items(L).ToString '通常用の_MATOMEと退避フォルダー
             ChanGoMoji = ListBox4.Items(L).ToString
-            ' Strips up to 11 leading folder parts, leaving the bare file name, e.g. "x.txt".
-            For K = 0 To 10 'Exit for
+            ' Strips every leading folder part, leaving the bare file name, e.g. "x.txt".
+            For K = 0 To Len(ChanGoMoji) 'Exit for
                 If InStr(ChanGoMoji, "\") = 0 Then Exit For
                 ChanGoMoji = Mid(ChanGoMoji, InStr(ChanGoMoji, "\") + 1)
             Next K
+            If Directory.Exists(FolderPath) Then Continue For
             ' A name not yet in the target folder is copied without any prompt, whatever the mode.
             If Dir(filePath + "\" + ChanGoMoji, FileAttribute.Normal) = "" Then
                 File.Copy(FolderPath, filePath + "\" + ChanGoMoji)
@@ -578,9 +585,9 @@ L1:
                                     KAKUNIN_MODO = 2
                                 End If
                             End If
-                            ' Creation times are compared, not last-write times. Continue For
+                            ' Last-write times are compared, not creation times. Continue For
                             ' moves on to the next dropped item when the source is not newer.
-                            If File.GetCreationTime(FolderPath) <= File.GetCreationTime(filePath + "\" + ChanGoMoji) Then Continue For
+                            If File.GetLastWriteTime(FolderPath) <= File.GetLastWriteTime(filePath + "\" + ChanGoMoji) Then Continue For
                             File.Copy(FolderPath, filePath + "\" + ChanGoMoji, True)
                         Case System.Windows.Forms.DialogResult.No
                             If ListBox4.Items.Count > 1 Then
@@ -598,14 +605,14 @@ L1:
                     End Select
                 Else
                     If KAKUNIN_MODO = 1 Then
-                        If File.GetCreationTime(FolderPath) > File.GetCreationTime(filePath + "\" + ChanGoMoji) Then
+                        If File.GetLastWriteTime(FolderPath) > File.GetLastWriteTime(filePath + "\" + ChanGoMoji) Then
                             File.Copy(FolderPath, filePath + "\" + ChanGoMoji, True)
                         End If
                     ElseIf KAKUNIN_MODO = 2 Then
                         If MessageBox.Show(ChanGoMoji & vbCr & "同名のファイルがあります。" & vbCr & vbCr & _
                                    "ファイルのタイムスタンプが新しい場合、" + vbCr + "複写しますか？", _
                                     "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                            If File.GetCreationTime(FolderPath) > File.GetCreationTime(filePath + "\" + ChanGoMoji) Then
+                            If File.GetLastWriteTime(FolderPath) > File.GetLastWriteTime(filePath + "\" + ChanGoMoji) Then
                                 File.Copy(FolderPath, filePath + "\" + ChanGoMoji, True)
                             End If
                         End If

@@ -201,6 +201,21 @@ Public Class DATAlinkTests
     End Sub
 
     <Fact>
+    Public Sub Delete_WithAnotherRowTicked_DeletesTheSelectedFile()
+        Dim a = Folder("a", "x.txt", "y.doc", "z.xls")
+        Using d As New Dialogs()
+            Dim f = OpenWorks("A;" & a)
+            ClickRow(f.ListView1, "x.txt")
+            f.ListView1.Items(1).Checked = True
+            ClickRow(f.ListView1, "z.xls")
+            d.Answer(DialogResult.Yes)
+            f.Button削除.PerformClick()
+            Assert.True(File.Exists(Path.Combine(a, "x.txt")))
+            Assert.False(File.Exists(Path.Combine(a, "z.xls")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DoubleClick_HandsThePlainFileToTheOpener_InEitherPane()
         Dim a = Folder("a", "作業 報告's.txt", "x.txt"), b = Folder("b", "y.doc")
         Using d As New Dialogs(), errs As New Errors(), opener As New Opener()
@@ -247,6 +262,17 @@ Public Class DATAlinkTests
             Drop(f.ListView2, DRIVE_PATH & "\new.txt")
             Assert.True(File.Exists(Path.Combine(b, "new.txt")))
             Assert.Equal({"new.txt"}, Names(f.ListView2))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DropIn_AFolderWithAFile_CopiesTheFile()
+        Dim src = Folder("src", "new.txt")
+        Dim a = Folder("a")
+        Using d As New Dialogs()
+            Dim f = OpenWorks("A;" & a)
+            Drop(f.ListView1, Folder("src/sub", "in-sub.txt"), Path.Combine(src, "new.txt"))
+            Assert.Equal({"new.txt"}, Names(f.ListView1))
         End Using
     End Sub
 
