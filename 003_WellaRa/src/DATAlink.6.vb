@@ -7,7 +7,7 @@ Partial Public Class DATAlink
     ''' <summary>
     ''' Starts a copy drag of files from DRIVE_PATH once the left button has moved past the system
     ''' drag threshold from the stored press point. Ticked items, up to 50, are dragged if any
-    ''' exist; otherwise a single selected item is dragged. All ticks and selections are cleared
+    ''' exist; otherwise the selected items are dragged. All ticks and selections are cleared
     ''' afterwards.
     ''' </summary>
     Private Sub ListView1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseMove
@@ -65,6 +65,16 @@ Partial Public Class DATAlink
                                 If iY = 50 Then Exit For
                             End If
                         Next
+                    ElseIf ListView1.SelectedItems.Count > 1 Then
+                        ' Several rows selected with nothing ticked: their paths, capped at 50.
+                        iY = 0
+                        For iX = 0 To ListView1.SelectedItems.Count - 1
+                            sFilesx(iY) = DRIVE_PATH & "\" & ListView1.SelectedItems.Item(iX).Text
+                            iY += 1
+                            If iY = 50 Then Exit For
+                        Next
+                    Else
+                        Exit Sub
                     End If
 
                     ' The buffer has 101 slots, but only the first iY hold paths. These lines copy
