@@ -78,6 +78,19 @@ Partial Public Class DATAlink
                         End If
                     Next
 
+                ElseIf ListView2.SelectedItems.Count > 1 Then
+
+                    ' Several rows selected with nothing ticked: the selected paths fill fann in
+                    ' the same way, capped at 50.
+                    z = 0
+                    For x = 0 To ListView2.SelectedItems.Count - 1
+                        fann(z) = DRIVE_PATH2 + "\" + ListView2.SelectedItems.Item(x).Text
+                        z = z + 1
+                        If z = 50 Then : Exit For
+                        End If
+                    Next
+                Else
+                    Exit Sub
                 End If
 
 
