@@ -240,7 +240,7 @@ Partial Public Class DATAlink
             strSetubi = InputBox("変更する物件名を入力してください。", "物件名変更", PitemSelected)
 
             ' InputBox returns "" on Cancel as well as on empty input, so both keep the old name.
-            If strSetubi = "" Then
+            If Trim(strSetubi) = "" Then
                 MessageBox.Show("物件名は、変更されません。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             ElseIf Trim(strSetubi) = PitemSelected Then

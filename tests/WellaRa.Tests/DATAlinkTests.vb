@@ -394,6 +394,19 @@ Public Class DATAlinkTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ProjectList_RenameToBlanks_KeepsTheName()
+        Dim a = Folder("a", "x.txt"), b = Folder("b", "y.txt"), c = Folder("c", "z.txt")
+        Using d As New Dialogs(), input As New InputAnswer("   ")
+            Dim f = OpenWorks("A;" & a, "B;" & b, "C;" & c)
+            f.Button物件編集.PerformClick()
+            f.ListBox物件削除.SelectedIndex = 1
+            f.Button物件名変更.PerformClick()
+            Assert.True(d.Saw("物件名は、変更されません"))
+            Assert.Equal({"A", "B", "C"}, f.ListBox物件削除.Items.Cast(Of String)().ToArray())
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("ButtonＤＡＴＡ", "DBnomoto")>
     <InlineData("Button検索", "DBkensaku")>
