@@ -21,6 +21,7 @@ Public Class DBgyosya
     ''' clicked, and those calls then send empty strings.
     ''' </summary>
     Dim DBgyoWork(4) As String
+    Dim HeightWork As Integer
     ''' <summary>
     ''' IDO1_chk is true while the reorder toggle is on. IDO2_chk is true after the first
     ''' double-click has cut an item and the target is still awaited.
@@ -125,6 +126,7 @@ Public Class DBgyosya
 
         ' Fixed height for the reorder view. FormClosing saves it only if the form closes in this
         ' view.
+        HeightWork = Me.Height
         Me.Height = 388
 
         DataGrid業者.Visible = False
@@ -175,6 +177,7 @@ Public Class DBgyosya
         Dim SelectRow As Integer
         Dim i As Integer
 
+        If (DataGrid業者.CurrentCell Is Nothing) Then Exit Sub
         SelectRow = DataGrid業者.CurrentCell.RowIndex
 
         Text業者名.Text = DataGrid業者.Rows(SelectRow).Cells(0).Value.ToString
@@ -392,6 +395,7 @@ Public Class DBgyosya
         End If
 
         ＤＢ表示２()
+        DBgyoWork = New String() {Text業者名.Text, Text業者電話.Text, Text業者ＦＡＸ.Text, Text業者郵便番号.Text, Text業者住所.Text}
 
     End Sub
 
@@ -468,6 +472,7 @@ Public Class DBgyosya
         End If
 
         ＤＢ表示２()
+        DBgyoWork = New String() {Text業者名.Text, Text業者電話.Text, Text業者ＦＡＸ.Text, Text業者郵便番号.Text, Text業者住所.Text}
 
     End Sub
 
@@ -738,6 +743,7 @@ Public Class DBgyosya
         DataGrid業者.Visible = True
         GroupBox1.Visible = True
         GroupBox3.Visible = False
+        Me.Height = HeightWork
 
     End Sub
 

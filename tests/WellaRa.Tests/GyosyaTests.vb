@@ -90,6 +90,23 @@ Public Class GyosyaTests
     End Sub
 
     <Fact>
+    Public Sub Register_ThenUpdateTwice_ChangesTheNewEntryOnly()
+        Using d As New Dialogs()
+            Dim g = Sekou(Nomoto(d), "", "")
+            Register(g, d, "乙工務店", "06-2222-2222", "530-0001", "大阪府大阪市")
+            ClickRow(g, 0)
+            Register(g, d, "丙建設", "045-333-3333", "220-0001", "横浜市")
+            For Each address In {"横浜市西区", "横浜市中区"}
+                g.Text業者住所.Text = address
+                d.Answer(DialogResult.Yes)
+                g.Button業者更新.PerformClick()
+                Dialogs.Pump()
+            Next
+            Assert.Equal({"乙工務店|大阪府大阪市", "丙建設|横浜市中区"}, Sql("SELECT 施工業者名, 住所 FROM 施工業者"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Reorder_RewritesTheTableInListOrder()
         Using d As New Dialogs()
             Dim g = Sekou(Nomoto(d), "", "")
