@@ -202,7 +202,8 @@ Partial Class DBkankyo
         myADODAdapter.Fill(myTable)
 
         If myTable.Rows.Count > 0 Then
-            ' Yes replaces both databases with the blank DF templates from the program folder. No
+            ' Yes replaces both databases (the daily-report one only when it exists) with the blank
+            ' DF templates from the program folder. No
             ' leads to a second prompt, where Yes appends to the current data and No exits without
             ' changes.
             If MessageBox.Show("現在使用しているデータベースを初期化して、" & vbCr & _
@@ -212,9 +213,11 @@ Partial Class DBkankyo
                 ' The templates are checked before anything is deleted: without one, the data stays.
                 If Dir(Application.StartupPath & "\業務記録3DF.mdb") = "" OrElse Dir(Application.StartupPath & "\業務日報ＤＢ3DF.mdb") = "" Then GoTo Err
                 Kill(DATADRIVE & "\業務記録3.mdb")
-                Kill(DATADRIVE & "\業務日報ＤＢ3.mdb")
                 System.IO.File.Copy(Application.StartupPath & "\業務記録3DF.mdb", DATADRIVE & "\業務記録3.mdb")
-                System.IO.File.Copy(Application.StartupPath & "\業務日報ＤＢ3DF.mdb", DATADRIVE & "\業務日報ＤＢ3.mdb")
+                If Dir(DATADRIVE & "\業務日報ＤＢ3.mdb") <> "" Then
+                    Kill(DATADRIVE & "\業務日報ＤＢ3.mdb")
+                    System.IO.File.Copy(Application.StartupPath & "\業務日報ＤＢ3DF.mdb", DATADRIVE & "\業務日報ＤＢ3.mdb")
+                End If
             ElseIf MessageBox.Show("現在使用しているデータベースに追加して、" & vbCr & _
                                    "インポートします。" & vbCr & vbCr & _
                                    "よろしいですか？" & vbCr, "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then

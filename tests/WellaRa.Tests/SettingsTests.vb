@@ -358,4 +358,19 @@ Public Class SettingsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Import_Reset_WithoutTheDailyReportIndex_KeepsTheRecords()
+        Dim folder = ExportFolder()
+        Using d As New Dialogs()
+            Dim k = OpenKankyo()
+            d.Answer(DialogResult.OK, DialogResult.Yes)
+            Import(k, folder)
+            File.Delete(Path.Combine(Kihon, "業務日報ＤＢ3.mdb"))     'a user who keeps no daily reports
+            d.Answer(DialogResult.OK, DialogResult.Yes)
+            Import(k, folder)
+            Assert.False(d.Saw("変換中に、エラーが生じました"))
+            Assert.Equal({"E-001"}, Sql("SELECT 設計番号 FROM 業務記録"))
+        End Using
+    End Sub
+
 End Class
