@@ -25,6 +25,8 @@ Partial Public Class DBkankyo
 
         Exit Sub
 ErrorTrap:
+        If Kensaku IsNot Nothing Then Kensaku.Dispose()
+        If CN IsNot Nothing Then CN.Dispose()
         HenkanChk = True
     End Sub
 
@@ -61,6 +63,8 @@ ErrorTrap:
 ' Any failure above, including the DBNull copy, lands here; the error is not rethrown, only
 ' flagged in HenkanChk.
 ErrorTrap:
+        If Kensaku IsNot Nothing Then Kensaku.Dispose()
+        If CN IsNot Nothing Then CN.Dispose()
         HenkanChk = True
     End Sub
 
@@ -91,6 +95,8 @@ ErrorTrap:
 
         Exit Sub
 ErrorTrap:
+        If Kensaku IsNot Nothing Then Kensaku.Dispose()
+        If CN IsNot Nothing Then CN.Dispose()
         HenkanChk = True
     End Sub
 
@@ -122,6 +128,8 @@ ErrorTrap:
 
         Exit Sub
 ErrorTrap:
+        If Kensaku IsNot Nothing Then Kensaku.Dispose()
+        If CN IsNot Nothing Then CN.Dispose()
         HenkanChk = True
     End Sub
 
@@ -183,6 +191,8 @@ ErrorTrap:
 
         Exit Sub
 ErrorTrap:
+        If Kensaku IsNot Nothing Then Kensaku.Dispose()
+        If CN IsNot Nothing Then CN.Dispose()
         HenkanChk = True
     End Sub
 
