@@ -507,6 +507,7 @@ ThirdRtn:
     Private Sub DataGrid検索_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid検索.CellClick
 
         Dim NoR As Integer
+        If DataGrid検索.CurrentCell Is Nothing Then Exit Sub
         NoR = DataGrid検索.CurrentCell.RowIndex
 
         ' The bookmark follows the clicked row, so the next reload reselects it.
@@ -621,7 +622,7 @@ ErrorRtn:
         'プリンターが実際に存在するかのチェック
         If Comboプリンター.Items.Count > 0 Then
             For i = 0 To Comboプリンター.Items.Count - 1
-                If InStr(Comboプリンター.Items(i).ToString, pinsatu) > 0 Then
+                If Comboプリンター.Items(i).ToString = pinsatu Then
                     GoTo ExitLine1
                 End If
             Next
@@ -742,6 +743,11 @@ ErrorRtn:
 
     End Sub
 
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        PeNo = 0
+        PeCount = 0
+    End Sub
+
     Private Sub 検索印刷(ByVal g As Graphics)
         Dim f As Font
         Dim i As Integer
@@ -765,6 +771,7 @@ ErrorRtn:
 
         Dim n As New Pen(ColorTranslator.FromOle(RGB(0, 0, 0)))
         Dim hatin As New SolidBrush(ColorTranslator.FromOle(RGB(0, 0, 0)))
+        Dim sf As New StringFormat
         'Rearrange Drawing Coordinate
         '      X --->>>
         '      Y
@@ -794,6 +801,7 @@ ErrorRtn:
         End If
 
         FontSize1 = 14
+        f.Dispose()
         f = New Font(InsatuFont, FontSize1, FontStyle.Regular)
 
         Dim sizeF As System.Drawing.SizeF
@@ -801,19 +809,20 @@ ErrorRtn:
         ' The heading is drawn only when KankyoSettei(0) is set, bottom-aligned at Pm2 + 9.
         If KankyoSettei(0) <> "" Then
             drawstr = KankyoSettei(0) & "のＤＢ"
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 20
             Ya = Pm2 + 9 - sizeF.Height
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
         End If
 
         FontSize1 = 8
+        f.Dispose()
         f = New Font(InsatuFont, FontSize1, FontStyle.Regular)
 
         ' "D" is the current culture's long date format.
         drawstr = "印刷：" & PdateP.ToString("D")
 
-        sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+        sizeF = g.MeasureString(drawstr, f, 5000, sf)
         Xa = Pm1 + 145
         Ya = Pm2 + 9 - sizeF.Height
         g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -832,7 +841,7 @@ ErrorRtn:
 
 
             drawstr = "設計番号"
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
 
             Xa = Pm1
             ' Each text line is centred vertically on Y using the height of the string measured
@@ -840,7 +849,7 @@ ErrorRtn:
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
             drawstr = "受付年月日"
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 20
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -863,7 +872,7 @@ ErrorRtn:
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
 
             drawstr = "完了年月日"    '変更点2-2
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 74
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -884,7 +893,7 @@ ErrorRtn:
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
 
             drawstr = "中断年月日"   '変更点2-2
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 128
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -914,7 +923,7 @@ ErrorRtn:
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
 
             drawstr = "工事名称："
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 20
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -924,7 +933,7 @@ ErrorRtn:
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
 
             drawstr = "主要用途："
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 128
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -936,7 +945,7 @@ ErrorRtn:
             Y = Y + 4
 
             drawstr = "建築場所："
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 20
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -946,7 +955,7 @@ ErrorRtn:
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
 
             drawstr = "主要構造："
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 128
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -959,7 +968,7 @@ ErrorRtn:
 
 
             drawstr = "建築主名："
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 20
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -969,7 +978,7 @@ ErrorRtn:
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
 
             drawstr = "元請業者："
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 128
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -981,7 +990,7 @@ ErrorRtn:
             Y = Y + 4
 
             drawstr = "工事面積："
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 20
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -991,18 +1000,18 @@ ErrorRtn:
                 drawstr = ""
             Else
                 drawstr = Format(Val(TDR.Cells(10).Value.ToString), "#,###,##0.00")
-                sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+                sizeF = g.MeasureString(drawstr, f, 5000, sf)
                 Xa = Pm1 + 57 - sizeF.Width
                 Ya = Y - sizeF.Height / 2
                 g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
                 drawstr = "㎡"
-                sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+                sizeF = g.MeasureString(drawstr, f, 5000, sf)
                 Xa = Pm1 + 60
                 Ya = Y - sizeF.Height / 2
                 g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
             End If
             drawstr = "施工業者："
-            sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+            sizeF = g.MeasureString(drawstr, f, 5000, sf)
             Xa = Pm1 + 128
             Ya = Y - sizeF.Height / 2
             g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
@@ -1020,13 +1029,19 @@ ErrorRtn:
         Next
 
         FontSize1 = 12
+        f.Dispose()
         f = New Font(InsatuFont, FontSize1, FontStyle.Regular)
         ' The page number reads "- 1 -" and so on, centred within the 180 mm width.
         drawstr = "- " & CStr(PeCount + 1) & " -"
-        sizeF = g.MeasureString(drawstr, f, 5000, New StringFormat)
+        sizeF = g.MeasureString(drawstr, f, 5000, sf)
         Xa = (Pm1 + ((180 - sizeF.Width) / 2))
         Ya = Pm2 + 260
         g.DrawString(drawstr, f, Brushes.Black, Xa, Ya)
+
+        f.Dispose()
+        sf.Dispose()
+        hatin.Dispose()
+        n.Dispose()
 
     End Sub
 
