@@ -133,9 +133,8 @@ L0:
         Dim P As Integer
         If Comboプリンター.Items.Count > 0 Then
             For P = 0 To Comboプリンター.Items.Count - 1
-                ' This is a substring match, so a typed name that is part of any listed printer
-                ' name is accepted.
-                If InStr(Comboプリンター.Items(P).ToString, pinsatu) > 0 Then
+                ' The typed name must match a listed printer name exactly, ignoring case.
+                If String.Compare(Comboプリンター.Items(P).ToString, pinsatu, True) = 0 Then
                     GoTo L0
                 End If
             Next
@@ -166,6 +165,10 @@ L0:
         MessageBox.Show("選択したプリンターでは、" & vbCr & "Ａ４版に印刷できません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Exit Sub
 L1:
+        ' One copy is forced, and A4 portrait is set before any page is drawn.
+        PrintDocument1.PrinterSettings.Copies = 1
+        PrintDocument1.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
+        PrintDocument1.DefaultPageSettings.Landscape = False
         PrOffsetX = 0
         PrOffsetY = 0
         With Me
@@ -178,10 +181,6 @@ L1:
             .PrHeight = Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Height * 0.254, 0)
         End With
 
-        ' One copy is forced, and A4 portrait is set before any page is drawn.
-        PrintDocument1.PrinterSettings.Copies = 1
-        PrintDocument1.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
-        PrintDocument1.DefaultPageSettings.Landscape = False
         PeNo = 0
         KanryoUmuChk = False
 
