@@ -166,18 +166,20 @@ Partial Public Class DBnomoto
         cmd.Parameters.AddWithValue("@設計番号", Trim(Text設計番号.Text))
         cmd.Parameters.AddWithValue("@工事名称", Trim(Text工事名称.Text))
 
-        '接続を開く
-        cn.Open()
+        Try
+            '接続を開く
+            cn.Open()
 
-        'レコードの追加開始
-        cmd.ExecuteNonQuery()
+            'レコードの追加開始
+            cmd.ExecuteNonQuery()
 
-        '接続を閉じる
-        cn.Close()
-
-        'リソースを解放する
-        cmd.Dispose()
-        cn.Dispose()
+            '接続を閉じる
+            cn.Close()
+        Finally
+            'リソースを解放する
+            cmd.Dispose()
+            cn.Dispose()
+        End Try
 
     End Sub
 
