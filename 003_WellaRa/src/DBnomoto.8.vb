@@ -45,8 +45,11 @@ Partial Public Class DBnomoto
             ' File number 1 is also used by the label work file, so it must be closed before any
             ' other handler opens it.
             FileOpen(1, strTopDir, OpenMode.Binary, OpenAccess.Read)
-            FileGet(1, WorkDbData)
-            FileClose(1)
+            Try
+                FileGet(1, WorkDbData)
+            Finally
+                FileClose(1)
+            End Try
 
             For n = 1 To 88
                 ReadDbData(n) = WorkDbData(n)
@@ -85,7 +88,7 @@ Partial Public Class DBnomoto
         strTopDir = DATADRIVE & "\" & strFileName
 
         dir_result = Dir(strTopDir, FileAttribute.Normal)
-        If Not dir_result = "" Then
+        If Not strFileName = "" AndAlso Not dir_result = "" Then
             If MessageBox.Show(strFileName & "　を削除します。" & vbCr & vbCr &
                                "よろしいですか？", "確認",
                                 MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
