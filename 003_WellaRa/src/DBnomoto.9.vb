@@ -44,6 +44,7 @@ Partial Public Class DBnomoto
         With DataGrid印刷.Rows(PeNo)
             'タイトル
             Fontsize = 14.0#
+            Font.Dispose()
             Font = New Font(InsatuFont, Fontsize, FontStyle.Regular)
             Dim Mojiretu = "業 務 記 録 台 帳"
             ' The 5000 mm layout width keeps single-line labels from wrapping during measurement.
@@ -56,6 +57,7 @@ Partial Public Class DBnomoto
 
             ' 8 pt is used for all remaining text, including the print date.
             Fontsize = 8.0#
+            Font.Dispose()
             Font = New Font(InsatuFont, Fontsize, FontStyle.Regular)
             Mojiretu = "NO. " & .Cells(80).Value.ToString
             TitleSize = g.MeasureString(Mojiretu, Font, 5000, sf)
@@ -920,6 +922,10 @@ Partial Public Class DBnomoto
             Yo2 = Yw1 + 1
             g.DrawString(Mojiretu, Font, Brushes.Black, Xo2, Yo2)
         End With
+        Font.Dispose()
+        Pen1.Dispose()
+        B01.Dispose()
+        sf.Dispose()
     End Sub
 #End Region
 
