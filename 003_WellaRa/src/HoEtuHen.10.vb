@@ -179,6 +179,7 @@ Partial Public Class HoEtuHen
             ' The font goes back to 9 pt at the top of each row because branches below leave it at
             ' 6 or 8 pt.
             FontSize = 9
+            myFont.Dispose()
             myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
             ' InjiTop moves 6 mm to the row's centre line here and another 6 mm to its bottom rule
             ' at WorkDataflg, so every text offset below is measured from the row centre.
@@ -273,8 +274,8 @@ Partial Public Class HoEtuHen
                 TextHenkanMoji = strPrint
                 text_moji = 12
                 TextHenkan()
-                ' Only the first three lines returned in SyokenPrint are drawn.
-                If SyokenPrintCount > 3 Then SyokenPrintCount = 3
+                ' Only the first four lines returned in SyokenPrint are drawn.
+                If SyokenPrintCount > 4 Then SyokenPrintCount = 4
                 If SyokenPrintCount = 1 Then
                     strSize1 = g.MeasureString(SyokenPrint(0), myFont, 3000, sf)
                     sx = PLeft + 2
@@ -296,6 +297,7 @@ Partial Public Class HoEtuHen
                     Next
                 Else
                     FontSize = 8
+                    myFont.Dispose()
                     myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
                     For syo_i = 1 To SyokenPrintCount
                         strSize1 = g.MeasureString(SyokenPrint(syo_i - 1), myFont, 3000, sf)
@@ -308,6 +310,7 @@ Partial Public Class HoEtuHen
                 GoTo SyozokuSyokenEnd
             End If
             FontSize = 9
+            myFont.Dispose()
             myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
             If work_hoka1 <> "" And work_hoka2 <> "" And work_hoka3 = "" And work_hoka4 = "" Then
                 strPrint = work_hoka1
@@ -339,6 +342,7 @@ Partial Public Class HoEtuHen
                 g.DrawString(strPrint, myFont, Brushes.Black, sx, sy)
             Else
                 FontSize = 8
+                myFont.Dispose()
                 myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
                 strPrint = work_hoka1
                 strSize1 = g.MeasureString(strPrint, myFont, 3000, sf)
@@ -364,6 +368,7 @@ Partial Public Class HoEtuHen
 SyozokuSyokenEnd:
             '建築物所在地
             FontSize = 9
+            myFont.Dispose()
             myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
             strPrint = HoWorkData(ziko, 4)
             strSize1 = g.MeasureString(strPrint, myFont, 3000, sf)
@@ -388,6 +393,7 @@ SyozokuSyokenEnd:
                 g.DrawString(work_hoka2, myFont, Brushes.Black, sx, sy)
             Else
                 FontSize = 6
+                myFont.Dispose()
                 myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
                 TextHenkanMoji = HoWorkData(ziko, 8)
                 text_moji = 28
@@ -413,9 +419,11 @@ SyozokuSyokenEnd:
             If System.Text.Encoding.Default.GetByteCount(HoWorkData(ziko, 9)) <= 12 And _
                       System.Text.Encoding.Default.GetByteCount(HoWorkData(ziko, 10)) <= 12 Then
                 FontSize = 9
+                myFont.Dispose()
                 myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
             Else
                 FontSize = 6
+                myFont.Dispose()
                 myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
             End If
 
@@ -443,9 +451,11 @@ SyozokuSyokenEnd:
             Else
                 If System.Text.Encoding.Default.GetByteCount(HoWorkData(ziko, 6)) <= 12 Then
                     FontSize = 9
+                    myFont.Dispose()
                     myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
                 Else
                     FontSize = 6
+                    myFont.Dispose()
                     myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
                 End If
                 strPrint = HoWorkData(ziko, 6)
@@ -458,9 +468,11 @@ SyozokuSyokenEnd:
             If System.Text.Encoding.Default.GetByteCount(work_hoka1) <= 12 And _
                        System.Text.Encoding.Default.GetByteCount(work_hoka2) <= 12 Then
                 FontSize = 9
+                myFont.Dispose()
                 myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
             Else
                 FontSize = 6
+                myFont.Dispose()
                 myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
             End If
             strPrint = work_hoka1
@@ -476,6 +488,7 @@ SyozokuSyokenEnd:
 
 END1:
             FontSize = 9
+            myFont.Dispose()
             myFont = New System.Drawing.Font(InsatuFont, FontSize, System.Drawing.FontStyle.Regular)
             strPrint = HoWorkData(ziko, 0)
             strSize1 = g.MeasureString(strPrint, myFont, 3000, sf)
@@ -523,6 +536,9 @@ WorkDataflg:
 
 ' This is reached both after normal completion and from any error.
 Free1:
+        If myFont IsNot Nothing Then myFont.Dispose()
+        If sf IsNot Nothing Then sf.Dispose()
+        If myPen IsNot Nothing Then myPen.Dispose()
         Exit Sub
     End Sub
 End Class
