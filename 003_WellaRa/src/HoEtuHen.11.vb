@@ -137,6 +137,7 @@ Partial Public Class HoEtuHen
         ' the data, so each row is 12 mm and the table is always 12 + 15 × 12 = 192 mm tall.
         For PenC = 15 * PejiNO To 14 + 15 * PejiNO
             FAAsize = 9
+            Faa.Dispose()
             Faa = New Font(InsatuFont, FAAsize, FontStyle.Regular)
             InjiTop = InjiTop + 6
             ' Text is drawn only for rows that exist in HoWorkData.
@@ -164,6 +165,7 @@ Partial Public Class HoEtuHen
                     g.DrawString(Mozi, Faa, Brushes.Black, MojiX, MojiY)
                 Else
                     FAAsize = 6
+                    Faa.Dispose()
                     Faa = New Font(InsatuFont, FAAsize, FontStyle.Regular)
 
                     Mozi = "＊"
@@ -185,6 +187,7 @@ Partial Public Class HoEtuHen
                     Next J
                 End If
                 FAAsize = 6
+                Faa.Dispose()
                 Faa = New Font(InsatuFont, FAAsize, FontStyle.Regular)
                 '【10進数変換ユニット】
                 数字HenkanMoji = HoWorkData(PenC, 5)
@@ -225,6 +228,7 @@ Partial Public Class HoEtuHen
                 ' Both values must be 9 characters or fewer to stay at 9 pt. Otherwise both drop
                 ' to 6 pt, each wrapped to at most two lines: name at -3.5 and -1 mm, use at +2,
                 ' or at +1.5 and +4 mm.
+                Faa.Dispose()
                 If Len(HoWorkData(PenC, 3)) <= 9 And Len(HoWorkData(PenC, 8)) <= 9 Then
                     FAAsize = 9
                     Faa = New Font(InsatuFont, FAAsize, FontStyle.Regular)
@@ -271,6 +275,7 @@ Partial Public Class HoEtuHen
                 ' Counted in bytes of Encoding.Default, so under a double-byte code page a
                 ' full-width character counts 2. The limit of 18 bytes allows 9 full-width
                 ' characters. One size is picked for both lines so they match.
+                Faa.Dispose()
                 If System.Text.Encoding.Default.GetByteCount(HoWorkData(PenC, 9)) <= 18 And System.Text.Encoding.Default.GetByteCount(HoWorkData(PenC, 10)) <= 18 Then
                     FAAsize = 9
                     Faa = New Font(InsatuFont, FAAsize, FontStyle.Regular)
@@ -301,6 +306,7 @@ Partial Public Class HoEtuHen
                 Else
                     ' No space: a single line centred vertically, 9 pt up to 10 bytes. The GoTo
                     ' skips the two-line drawing.
+                    Faa.Dispose()
                     If System.Text.Encoding.Default.GetByteCount(HoWorkData(PenC, 6)) <= 10 Then
                         FAAsize = 9
                         Faa = New Font(InsatuFont, FAAsize, FontStyle.Regular)
@@ -315,8 +321,9 @@ Partial Public Class HoEtuHen
                     g.DrawString(Mozi, Faa, Brushes.Black, MojiX, MojiY)
                     GoTo NEXTGYO
                 End If
-                ' With Or, 9 pt is kept unless both parts exceed 10 bytes.
-                If System.Text.Encoding.Default.GetByteCount(x) <= 10 Or System.Text.Encoding.Default.GetByteCount(y) <= 10 Then
+                Faa.Dispose()
+                ' 9 pt is kept only when both parts are 10 bytes or fewer.
+                If System.Text.Encoding.Default.GetByteCount(x) <= 10 And System.Text.Encoding.Default.GetByteCount(y) <= 10 Then
                     FAAsize = 9
                     Faa = New Font(InsatuFont, FAAsize, FontStyle.Regular)
                 Else
@@ -337,6 +344,7 @@ NEXTGYO:
                 ' Start period on the top line with "～" right-aligned at PLeft + 169, and end
                 ' period on the bottom line.
                 FAAsize = 8
+                Faa.Dispose()
                 Faa = New Font(InsatuFont, FAAsize, FontStyle.Regular)
                 Mozi = HoWorkData(PenC, 0)
                 Size = g.MeasureString(Mozi, Faa, 3000, Keisuu)
@@ -375,6 +383,9 @@ NEXTGYO:
         Call g.DrawLine(p_Black, PLeft + 150, k, PLeft + 150, InjiTop)
 ' Any runtime error jumps here and ends drawing, leaving whatever was already drawn on the page.
 L1:    'エラー処理ルーチン
+        If Faa IsNot Nothing Then Faa.Dispose()
+        If Keisuu IsNot Nothing Then Keisuu.Dispose()
+        p_Black.Dispose()
     End Sub
 
 End Class
