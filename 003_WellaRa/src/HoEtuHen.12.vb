@@ -103,7 +103,7 @@ Partial Public Class HoEtuHen
             PrintText = "委 託 者"
         End If
         MySize = g.MeasureString(PrintText, FontN, 3000, MyStringFormat)
-        PRX = PLeft + 33.5 - MySize.Width / 2 : PRY = InjiTop - MySize.Height / 2
+        PRX = PLeft + 35.5 - MySize.Width / 2 : PRY = InjiTop - MySize.Height / 2
         g.DrawString(PrintText, FontN, Brushes.Black, PRX, PRY)
         PrintText = "建築物"
         MySize = g.MeasureString(PrintText, FontN, 3000, MyStringFormat)
@@ -143,7 +143,7 @@ Partial Public Class HoEtuHen
         For i = PejiNO * 15 To 14 + PejiNO * 15
             MojiSize = 9
             ' Resets to 9 pt because the previous row may have left the font at 6 or 8 pt.
-            FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+            FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
 
             InjiTop = InjiTop + 6
             ' Rows past the last record are left empty but still ruled, so the table always has
@@ -253,7 +253,7 @@ Partial Public Class HoEtuHen
                         Next
                     Else
                         MojiSize = 8
-                        FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                        FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                         For ix = 1 To SyokenPrintCount
                             MySize = g.MeasureString(SyokenPrint(ix - 1), FontN, 3000, MyStringFormat)
                             PRX = PLeft + 2 : PRY = InjiTop - 3.9 + 2.6 * (ix - 1) - MySize.Height / 2
@@ -265,7 +265,7 @@ Partial Public Class HoEtuHen
 
                 '作成した用語を印刷
                 MojiSize = 9
-                FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                 ' Two pieces print at ±1.5 mm and three at -3, 0 and +3 mm, all at 9 pt. Any other
                 ' combination, including four pieces, drops to 8 pt at a 2.6 mm pitch: -3.9, -1.3,
                 ' +1.3 and +3.9 mm.
@@ -293,7 +293,7 @@ Partial Public Class HoEtuHen
                     g.DrawString(PrintText, FontN, Brushes.Black, PRX, PRY)
                 Else
                     MojiSize = 8
-                    FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                    FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                     PrintText = GyoNo1
                     MySize = g.MeasureString(PrintText, FontN, 3000, MyStringFormat)
                     PRX = PLeft + 2 : PRY = InjiTop - 3.9 - MySize.Height / 2
@@ -314,7 +314,7 @@ Partial Public Class HoEtuHen
 0030:
                 ' Client column (index 2). Text starts 1 mm right of the divider at 23 mm.
                 MojiSize = 9
-                FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
 
                 PrintText = HoWorkData(i, 2)
                 If PrintText = "" Then GoTo 0036
@@ -339,7 +339,7 @@ Partial Public Class HoEtuHen
                     ' Longer clients drop to 6 pt and wrap at 20 characters. At most three lines
                     ' are printed, 2.5 mm apart, starting 3.5 mm above the middle.
                     MojiSize = 6
-                    FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                    FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                     PrintText = "＊"
                     ' "＊" is never drawn. It is measured only to get a 6 pt line height for
                     ' centring the wrapped lines.
@@ -359,7 +359,8 @@ Partial Public Class HoEtuHen
                 ' Location column: column 4 is followed by column 5 after 数字Henkan converts it.
                 ' The result is wrapped at 24 characters in 6 pt, with at most four lines.
                 MojiSize = 6
-                FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                MySize = g.MeasureString("＊", FontN, 3000, MyStringFormat)
                 数字HenkanMoji = HoWorkData(i, 5)
                 数字Henkan()
                 TextHenkanMoji = HoWorkData(i, 4) & 数字HenkanMoji
@@ -396,7 +397,7 @@ Partial Public Class HoEtuHen
                     ' Name (column 3) goes above and use (column 8) below, both at 9 pt, only when
                     ' each is 7 characters or fewer. If either is longer, both drop to 6 pt.
                     MojiSize = 9
-                    FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                    FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                     PrintText = HoWorkData(i, 3)
                     MySize = g.MeasureString(PrintText, FontN, 3000, MyStringFormat)
                     PRX = PLeft + 79 : PRY = InjiTop - 2.5 - MySize.Height / 2
@@ -410,7 +411,7 @@ Partial Public Class HoEtuHen
                     ' name fills the top half starting at -3.5 mm. The use fills the bottom half
                     ' starting at +1.5 mm, or sits at +2 mm when it fits on one line.
                     MojiSize = 6
-                    FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                    FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                     TextHenkanMoji = HoWorkData(i, 3)
                     text_moji = 20
                     Call TextHenkan()
@@ -444,10 +445,10 @@ Partial Public Class HoEtuHen
                     ' as Shift_JIS a full-width character counts 2 bytes, so 9 full-width
                     ' characters still fit.
                     MojiSize = 9
-                    FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                    FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                 Else
                     MojiSize = 6
-                    FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                    FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                 End If
                 '数値だけの引数
                 PrintText = HoWorkData(i, 9)
@@ -476,10 +477,10 @@ Partial Public Class HoEtuHen
                         ' A single-line entry stays at 9 pt up to 8 bytes and otherwise drops to 6
                         ' pt.
                         MojiSize = 9
-                        FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                        FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                     Else
                         MojiSize = 6
-                        FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                        FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                     End If
                     PrintText = HoWorkData(i, 6)
                     MySize = g.MeasureString(PrintText, FontN, 3000, MyStringFormat)
@@ -488,14 +489,14 @@ Partial Public Class HoEtuHen
                     GoTo 0070
                 End If
                 '行数が多い場合はフォントサイズと行間を変える
-                If System.Text.Encoding.Default.GetByteCount(GyoNo1) <= 8 Or System.Text.Encoding.Default.GetByteCount(GyoNo2) <= 8 Then
-                    ' Two lines keep 9 pt if either piece is 8 bytes or less. They shrink to 6 pt
-                    ' only when both pieces exceed 8 bytes.
+                If System.Text.Encoding.Default.GetByteCount(GyoNo1) <= 8 And System.Text.Encoding.Default.GetByteCount(GyoNo2) <= 8 Then
+                    ' Two lines keep 9 pt only if both pieces are 8 bytes or less. They shrink to 6 pt
+                    ' when either piece exceeds 8 bytes.
                     MojiSize = 9
-                    FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                    FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                 Else
                     MojiSize = 6
-                    FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                    FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                 End If
                 PrintText = GyoNo1
                 MySize = g.MeasureString(PrintText, FontN, 3000, MyStringFormat)
@@ -511,7 +512,7 @@ Partial Public Class HoEtuHen
                 ' right-aligned to end 0.5 mm past the table edge. The end (column 1) goes on the
                 ' lower line.
                 MojiSize = 8
-                FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
+                FontN.Dispose() : FontN = New Font(InsatuFont, MojiSize, FontStyle.Regular)
                 '西暦開始・終了年月の一般処理
                 PrintText = HoWorkData(i, 0)
                 MySize = g.MeasureString(PrintText, FontN, 3000, MyStringFormat)
@@ -556,6 +557,9 @@ Partial Public Class HoEtuHen
         g.DrawLine(Pen1, PLeft + 134, InjiHairetu, PLeft + 134, InjiTop)
         g.DrawLine(Pen1, PLeft + 152, InjiHairetu, PLeft + 152, InjiTop)
 0090:
+        If FontN IsNot Nothing Then FontN.Dispose()
+        If MyStringFormat IsNot Nothing Then MyStringFormat.Dispose()
+        If Pen1 IsNot Nothing Then Pen1.Dispose()
     End Sub
 
 End Class
