@@ -62,6 +62,7 @@ Partial Public Class HoEtuHen
         InjiTop += 10
 
         fontsize = 16
+        HoFont8.Dispose()
         HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
         textstr = "業　務　概　要　書"
         strSize = g.MeasureString(textstr, HoFont8, Len_Max, StrForm_S)
@@ -71,6 +72,7 @@ Partial Public Class HoEtuHen
         g.DrawString(textstr, HoFont8, Brushes.Black, PrintTextX, PrintTextY)
 
         fontsize = 9
+        HoFont8.Dispose()
         HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
 
 
@@ -161,6 +163,7 @@ Partial Public Class HoEtuHen
         For i = PejiNO * 15 To PejiNO * 15 + 14 Step 1
             fontsize = 9
             ' Reset to 9 pt each row because the previous row may have left a 6 pt font.
+            HoFont8.Dispose()
             HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
             InjiTop += 6
 
@@ -188,6 +191,7 @@ Partial Public Class HoEtuHen
                     g.DrawString(textstr, HoFont8, Brushes.Black, PrintTextX, PrintTextY)
                 Else
                     fontsize = 6
+                    HoFont8.Dispose()
                     HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                     ' The 6 pt height of this mark is the only measurement used to place the
                     ' wrapped lines.
@@ -215,6 +219,7 @@ Partial Public Class HoEtuHen
                 End If
 
                 fontsize = 9
+                HoFont8.Dispose()
                 HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                 textstr = HoWorkData(i, 4)
                 strSize = g.MeasureString(textstr, HoFont8, Len_Max, StrForm_S)
@@ -227,6 +232,7 @@ Partial Public Class HoEtuHen
                 ' wrapped at 6 pt.
                 If Len(HoWorkData(i, 3)) <= 9 And Len(HoWorkData(i, 8)) <= 9 Then
                     fontsize = 9
+                    HoFont8.Dispose()
                     HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                     textstr = HoWorkData(i, 3)  '名称
                     strSize = g.MeasureString(textstr, HoFont8, Len_Max, StrForm_S)
@@ -244,6 +250,7 @@ Partial Public Class HoEtuHen
 
                     fontsize = 6
                     'Rev1.3 2009/01/27
+                    HoFont8.Dispose()
                     HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                     TextHenkanMoji = HoWorkData(i, 3)
                     text_moji = 28
@@ -295,9 +302,11 @@ Partial Public Class HoEtuHen
                 ' share one font size so their two lines match.
                 If System.Text.Encoding.Default.GetByteCount(HoWorkData(i, 9)) <= 18 And System.Text.Encoding.Default.GetByteCount(HoWorkData(i, 10)) <= 18 Then
                     fontsize = 9
+                    HoFont8.Dispose()
                     HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                 Else
                     fontsize = 6
+                    HoFont8.Dispose()
                     HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                 End If
 
@@ -328,9 +337,11 @@ Partial Public Class HoEtuHen
 
                     If System.Text.Encoding.Default.GetByteCount(HoWorkData(i, 6)) <= 12 Then
                         fontsize = 9
+                        HoFont8.Dispose()
                         HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                     Else
                         fontsize = 6
+                        HoFont8.Dispose()
                         HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                     End If
                     textstr = HoWorkData(i, 6)
@@ -345,9 +356,11 @@ Partial Public Class HoEtuHen
                 ' Both halves share one size, shrinking to 6 pt if either exceeds 12 bytes.
                 If System.Text.Encoding.Default.GetByteCount(textstr2) <= 12 And System.Text.Encoding.Default.GetByteCount(textstr3) <= 12 Then
                     fontsize = 9
+                    HoFont8.Dispose()
                     HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                 Else
                     fontsize = 6
+                    HoFont8.Dispose()
                     HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
                 End If
 
@@ -366,6 +379,7 @@ tsuika_line:
 
                 ' The work type columns may have left 6 pt; the period column is always 9 pt.
                 fontsize = 9
+                HoFont8.Dispose()
                 HoFont8 = New Font(InsatuFont, fontsize, FontStyle.Regular)
 
                 ' Start of the period goes on the upper line and end on the lower. The "～" is
@@ -414,6 +428,9 @@ tsuika_line:
 
         '**********************************************************************
 ErrorHandle:
+        If Not HoFont8 Is Nothing Then HoFont8.Dispose()
+        If Not StrForm_S Is Nothing Then StrForm_S.Dispose()
+        If Not HoPen Is Nothing Then HoPen.Dispose()
 
     End Sub
 
