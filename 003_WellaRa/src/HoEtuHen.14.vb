@@ -185,11 +185,17 @@ Partial Public Class HoEtuHen
 
         KugiriM = 0
         FileOpen(1, KeiZen, OpenMode.Input)
-        Do Until EOF(1)
-            KugiriMoji(KugiriM) = LineInput(1)
-            KugiriM = KugiriM + 1
-        Loop
-        FileClose(1)
+        Try
+            Do Until EOF(1)
+                If KugiriM > UBound(KugiriMoji) Then
+                    Exit Do
+                End If
+                KugiriMoji(KugiriM) = LineInput(1)
+                KugiriM = KugiriM + 1
+            Loop
+        Finally
+            FileClose(1)
+        End Try
         Kill(TempPath & "TextHoRtuHenkan.txt")
 
         iti_moji_R0 = 0
@@ -343,7 +349,7 @@ TextHenkanSaisyori:
             UserFolder = System.Environment.GetFolderPath(Environment.SpecialFolder.Templates) & "\編集.DAT"
             ' The two branches differ only in where the scratch file is placed, so keep them in
             ' step.
-            If Directory.Exists(UserFolder) Then
+            If Directory.Exists(Path.GetDirectoryName(UserFolder)) Then
                 FileOpen(1, UserFolder, OpenMode.Output)
                 Print(1, Text編集欄.Text)
                 FileClose(1)
@@ -385,7 +391,7 @@ TextHenkanSaisyori:
 
             Combo業務の種類.Items.Clear()
             UserFolder = System.Environment.GetFolderPath(Environment.SpecialFolder.Templates) & "\編集.DAT"
-            If Directory.Exists(UserFolder) Then
+            If Directory.Exists(Path.GetDirectoryName(UserFolder)) Then
                 FileOpen(1, UserFolder, OpenMode.Output)
                 Print(1, Text編集欄.Text)
                 FileClose(1)
@@ -427,7 +433,7 @@ TextHenkanSaisyori:
 
             Combo業務従事者.Items.Clear()
             UserFolder = System.Environment.GetFolderPath(Environment.SpecialFolder.Templates) & "\編集.DAT"
-            If Directory.Exists(UserFolder) Then
+            If Directory.Exists(Path.GetDirectoryName(UserFolder)) Then
                 FileOpen(1, UserFolder, OpenMode.Output)
                 Print(1, Text編集欄.Text)
                 FileClose(1)
@@ -469,7 +475,7 @@ TextHenkanSaisyori:
 
             Combo業務委託先.Items.Clear()
             UserFolder = System.Environment.GetFolderPath(Environment.SpecialFolder.Templates) & "\編集.DAT"
-            If Directory.Exists(UserFolder) Then
+            If Directory.Exists(Path.GetDirectoryName(UserFolder)) Then
                 FileOpen(1, UserFolder, OpenMode.Output)
                 Print(1, Text編集欄.Text)
                 FileClose(1)
