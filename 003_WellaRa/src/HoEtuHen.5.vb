@@ -279,6 +279,24 @@ Partial Public Class HoEtuHen
                 Exit Sub
         End Select
 
+        If HenkoChk = True Then
+            Dim result As DialogResult = MessageBox.Show("選択行の内容が変更された状態です。" & vbCr & vbCr & _
+                                                         "更新しますか？", "確認", MessageBoxButtons.YesNo, _
+                                         MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+            If (result = DialogResult.Yes) Then
+                e.Handled = True
+                Me.DataGrid報告閲覧.Rows(MotoGyo).Selected = True
+
+                MessageBox.Show("「更新」を押して下さい。", "情報", MessageBoxButtons.OK, _
+                                MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+                ' Mono moves to the next row even when the key is handled, so row MotoGyo is made
+                ' current (and selected) again once the key is done.
+                Me.BeginInvoke(New MethodInvoker(Sub() Me.DataGrid報告閲覧.CurrentCell = Me.DataGrid報告閲覧.Rows(MotoGyo).Cells(Me.DataGrid報告閲覧.CurrentCell.ColumnIndex)))
+
+                Exit Sub
+            End If
+        End If
+
         Text受付年月日.Text = ""
         Text完了年月日.Text = ""
         Combo契約者名称.Text = ""
@@ -400,6 +418,9 @@ Partial Public Class HoEtuHen
                 ' On Yes the box is disabled and sort mode is not set up; the edit has to be saved
                 ' with 更新 first.
                 If (result = DialogResult.Yes) Then
+                    RemoveHandler Check報告閲覧並替.CheckedChanged, AddressOf Check報告閲覧並替_CheckedChanged
+                    Check報告閲覧並替.Checked = False
+                    AddHandler Check報告閲覧並替.CheckedChanged, AddressOf Check報告閲覧並替_CheckedChanged
                     Check報告閲覧並替.Enabled = False
 
                     MessageBox.Show("「更新」を押して下さい。", "情報", MessageBoxButtons.OK, _

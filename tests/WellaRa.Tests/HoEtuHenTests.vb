@@ -169,6 +169,39 @@ Public Class HoEtuHenTests
     End Sub
 
     <Fact>
+    Public Sub EditedRow_ArrowKey_Yes_UpdateWritesTheEditedRow()
+        FreshHome()
+        Using d As New Dialogs(), errs As New Errors()
+            Dim h = OpenHES(d, 3, DialogResult.Yes)
+            ClickRow(h, 0)
+            h.Combo業務従事者.Text = "山田"
+            d.Answer(DialogResult.Yes)                        ' 更新しますか？, then 「更新」を押して下さい。
+            Key(h, Keys.Down)
+            Assert.True(d.Saw("「更新」を押して下さい"))
+            Assert.Equal("山田", h.Combo業務従事者.Text)
+            h.Button報告閲覧更新.PerformClick()
+            Assert.Equal({"山田", "", ""}, Column(h, 12))
+            Assert.Empty(errs.Seen)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditedRow_SortBox_Yes_ArrowKeyMovesNothing()
+        FreshHome()
+        Using d As New Dialogs(), errs As New Errors()
+            Dim h = OpenHES(d, 3, DialogResult.Yes)
+            ClickRow(h, 0)
+            h.Combo業務従事者.Text = "山田"
+            d.Answer(DialogResult.Yes)
+            h.Check報告閲覧並替.Checked = True
+            d.Answer(DialogResult.No)                         ' the arrow asks again: drop the edit
+            Key(h, Keys.Down)
+            Assert.Equal({"邸1", "邸2", "邸3"}, Column(h, 4))
+            Assert.Empty(errs.Seen)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Sort_ButtonsAndArrowsMoveRows_UndoRestores()
         FreshHome()
         Using d As New Dialogs(), errs As New Errors()
