@@ -60,6 +60,11 @@ Partial Public Class HoEtuHen
 
         Next
 
+        If (Gyo = DataGrid報告閲覧.Rows.Count) Then
+            DataGrid報告閲覧.ReadOnly = True
+            Exit Sub
+        End If
+
         HoWorkData(Gyo, 0) = Text受付年月日.Text
         HoWorkData(Gyo, 1) = Text完了年月日.Text
         HoWorkData(Gyo, 2) = Combo契約者名称.Text
@@ -136,6 +141,10 @@ Partial Public Class HoEtuHen
                 Exit For
             End If
         Next
+
+        If (GyoOboe = DataGrid報告閲覧.Rows.Count) Then
+            Exit Sub
+        End If
 
         DataGrid報告閲覧.Rows.RemoveAt(GyoOboe)
 
@@ -501,7 +510,7 @@ TextRead:
             ' Mono の場合、フォルダ部分に \ と / が混ざることがあるので / にそろえる
             If InStr(PathMoji, "/") > 0 Then PathMoji = Replace(PathMoji, "\", "/")
             Dim Sep As String = If(InStr(PathMoji, "/") > 0, "/", "\")
-            For Retu = 0 To 10
+            For Retu = 0 To Len(PathMoji)
                 If (InStr(PathMoji, Sep)) > 0 Then
                     HoEtuDRIVE = HoEtuDRIVE + Microsoft.VisualBasic.Left(PathMoji, InStr(PathMoji, Sep))
                     PathMoji = Mid(PathMoji, InStr(PathMoji, Sep) + 1)

@@ -202,6 +202,20 @@ Public Class HoEtuHenTests
     End Sub
 
     <Fact>
+    Public Sub DeleteTheLastRow_ThenUpdate_WritesNoRow()
+        FreshHome()
+        Using d As New Dialogs(), errs As New Errors()
+            Dim h = OpenHES(d, 1, DialogResult.Yes)
+            d.Answer(DialogResult.Yes)
+            h.Button報告閲覧削除.PerformClick()
+            h.Text備考.Text = "追記"
+            h.Button報告閲覧更新.PerformClick()
+            Assert.Equal(0, h.DataGrid報告閲覧.Rows.Count)
+            Assert.Empty(errs.Seen)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Sort_ButtonsAndArrowsMoveRows_UndoRestores()
         FreshHome()
         Using d As New Dialogs(), errs As New Errors()
