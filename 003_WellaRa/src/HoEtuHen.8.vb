@@ -9,8 +9,8 @@ Partial Public Class HoEtuHen
     ''' row text starts 1 mm right of a rule, so moving a rule means moving both.
     ''' </summary>
     Private Sub 業務記録台帳(ByVal g As System.Drawing.Graphics)
-        ' Any runtime error jumps to the empty handler at the end, so the page keeps whatever was
-        ' drawn so far and no error reaches the caller.
+        ' Any runtime error jumps to the handler at the end, which only releases the drawing
+        ' objects, so the page keeps whatever was drawn so far and no error reaches the caller.
         On Error GoTo Err_Renamed
         Dim str1 As String, str1h As String, str1m As String, str1r As String, str2 As String
         Dim i As Integer, linep As Object, lineX As Object, Fsize As Single
@@ -64,6 +64,7 @@ Partial Public Class HoEtuHen
         ' Everything after the title uses the 6-point font.
         Fsize = 6
 
+        myFont.Dispose()
         myFont = New System.Drawing.Font(InsatuFont, Fsize, System.Drawing.FontStyle.Regular)
 
         str1 = "［記入注意］"
@@ -1072,8 +1073,14 @@ MJHENKO:
         g.DrawLine(pen, PLeft + 228, linep, PLeft + 228, InjiTop)
         g.DrawLine(pen, PLeft + 251, linep, PLeft + 251, InjiTop)
 
+        pen.Dispose()
+        myFont.Dispose()
+        stringFormat1.Dispose()
         ' Keeps the normal path out of the error label.
         Exit Sub
 Err_Renamed:
+        If Not pen Is Nothing Then pen.Dispose()
+        If Not myFont Is Nothing Then myFont.Dispose()
+        If Not stringFormat1 Is Nothing Then stringFormat1.Dispose()
     End Sub
 End Class
