@@ -147,6 +147,7 @@ Partial Public Class HoEtuHen
         For myH = (PejiNO * 15) To (14 + (PejiNO * 15)) Step 1
             ' The font is reset to 9 pt because the previous row may have left it at 6 pt.
             myFontSize = 9
+            myFont.Dispose()
             myFont = New Font(InsatuFont, myFontSize, FontStyle.Regular)
             InjiTop = InjiTop + 6
             ' HoWorkData rows run from 0 to HoWorkDataCount - 1.
@@ -179,6 +180,7 @@ Partial Public Class HoEtuHen
                     ' Longer use texts drop to 6 pt and are wrapped by TextHenkan with text_moji =
                     ' 28. The wrapped lines are read back from SyokenPrint and SyokenPrintCount.
                     myFontSize = 6
+                    myFont.Dispose()
                     myFont = New Font(InsatuFont, myFontSize, FontStyle.Regular)
 
                     '建築物の用途
@@ -205,6 +207,7 @@ Partial Public Class HoEtuHen
 
                 ' Length is judged by byte count in the system default ANSI encoding. If either
                 ' structure line exceeds 22 bytes, both lines are set in 6 pt so they match.
+                myFont.Dispose()
                 If System.Text.Encoding.Default.GetByteCount(HoWorkData(myH, 9)) <= 22 And _
                    System.Text.Encoding.Default.GetByteCount(HoWorkData(myH, 10)) <= 22 Then
                     myFontSize = 9
@@ -235,6 +238,7 @@ Partial Public Class HoEtuHen
                 Else
                     ' With no space, the text prints as one centred line, at 9 pt only if it is 14
                     ' bytes or less.
+                    myFont.Dispose()
                     If System.Text.Encoding.Default.GetByteCount(HoWorkData(myH, 6)) <= 14 Then
                         myFontSize = 9
                         myFont = New Font(InsatuFont, myFontSize, FontStyle.Regular)
@@ -251,6 +255,7 @@ Partial Public Class HoEtuHen
                     GoTo NextWork
                 End If
                 ' Both halves share one size. If either half exceeds 14 bytes, both drop to 6 pt.
+                myFont.Dispose()
                 If System.Text.Encoding.Default.GetByteCount(MinStr1) <= 14 And _
                    System.Text.Encoding.Default.GetByteCount(MinStr2) <= 14 Then
                     myFontSize = 9
@@ -273,6 +278,7 @@ NextWork:
                 ' The period is always printed at 9 pt. The start date and "～" go on the upper
                 ' line and the end date on the lower line.
                 myFontSize = 9
+                myFont.Dispose()
                 myFont = New Font(InsatuFont, myFontSize, FontStyle.Regular)
                 mtxt = HoWorkData(myH, 0)
                 mySz = g.MeasureString(mtxt, myFont, 3000, myPoint)
@@ -316,6 +322,9 @@ NextWork:
         g.DrawLine(myPen, PLeft + 140, myY1, PLeft + 140, InjiTop)
 
 myError:
+        If myPen IsNot Nothing Then myPen.Dispose()
+        If myFont IsNot Nothing Then myFont.Dispose()
+        If myPoint IsNot Nothing Then myPoint.Dispose()
     End Sub
 
 End Class
