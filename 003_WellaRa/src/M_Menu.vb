@@ -233,9 +233,9 @@ Public Class M_Menu
 
     Private Sub M_Menu_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim DBkanriPath As String = ""
-        ' Any error jumps to CLOSEERR and skips every remaining step, including the settings save
-        ' and the lock release.
-        On Error GoTo CLOSEERR
+        ' An error in one step does not stop the remaining steps, so the settings save and the
+        ' lock release still run.
+        On Error Resume Next
 
         If DBnomotoFormChk = True Then
             DBnomoto.Close()
@@ -287,8 +287,6 @@ Public Class M_Menu
                 Kill(DATADRIVE & "\ZootDB3.$$$")
             End If
         End If
-
-CLOSEERR:
     End Sub
     '
     Private Sub M_Menu_Activated(sender As Object, e As EventArgs) Handles Me.Activated
