@@ -107,10 +107,12 @@ Partial Public Class SLMlinks
                 ' One double quote is removed from each end of the line.
                 If Microsoft.VisualBasic.Left(TARGETfolda(K), 1) = """" Then TARGETfolda(K) = Mid(TARGETfolda(K), 2)
                 If Microsoft.VisualBasic.Right(TARGETfolda(K), 1) = """" Then TARGETfolda(K) = Microsoft.VisualBasic.Left(TARGETfolda(K), Len(TARGETfolda(K)) - 1)
-                ' Each line must contain ";". The text before the first one is the label and the
-                ' rest is the path, so "A;C:\Work" gives "A" and "C:\Work".
-                KojiFolda(K, 0) = Microsoft.VisualBasic.Left(TARGETfolda(K), InStr(TARGETfolda(K), ";") - 1)
-                KojiFolda(K, 1) = Mid(TARGETfolda(K), InStr(TARGETfolda(K), ";") + 1)
+                ' The text before the first ";" is the label and the rest is the path, so
+                ' "A;C:\Work" gives "A" and "C:\Work". A line without ";" leaves the entry empty.
+                If InStr(TARGETfolda(K), ";") > 0 Then
+                    KojiFolda(K, 0) = Microsoft.VisualBasic.Left(TARGETfolda(K), InStr(TARGETfolda(K), ";") - 1)
+                    KojiFolda(K, 1) = Mid(TARGETfolda(K), InStr(TARGETfolda(K), ";") + 1)
+                End If
             Next
             Radio1.Text = KojiFolda(0, 0) : Radio2.Text = KojiFolda(1, 0) : Radio3.Text = KojiFolda(2, 0)
             Radio4.Text = KojiFolda(3, 0) : Radio5.Text = KojiFolda(4, 0) : Radio6.Text = KojiFolda(5, 0)

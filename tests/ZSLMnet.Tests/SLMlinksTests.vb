@@ -79,6 +79,20 @@ Public Class SLMlinksTests
     End Sub
 
     <Fact>
+    Public Sub Start_ReadsAFolderFileOfFewerThanTenLines()
+        Dim work = NewFolder()
+        SaveShortcuts()
+        File.WriteAllLines(FolderFile, {"Work;" & work})
+        Using d As New Dialogs()
+            Dim f = Start(d)
+            Assert.Equal("Work", f.Radio1.Text)
+            Assert.Equal("", f.Radio2.Text)
+            Assert.Equal({"a_new.txt", "b_old.txt", "c_mid.csv"}, Names(f))
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub List_SortsByNameOrDate_AscendingOrDescending()
         SaveShortcuts("Work;" & NewFolder())
         Using d As New Dialogs()
