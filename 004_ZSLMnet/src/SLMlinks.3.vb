@@ -321,6 +321,8 @@ L0:     MessageBox.Show("環境設定の読込に不具合が生じました。"
 
         Dim wstr1 As String
 
+        If sender.Checked = False Then Exit Sub
+
         ' Radio buttons use their Tag directly as the row, unlike the buttons, which subtract 11.
         If Not KojiFolda(sender.tag, 1) = "" Then
 
@@ -381,7 +383,7 @@ L0:     MessageBox.Show("環境設定の読込に不具合が生じました。"
     '***************************************************************
     Private Sub re_flesh()
 
-        ' Any error ends the refresh silently, and the list may be left partly filled.
+        ' Any error ends the refresh with a message, and the list may be left partly filled.
         On Error GoTo err1
 
         FileListBox1.Refresh()                 'ファイル名・ファイル一覧にｾｯﾄ
@@ -433,6 +435,7 @@ L0:     MessageBox.Show("環境設定の読込に不具合が生じました。"
                 path1 = DRIVE_PATH & "\" & FileListBox1.Items(i - 1).ToString
                 Icon = Drawing.Icon.ExtractAssociatedIcon(path1)
                 PictureBox3.Image = Icon.ToBitmap
+                Icon.Dispose()
                 ImageList1.Images.Add(PictureBox3.Image)
                 ff = ff + 1
 LOOOOOOP:
@@ -522,6 +525,9 @@ LOOOOOOP:
         Exit Sub
 
 err1:
+        MessageBox.Show("ファイル一覧の表示中に不具合が生じました。" & vbCr & vbCr & _
+                        Err.Description, "情報", MessageBoxButtons.OK,
+                                                  MessageBoxIcon.Exclamation)
 
     End Sub
 
