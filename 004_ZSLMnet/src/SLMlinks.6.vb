@@ -37,7 +37,12 @@ Private Sub ListView1_QueryContinueDrag(ByVal sender As Object, ByVal e As Syste
                 Else
                     ' RenameFile takes a bare new name, not a path. It throws if the name contains
                     ' a path or the target already exists.
-                    My.Computer.FileSystem.RenameFile(DRIVE_PATH & "\" & strTargetFileName, strAnswer)
+                    Try
+                        My.Computer.FileSystem.RenameFile(DRIVE_PATH & "\" & strTargetFileName, strAnswer)
+                    Catch ex As Exception
+                        MessageBox.Show("ファイル名を変更できませんでした。" & vbCr & vbCr & ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
+                    End Try
                     MessageBox.Show("ファイル名を変更しました。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Call re_flesh()
                 End If

@@ -232,6 +232,24 @@ Public Class SLMlinksTests
     End Sub
 
     <Fact>
+    Public Sub Rename_KeepingTheSuggestedName_EndsWithAMessage()
+        Dim work = NewFolder()
+        SaveShortcuts("Work;" & work)
+        Using d As New Dialogs()
+            Dim f = Start(d)
+            ClickRow(f, "b_old.txt")
+            Using i As New InputAnswer("b_old.txt")
+                f.Buttonリネーム.PerformClick()
+                Dialogs.Pump()
+            End Using
+            Assert.True(d.Saw("ファイル名を変更できませんでした。"))
+            Assert.False(d.Saw("ファイル名を変更しました。"))
+            Assert.True(File.Exists(Path.Combine(work, "b_old.txt")))
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Drop_CopiesNewFiles_AndAsksBeforeReplacingOne()
         Dim work = NewFolder()
         Dim src = Path.Combine(Path.GetTempPath(), "zslm-" & Guid.NewGuid().ToString("N"))
