@@ -325,17 +325,17 @@ L0:
             If (Radio名前.Checked = True) Then
                 If Radio昇順.Checked = True Then
                     For cnt1 = 0 To ListBox1.Items.Count - 1
-                        FileNamex = VB.Left(ListBox1.Items(cnt1).ToString, InStr(ListBox1.Items(cnt1).ToString, ";") - 1)
+                        FileNamex = VB.Left(ListBox1.Items(cnt1).ToString, InStrRev(ListBox1.Items(cnt1).ToString, ";") - 1)
                         Ziku = ListBox3.FindStringExact(VB.Right(FileNamex, 4))
                         ListView1.Items.Add(FileNamex, Ziku)
-                        ListView1.Items(cnt1).SubItems.Add(Mid(ListBox1.Items(cnt1).ToString, InStr(ListBox1.Items(cnt1).ToString, ";") + 1))
+                        ListView1.Items(cnt1).SubItems.Add(Mid(ListBox1.Items(cnt1).ToString, InStrRev(ListBox1.Items(cnt1).ToString, ";") + 1))
                     Next
                 ElseIf Radio降順.Checked = True Then
                     For cnt1 = ListBox1.Items.Count - 1 To 0 Step -1
-                        FileNamex = VB.Left(ListBox1.Items(cnt1).ToString, InStr(ListBox1.Items(cnt1).ToString, ";") - 1)
+                        FileNamex = VB.Left(ListBox1.Items(cnt1).ToString, InStrRev(ListBox1.Items(cnt1).ToString, ";") - 1)
                         Ziku = ListBox3.FindStringExact(VB.Right(FileNamex, 4))
                         ListView1.Items.Add(FileNamex, Ziku)
-                        ListView1.Items(ListBox1.Items.Count - 1 - cnt1).SubItems.Add(Mid(ListBox1.Items(cnt1).ToString, InStr(ListBox1.Items(cnt1).ToString, ";") + 1))
+                        ListView1.Items(ListBox1.Items.Count - 1 - cnt1).SubItems.Add(Mid(ListBox1.Items(cnt1).ToString, InStrRev(ListBox1.Items(cnt1).ToString, ";") + 1))
                     Next
                 End If
             Else
@@ -519,17 +519,17 @@ L0:
             If (Radio名前2.Checked = True) Then
                 If Radio昇順2.Checked = True Then
                     For cnt1 = 0 To ListBox11.Items.Count - 1
-                        FileNamex = VB.Left(ListBox11.Items(cnt1).ToString, InStr(ListBox11.Items(cnt1).ToString, ";") - 1)
+                        FileNamex = VB.Left(ListBox11.Items(cnt1).ToString, InStrRev(ListBox11.Items(cnt1).ToString, ";") - 1)
                         Ziku = ListBox13.FindStringExact(VB.Right(FileNamex, 4))
                         ListView2.Items.Add(FileNamex, Ziku)
-                        ListView2.Items(cnt1).SubItems.Add(Mid(ListBox11.Items(cnt1).ToString, InStr(ListBox11.Items(cnt1).ToString, ";") + 1))
+                        ListView2.Items(cnt1).SubItems.Add(Mid(ListBox11.Items(cnt1).ToString, InStrRev(ListBox11.Items(cnt1).ToString, ";") + 1))
                     Next
                 ElseIf Radio降順2.Checked = True Then
                     For cnt1 = ListBox11.Items.Count - 1 To 0 Step -1
-                        FileNamex = VB.Left(ListBox11.Items(cnt1).ToString, InStr(ListBox11.Items(cnt1).ToString, ";") - 1)
+                        FileNamex = VB.Left(ListBox11.Items(cnt1).ToString, InStrRev(ListBox11.Items(cnt1).ToString, ";") - 1)
                         Ziku = ListBox13.FindStringExact(VB.Right(FileNamex, 4))
                         ListView2.Items.Add(FileNamex, Ziku)
-                        ListView2.Items(ListBox11.Items.Count - 1 - cnt1).SubItems.Add(Mid(ListBox11.Items(cnt1).ToString, InStr(ListBox11.Items(cnt1).ToString, ";") + 1))
+                        ListView2.Items(ListBox11.Items.Count - 1 - cnt1).SubItems.Add(Mid(ListBox11.Items(cnt1).ToString, InStrRev(ListBox11.Items(cnt1).ToString, ";") + 1))
                     Next
                 End If
             Else
