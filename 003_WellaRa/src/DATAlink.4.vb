@@ -131,8 +131,8 @@ L1:
         Else
             Dim S_ファイル名 As String
             ' FileAttribute.Normal does not find hidden or system files, so such a file counts as
-            ' missing and nothing happens. strTargetFileName is set only by a single-item click in
-            ' ListView1, so it may name an item that is no longer selected.
+            ' missing and nothing happens.
+            If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
             S_ファイル名 = Dir(DRIVE_PATH + "\" + strTargetFileName, FileAttribute.Normal)
             If S_ファイル名 <> "" Then
                 Dim FILENAME As String
@@ -164,6 +164,7 @@ L1:
         Else
             Dim S_ファイル名 As String
             ' Same rules as the ListView1 rename, using DRIVE_PATH2 and strTargetFileName2.
+            If ListView2.SelectedItems.Count = 1 Then strTargetFileName2 = ListView2.SelectedItems(0).Text
             S_ファイル名 = Dir(DRIVE_PATH2 + "\" + strTargetFileName2, FileAttribute.Normal)
             If S_ファイル名 <> "" Then
                 Dim FILENAME As String
@@ -172,7 +173,12 @@ L1:
                     MessageBox.Show("ファイル名は、変更されません。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
-                My.Computer.FileSystem.RenameFile(DRIVE_PATH2 + "\" + strTargetFileName2, FILENAME)
+                Try
+                    My.Computer.FileSystem.RenameFile(DRIVE_PATH2 + "\" + strTargetFileName2, FILENAME)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End Try
                 MessageBox.Show("ファイル名を変更しました。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 re_flesh11()
             End If
@@ -211,6 +217,7 @@ L1:
             Exit Sub
         Else
             Dim S_ファイル名 As String
+            If ListView2.SelectedItems.Count = 1 Then strTargetFileName2 = ListView2.SelectedItems(0).Text
             S_ファイル名 = Dir(DRIVE_PATH2 + "\" + strTargetFileName2, FileAttribute.Normal)
             If S_ファイル名 <> "" Then
                 If MessageBox.Show("選択されているファイルを削除します。" + vbCr + vbCr + "よろしいですか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
@@ -534,8 +541,8 @@ L1:
         Dim K As Integer
         ' Builds the folder of the first dropped item by joining every part up to and including
         ' its last backslash. For "D:\A\B\x.txt" this gives "D:\A\B\", which is trimmed below to
-        ' "D:\A\B". At most 11 backslashes are consumed.
-        For L = 0 To 10 'Exit for
+        ' "D:\A\B".
+        For L = 0 To Len(FolderPath) 'Exit for
             '(初回チェックは、フォルダーまで)
             If InStr(FolderPath, "\") > 0 Then
                 KARAFOLDA = KARAFOLDA + Strings.Left(FolderPath, InStr(FolderPath, "\"))
