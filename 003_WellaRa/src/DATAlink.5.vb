@@ -50,9 +50,9 @@ Partial Public Class DATAlink
         fullfile = ListBox14.Items(0).ToString
         filedate = ""
 
-        ' Keeps everything up to the last separator, looking at no more than 11 of them. For
-        ' example, "C:\a\b.txt" gives "C:\a\" here and "C:\a" after the trim.
-        For i = 0 To 10
+        ' Keeps everything up to the last separator. For example, "C:\a\b.txt" gives "C:\a\"
+        ' here and "C:\a" after the trim.
+        For i = 0 To Len(fullfile)
             If InStr(fullfile, "\") <= 0 Then Exit For
             filedate = filedate & Microsoft.VisualBasic.Left(fullfile, InStr(fullfile, "\"))
             fullfile = Mid(fullfile, InStr(fullfile, "\") + 1)
@@ -70,10 +70,11 @@ Partial Public Class DATAlink
 
             fullfile = ListBox14.Items(i).ToString
             filename = ListBox14.Items(i).ToString
-            For w = 0 To 10
+            For w = 0 To Len(filename)
                 If InStr(filename, "\") = 0 Then Exit For
                 filename = Mid(filename, InStr(filename, "\") + 1)
             Next
+            If Directory.Exists(fullfile) Then Continue For
             ' Dir returns "" when no such file exists, so this copy never overwrites.
             If Dir(spath & "\" & filename) = "" Then
                 File.Copy(fullfile, spath & "\" & filename)
@@ -90,8 +91,8 @@ Partial Public Class DATAlink
                                     still = 2
                                 End If
                             End If
-                            ' Newer is judged by creation time, not last write time.
-                            If File.GetCreationTime(fullfile) > File.GetCreationTime(spath & "\" & filename) Then
+                            ' Newer is judged by last write time, not creation time.
+                            If File.GetLastWriteTime(fullfile) > File.GetLastWriteTime(spath & "\" & filename) Then
                                 File.Copy(fullfile, spath & "\" & filename, True)
                             End If
                         Case Windows.Forms.DialogResult.No
@@ -109,12 +110,12 @@ Partial Public Class DATAlink
                             Exit For
                     End Select
                 ElseIf still = 1 Then
-                    If File.GetCreationTime(fullfile) > File.GetCreationTime(spath & "\" & filename) Then
+                    If File.GetLastWriteTime(fullfile) > File.GetLastWriteTime(spath & "\" & filename) Then
                         File.Copy(fullfile, spath & "\" & filename, True)
                     End If
                 ElseIf still = 2 Then
                     If MessageBox.Show(filename & vbCr & "同名のファイルがあります。" & vbCr & vbCr & "ファイルのタイムスタンプが新しい場合、" & vbCr & "複写しますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
-                        If File.GetCreationTime(fullfile) > File.GetCreationTime(spath & "\" & filename) Then
+                        If File.GetLastWriteTime(fullfile) > File.GetLastWriteTime(spath & "\" & filename) Then
                             File.Copy(fullfile, spath & "\" & filename, True)
                         End If
                     End If
