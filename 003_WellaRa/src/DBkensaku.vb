@@ -655,19 +655,18 @@ ExitLine1:
                         MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Exit Sub
 ExitLine2:
+        PrintDocument1.PrinterSettings.Copies = 1
+        PrintDocument1.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
+        PrintDocument1.DefaultPageSettings.Landscape = False
+
         PrOffsetX = 0
         PrOffsetY = 0
         ' PrintableArea is in hundredths of an inch, and multiplying by 0.254 gives millimetres.
-        ' For example, 25 becomes 6.35 and rounds to 6. These values are read before the A4 size
-        ' is assigned below.
+        ' For example, 25 becomes 6.35 and rounds to 6. These values are read from A4 portrait.
         PrOffsetX = Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.X * 0.254, 0)
         PrOffsetY = Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Y * 0.254, 0)
         PrWidth = Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Width * 0.254, 0)
         PrHeight = Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Height * 0.254, 0)
-
-        PrintDocument1.PrinterSettings.Copies = 1
-        PrintDocument1.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
-        PrintDocument1.DefaultPageSettings.Landscape = False
 
         ' The counters must restart at zero so each print or preview starts from the first row.
         PeNo = 0
