@@ -332,6 +332,7 @@ L1:
 
 
 L2:
+        PeNoStart = PeNo
         If Radio表示印刷.Checked = True Then
             PrintDocument1.DocumentName = "ＤＢ印刷"
             PrintDocument1.Print()
@@ -377,6 +378,10 @@ L3:
             KankyoSettei(31) = "1"
         End If
 
+    End Sub
+
+    Private Sub PrintDocument1_BeginPrint(sender As System.Object, e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        PeNo = PeNoStart
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As System.Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage

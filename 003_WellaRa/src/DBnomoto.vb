@@ -94,6 +94,7 @@ Partial Public Class DBnomoto
     Private PrWidth As Integer
     Private PrHeight As Integer
     Private PeNo As Integer
+    Private PeNoStart As Integer
 
     Private TempPath As String = System.IO.Path.GetTempPath() '一時ファイルのディレクトリを取得
     Private SyokenPrint(20) As Object
