@@ -189,6 +189,7 @@ Partial Public Class HoEtuHen
                 FAAsize = 6
                 Faa.Dispose()
                 Faa = New Font(InsatuFont, FAAsize, FontStyle.Regular)
+                Size = g.MeasureString("＊", Faa, 3000, Keisuu)
                 '【10進数変換ユニット】
                 数字HenkanMoji = HoWorkData(PenC, 5)
                 数字Henkan()
