@@ -142,7 +142,7 @@ Partial Public Class HoEtuHen
             ' Mono の場合、フォルダ部分に \ と / が混ざることがあるので / にそろえる
             If InStr(READBUF, "/") > 0 Then READBUF = Replace(READBUF, "\", "/")
             Dim Sep As String = If(InStr(READBUF, "/") > 0, "/", "\")
-            For I = 0 To 10
+            For I = 0 To Len(READBUF)
                 If InStr(READBUF, Sep) > 0 Then
                     HoEtuDRIVE = HoEtuDRIVE + Strings.Left(READBUF, InStr(READBUF, Sep))
                     READBUF = Mid(READBUF, InStr(READBUF, Sep) + 1)
