@@ -101,9 +101,7 @@ Partial Public Class HoEtuHen
             Dim insatu_idx As Integer
             If Comboプリンター.Items.Count > 0 Then
                 For insatu_idx = 0 To Comboプリンター.Items.Count - 1
-                    ' InStr matches a substring, so the entered text only needs to appear inside
-                    ' an installed printer name.
-                    If InStr(Comboプリンター.Items(insatu_idx).ToString, Pinsatu) > 0 Then
+                    If Comboプリンター.Items(insatu_idx).ToString = Pinsatu Then
                         Exit For
                     End If
                 Next
@@ -158,24 +156,24 @@ Partial Public Class HoEtuHen
             PrOffsetY = 0
             ' The ledger is printed landscape and every other document portrait.
             If Check業務記録台帳.Checked = True Then
+                PrintDocument2.PrinterSettings.Copies = 1
+                PrintDocument2.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
+                PrintDocument2.DefaultPageSettings.Landscape = True '横長に決定
                 ' PrintableArea is in hundredths of an inch and 0.254 turns it into millimetres,
-                ' so 25 becomes 6.35 and rounds to 6. It is read before the A4 size and
-                ' orientation are set below.
+                ' so 25 becomes 6.35 and rounds to 6. It is read after the A4 size and
+                ' orientation are set.
                 PrOffsetX = CInt(Math.Round(PrintDocument2.DefaultPageSettings.PrintableArea.X * 0.254, 0))
                 PrOffsetY = CInt(Math.Round(PrintDocument2.DefaultPageSettings.PrintableArea.Y * 0.254, 0))
                 PrWidth = CInt(Math.Round(PrintDocument2.DefaultPageSettings.PrintableArea.Width * 0.254, 0))
                 PrHeight = CInt(Math.Round(PrintDocument2.DefaultPageSettings.PrintableArea.Height * 0.254, 0))
-                PrintDocument2.PrinterSettings.Copies = 1
-                PrintDocument2.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
-                PrintDocument2.DefaultPageSettings.Landscape = True '横長に決定
             Else
+                PrintDocument1.PrinterSettings.Copies = 1
+                PrintDocument1.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
+                PrintDocument1.DefaultPageSettings.Landscape = False 'かんせいさせたものが縦長なので
                 PrOffsetX = CInt(Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.X * 0.254, 0))
                 PrOffsetY = CInt(Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Y * 0.254, 0))
                 PrWidth = CInt(Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Width * 0.254, 0))
                 PrHeight = CInt(Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Height * 0.254, 0))
-                PrintDocument1.PrinterSettings.Copies = 1
-                PrintDocument1.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
-                PrintDocument1.DefaultPageSettings.Landscape = False 'かんせいさせたものが縦長なので
             End If
 
             ' Page and section counters restart for every print or preview run.
