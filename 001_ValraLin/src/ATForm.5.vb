@@ -307,6 +307,7 @@ Partial Public Class ATForm
 
             '１－１頭書き
             FontSize5 = Val(ComboBox1.Text)
+            F1.Dispose()
             F1 = New Font(Label14.Text, FontSize5, FontStyle.Regular)
             S1 = Math.Round((wk_ZureYoko + (Label30.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
             S2 = Math.Round((wk_ZureTate + (Label30.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -314,6 +315,7 @@ Partial Public Class ATForm
 
             '１－２の印刷(郵便番号)*
             FontSize5 = Val(ComboBox2.Text)
+            F1.Dispose()
             F1 = New Font(Label15.Text, FontSize5, FontStyle.Regular)
             S1 = Math.Round((wk_ZureYoko + (Label31.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
             S2 = Math.Round((wk_ZureTate + (Label31.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -321,6 +323,7 @@ Partial Public Class ATForm
 
             '１－３の印刷(住所１)
             FontSize5 = Val(ComboBox3.Text)
+            F1.Dispose()
             F1 = New Font(Label15.Text, FontSize5, FontStyle.Regular)
             S1 = Math.Round((wk_ZureYoko + (Label32.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
             S2 = Math.Round((wk_ZureTate + (Label32.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -328,6 +331,7 @@ Partial Public Class ATForm
 
             '１－４の印刷(住所２Ｆ建物名）
             FontSize5 = Val(ComboBox4.Text)
+            F1.Dispose()
             F1 = New Font(Label16.Text, FontSize5, FontStyle.Regular)
             S1 = Math.Round((wk_ZureYoko + (Label33.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
             S2 = Math.Round((wk_ZureTate + (Label33.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -335,6 +339,7 @@ Partial Public Class ATForm
 
             '２－1の印字(氏名)
             FontSize5 = Val(ComboBox5.Text)
+            F1.Dispose()
             F1 = New Font(Label17.Text, FontSize5, FontStyle.Regular)
             S1 = Math.Round((wk_ZureYoko + (Label34.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
             S2 = Math.Round((wk_ZureTate + (Label34.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -342,6 +347,7 @@ Partial Public Class ATForm
 
             '２－2の印字(御中)
             FontSize5 = Val(ComboBox6.Text)
+            F1.Dispose()
             F1 = New Font(Label18.Text, FontSize5, FontStyle.Regular)
             S1 = Math.Round((wk_ZureYoko + (Label35.Left * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
             S2 = Math.Round((wk_ZureTate + (Label35.Top * MMPI - 5) / 0.7 + 0.5) / MMinch, 0)
@@ -355,6 +361,7 @@ Partial Public Class ATForm
             LabelInsatuNO = LabelInsatuNO + 1
 
         Next
+        F1.Dispose()
 
 
         PrintDocument1.OriginAtMargins = False
