@@ -409,8 +409,9 @@ L1:
            MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
         Else
             ' Each line of FONTDATA.DAT becomes one FontList entry.
+            Err.Clear()
             FileOpen(1, KihonFolder & "\FONTDATA.DAT", OpenMode.Input)
-            Do While Not EOF(1)
+            Do While Err.Number = 0 AndAlso Not EOF(1)
                 FontList.Items.Add(LineInput(1))
             Loop
             Dim H(0) As Integer : H(0) = 1
