@@ -479,25 +479,25 @@ LOOOOOOP:
         If Radio名前.Checked = True Then
             If Radio昇順.Checked = True Then
                 For i = 0 To ListBox1.Items.Count - 1
-                    ' ListBox1 holds name;time, so the name is the text before the first semicolon
+                    ' ListBox1 holds name;time, so the name is the text before the last semicolon
                     ' and the time is after it.
-                    FILE_NAME = Strings.Left(ListBox1.Items(i).ToString, InStr(ListBox1.Items(i).ToString, ";") - 1)
+                    FILE_NAME = Strings.Left(ListBox1.Items(i).ToString, InStrRev(ListBox1.Items(i).ToString, ";") - 1)
                     ' FindStringExact returns -1 when the ending was not collected, for example
                     ' when Check画像 is off and ListBox3 is empty. The item is then added without an
                     ' image.
                     img = ListBox3.FindStringExact(Strings.Right(FILE_NAME, 4))
                     ListView1.Items.Add(FILE_NAME, img)
-                    ListView1.Items(i).SubItems.Add(Mid(ListBox1.Items(i).ToString, InStr(ListBox1.Items(i).ToString, ";") + 1))
+                    ListView1.Items(i).SubItems.Add(Mid(ListBox1.Items(i).ToString, InStrRev(ListBox1.Items(i).ToString, ";") + 1))
                 Next
             Else
                 If Radio降順.Checked = True Then
                     For i = ListBox1.Items.Count - 1 To 0 Step -1
-                        FILE_NAME = Strings.Left(ListBox1.Items(i).ToString, InStr(ListBox1.Items(i).ToString, ";") - 1)
+                        FILE_NAME = Strings.Left(ListBox1.Items(i).ToString, InStrRev(ListBox1.Items(i).ToString, ";") - 1)
                         img = ListBox3.FindStringExact(Strings.Right(FILE_NAME, 4))
                         ListView1.Items.Add(FILE_NAME, img)
                         ' Items are added in reverse, so the item just added is at Count-1-i. For
                         ' example, with 5 entries and i=4 the subitem goes on item 0.
-                        ListView1.Items(ListBox1.Items.Count - 1 - i).SubItems.Add(Mid(ListBox1.Items(i).ToString, InStr(ListBox1.Items(i).ToString, ";") + 1))
+                        ListView1.Items(ListBox1.Items.Count - 1 - i).SubItems.Add(Mid(ListBox1.Items(i).ToString, InStrRev(ListBox1.Items(i).ToString, ";") + 1))
                     Next
                 End If
             End If

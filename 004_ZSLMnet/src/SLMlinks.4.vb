@@ -28,28 +28,28 @@ Partial Public Class SLMlinks
             If Me.Radio昇順.Checked = True Then
                 For myCnt = 0 To ListBox1.Items.Count - 1
 
-                    ' ListBox1 entries are "name;timestamp". The text before the first ";" is the
+                    ' ListBox1 entries are "name;timestamp". The text before the last ";" is the
                     ' file name and the rest is the time. An entry without ";" makes Left raise,
                     ' and control jumps to L0 with the list only partly filled.
-                    myFile = Microsoft.VisualBasic.Left(ListBox1.Items.Item(myCnt).ToString, InStr(ListBox1.Items.Item(myCnt).ToString, ";") - 1)
+                    myFile = Microsoft.VisualBasic.Left(ListBox1.Items.Item(myCnt).ToString, InStrRev(ListBox1.Items.Item(myCnt).ToString, ";") - 1)
                     ' The icon is looked up from the last four characters of the name, for example
                     ' ".txt", as an exact entry in ListBox3. With no match the index is -1 and the
                     ' row shows no icon.
                     myIndex = ListBox3.FindStringExact(Microsoft.VisualBasic.Right(myFile, 4))
 
                     ListView1.Items.Add(myFile, myIndex)
-                    ListView1.Items(myCnt).SubItems.Add(Microsoft.VisualBasic.Mid(ListBox1.Items.Item(myCnt).ToString, InStr(ListBox1.Items.Item(myCnt).ToString, ";") + 1))
+                    ListView1.Items(myCnt).SubItems.Add(Microsoft.VisualBasic.Mid(ListBox1.Items.Item(myCnt).ToString, InStrRev(ListBox1.Items.Item(myCnt).ToString, ";") + 1))
                 Next
             ElseIf Me.Radio降順.Checked = True Then
                 For myCnt = ListBox1.Items.Count - 1 To 0 Step -1
 
-                    myFile = Microsoft.VisualBasic.Left(ListBox1.Items.Item(myCnt).ToString, InStr(ListBox1.Items.Item(myCnt).ToString, ";") - 1)
+                    myFile = Microsoft.VisualBasic.Left(ListBox1.Items.Item(myCnt).ToString, InStrRev(ListBox1.Items.Item(myCnt).ToString, ";") - 1)
                     myIndex = ListBox3.FindStringExact(Microsoft.VisualBasic.Right(myFile, 4))
 
                     ListView1.Items.Add(myFile, myIndex)
                     ' Items.Add appends rows, so the row just added is Count - 1 - myCnt. With 5
                     ' entries, myCnt 4 fills row 0 and myCnt 0 fills row 4.
-                    ListView1.Items(ListBox1.Items.Count - 1 - myCnt).SubItems.Add(Microsoft.VisualBasic.Mid(ListBox1.Items.Item(myCnt).ToString, InStr(ListBox1.Items.Item(myCnt).ToString, ";") + 1))
+                    ListView1.Items(ListBox1.Items.Count - 1 - myCnt).SubItems.Add(Microsoft.VisualBasic.Mid(ListBox1.Items.Item(myCnt).ToString, InStrRev(ListBox1.Items.Item(myCnt).ToString, ";") + 1))
                 Next
             End If
         Else
@@ -333,9 +333,9 @@ L0:
         strFileName = Me.ListBox4.Items.Item(0).ToString
         strFileName2 = ""
 
-        ' This keeps everything up to the last "\" of the first dropped file, for at most 11
-        ' separators. "C:\a\b.txt" gives "C:\a\", and the next step trims it to "C:\a".
-        For intj As Integer = 0 To 10
+        ' This keeps everything up to the last "\" of the first dropped file. "C:\a\b.txt"
+        ' gives "C:\a\", and the next step trims it to "C:\a".
+        For intj As Integer = 0 To Len(strFileName)
             If InStr(strFileName, "\") > 0 Then
                 strFileName2 += Microsoft.VisualBasic.Left(strFileName, InStr(strFileName, "\"))
                 strFileName = Microsoft.VisualBasic.Mid(strFileName, InStr(strFileName, "\") + 1)
@@ -363,14 +363,15 @@ L0:
 
             strFolder = Me.ListBox4.Items.Item(intj).ToString
             ' This strips through the last "\" to leave the bare file name, for example
-            ' "C:\a\b.txt" gives "b.txt", for at most 11 separators.
-            For intk As Integer = 0 To 10
+            ' "C:\a\b.txt" gives "b.txt".
+            For intk As Integer = 0 To Len(strFolder)
                 If InStr(strFolder, "\") = 0 Then
                     Exit For
                 End If
                 strFolder = Mid(strFolder, InStr(strFolder, "\") + 1)
             Next
 
+            If System.IO.Directory.Exists(strFileName) Then GoTo L100
             ' Dir returns "" when no such file exists in the target. Then the file is copied
             ' without overwrite and the conflict handling is skipped.
             If Dir(strCopyTo & "\" & strFolder) = "" Then
@@ -396,9 +397,9 @@ L0:
                                     int3 = 2
                                 End If
                             End If
-                            ' "Newer" means a strictly later creation time, not last-write time.
+                            ' "Newer" means a strictly later last-write time, not creation time.
                             ' Equal times do not copy.
-                            If System.IO.File.GetCreationTime(strFileName) > System.IO.File.GetCreationTime(strCopyTo & "\" & strFolder) Then
+                            If System.IO.File.GetLastWriteTime(strFileName) > System.IO.File.GetLastWriteTime(strCopyTo & "\" & strFolder) Then
                                 System.IO.File.Copy(strFileName, strCopyTo & "\" & strFolder, True)
                             End If
 
@@ -420,7 +421,7 @@ L0:
                     End Select
 
                 ElseIf int3 = 1 Then
-                    If System.IO.File.GetCreationTime(strFileName) > System.IO.File.GetCreationTime(strCopyTo & "\" & strFolder) Then
+                    If System.IO.File.GetLastWriteTime(strFileName) > System.IO.File.GetLastWriteTime(strCopyTo & "\" & strFolder) Then
                         System.IO.File.Copy(strFileName, strCopyTo & "\" & strFolder, True)
                     End If
 
@@ -430,7 +431,7 @@ L0:
                                             "ファイルのタイムスタンプが新しい場合、" + vbCr + _
                                             "複写しますか？", "確認", MessageBoxButtons.YesNo, _
                                    MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
-                        If System.IO.File.GetCreationTime(strFileName) > System.IO.File.GetCreationTime(strCopyTo & "\" & strFolder) Then
+                        If System.IO.File.GetLastWriteTime(strFileName) > System.IO.File.GetLastWriteTime(strCopyTo & "\" & strFolder) Then
                             System.IO.File.Copy(strFileName, strCopyTo & "\" & strFolder, True)
                         End If
                     End If

@@ -25,6 +25,7 @@ Private Sub ListView1_QueryContinueDrag(ByVal sender As Object, ByVal e As Syste
         Else
             ' Dir returns an empty string when the file is missing, and in that case nothing
             ' happens.
+            If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
             If Dir(DRIVE_PATH & "\" & strTargetFileName) = "" Then
 
             Else
@@ -61,6 +62,7 @@ Private Sub ListView1_QueryContinueDrag(ByVal sender As Object, ByVal e As Syste
         If ListView1.SelectedItems.Count = 0 Then
             MessageBox.Show("ファイルが選択されていません。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
+            If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
             If Dir(DRIVE_PATH & "\" & strTargetFileName) = "" Then
 
 
