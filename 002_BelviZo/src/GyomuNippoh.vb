@@ -1049,10 +1049,9 @@ L0:
             MessageBox.Show("プリンターが選択されていません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
-        ' The chosen name is matched by substring against the installed printers.
         If Comboプリンター.Items.Count > 0 Then
             For ppk = 0 To Comboプリンター.Items.Count - 1
-                If InStr(Comboプリンター.Items(ppk).ToString, pinsatu) > 0 Then
+                If Comboプリンター.Items(ppk).ToString = pinsatu Then
                     GoTo Ls
                 End If
             Next ppk
@@ -1078,6 +1077,9 @@ Ls:
         MessageBox.Show("選択したプリンターでは、" & vbCr & "Ａ４版に印刷できません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Exit Sub
 L0:
+        PrintDocument1.PrinterSettings.Copies = 1
+        PrintDocument1.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
+        PrintDocument1.DefaultPageSettings.Landscape = False
         PrOffsetX = 0
         PrOffsetY = 0
         ' PrintableArea is in hundredths of an inch, and 0.01 in is 0.254 mm. A value of 25
@@ -1086,9 +1088,6 @@ L0:
         PrOffsetY = Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Y * 0.254, 0) '(1インチ = 25.4mm)
         PrWidth = Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Width * 0.254, 0) '(1インチ = 25.4mm)
         PrHeight = Math.Round(PrintDocument1.DefaultPageSettings.PrintableArea.Height * 0.254, 0) '(1インチ = 25.4mm)
-        PrintDocument1.PrinterSettings.Copies = 1
-        PrintDocument1.DefaultPageSettings.PaperSize = 用紙選択List.SelectedItem
-        PrintDocument1.DefaultPageSettings.Landscape = False
         PeNo = 0
         PeCount = 0
         If Radio表示印刷.Checked = True Then
@@ -1123,6 +1122,11 @@ L2:
         MessageBox.Show("プリンターの選択が、できません。" & vbCr & vbCr & "このＰＣに接続されているプリンターを" & vbCr & "見直して下さい。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
 
     End Sub
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        PeNo = 0
+        PeCount = 0
+    End Sub
+
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim ipCount As Integer = 0
         ' Each page holds two report entries. PeCount is the zero-based page index, and PeNo is
@@ -1279,12 +1283,14 @@ O1:
             PrTTop1 = 10
         End If
         mojisize = 14
+        Mojifont.Dispose()
         Mojifont = New System.Drawing.Font(InsatuFont, mojisize, FontStyle.Regular)
         Dim aa As String = "業　務　日　報"
         p_size = g.MeasureString(aa, Mojifont, 5000, m)
         PrBA = PrTLeft1 + 20 : PrBW = PrTTop1 + 9 - p_size.Height
         g.DrawString(aa, Mojifont, Brushes.Black, PrBA, PrBW)
         mojisize = 9
+        Mojifont.Dispose()
         Mojifont = New System.Drawing.Font(InsatuFont, mojisize, FontStyle.Regular)
         aa = GroupBox3.Text
         p_size = g.MeasureString(aa, Mojifont, 5000, m)
@@ -1368,12 +1374,17 @@ O1:
             GoTo L4
         End If
         mojisize = 12
+        Mojifont.Dispose()
         Mojifont = New System.Drawing.Font(InsatuFont, mojisize, FontStyle.Regular)
         aa = "- " & PeCount + 1 & " -"
         p_size = g.MeasureString(aa, Mojifont, 5000, m)
         PrBA = PrTLeft1 + ((180 - p_size.Width) / 2) : PrBW = PrTTop1 + 270
         g.DrawString(aa, Mojifont, Brushes.Black, PrBA, PrBW)
 L4:
+        Mojifont.Dispose()
+        m.Dispose()
+        S_Brush.Dispose()
+        S_pen.Dispose()
     End Sub
 
     Private Sub ButtonToday_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonToday.Click
