@@ -448,9 +448,8 @@ Partial Public Class ATForm
                 For ii = 0 To プリンター選択Combo.Items.Count - 1
 
 
-                    ' The match is a case-sensitive substring test. PrinterName is later set to
-                    ' the typed text, not to the matched list entry.
-                    If InStr(プリンター選択Combo.Items(ii).ToString, prt, Microsoft.VisualBasic.CompareMethod.Binary) > 0 Then Exit For
+                    ' PrinterName is later set to the typed text, which must equal a listed name.
+                    If プリンター選択Combo.Items(ii).ToString = prt Then Exit For
 
                 Next
 
