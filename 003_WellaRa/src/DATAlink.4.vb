@@ -131,8 +131,8 @@ L1:
         Else
             Dim S_ファイル名 As String
             ' FileAttribute.Normal does not find hidden or system files, so such a file counts as
-            ' missing and nothing happens. strTargetFileName is set only by a single-item click in
-            ' ListView1, so it may name an item that is no longer selected.
+            ' missing and nothing happens.
+            If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
             S_ファイル名 = Dir(DRIVE_PATH + "\" + strTargetFileName, FileAttribute.Normal)
             If S_ファイル名 <> "" Then
                 Dim FILENAME As String
@@ -144,7 +144,12 @@ L1:
                     Exit Sub
                 End If
                 ' RenameFile takes a bare name, not a path, so the file stays in DRIVE_PATH.
-                My.Computer.FileSystem.RenameFile(DRIVE_PATH + "\" + strTargetFileName, FILENAME)
+                Try
+                    My.Computer.FileSystem.RenameFile(DRIVE_PATH + "\" + strTargetFileName, FILENAME)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End Try
                 MessageBox.Show("ファイル名を変更しました。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 re_flesh()
             End If
@@ -159,6 +164,7 @@ L1:
         Else
             Dim S_ファイル名 As String
             ' Same rules as the ListView1 rename, using DRIVE_PATH2 and strTargetFileName2.
+            If ListView2.SelectedItems.Count = 1 Then strTargetFileName2 = ListView2.SelectedItems(0).Text
             S_ファイル名 = Dir(DRIVE_PATH2 + "\" + strTargetFileName2, FileAttribute.Normal)
             If S_ファイル名 <> "" Then
                 Dim FILENAME As String
@@ -167,7 +173,12 @@ L1:
                     MessageBox.Show("ファイル名は、変更されません。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
                 End If
-                My.Computer.FileSystem.RenameFile(DRIVE_PATH2 + "\" + strTargetFileName2, FILENAME)
+                Try
+                    My.Computer.FileSystem.RenameFile(DRIVE_PATH2 + "\" + strTargetFileName2, FILENAME)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End Try
                 MessageBox.Show("ファイル名を変更しました。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 re_flesh11()
             End If
@@ -188,6 +199,7 @@ L1:
             Exit Sub
         Else
             Dim S_ファイル名 As String
+            If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
             S_ファイル名 = Dir(DRIVE_PATH + "\" + strTargetFileName, FileAttribute.Normal)
             If S_ファイル名 <> "" Then
                 If MessageBox.Show("選択されているファイルを削除します。" + vbCr + vbCr + "よろしいですか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
@@ -205,6 +217,7 @@ L1:
             Exit Sub
         Else
             Dim S_ファイル名 As String
+            If ListView2.SelectedItems.Count = 1 Then strTargetFileName2 = ListView2.SelectedItems(0).Text
             S_ファイル名 = Dir(DRIVE_PATH2 + "\" + strTargetFileName2, FileAttribute.Normal)
             If S_ファイル名 <> "" Then
                 If MessageBox.Show("選択されているファイルを削除します。" + vbCr + vbCr + "よろしいですか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
@@ -528,8 +541,8 @@ L1:
         Dim K As Integer
         ' Builds the folder of the first dropped item by joining every part up to and including
         ' its last backslash. For "D:\A\B\x.txt" this gives "D:\A\B\", which is trimmed below to
-        ' "D:\A\B". At most 11 backslashes are consumed.
-        For L = 0 To 10 'Exit for
+        ' "D:\A\B".
+        For L = 0 To Len(FolderPath) 'Exit for
             '(初回チェックは、フォルダーまで)
             If InStr(FolderPath, "\") > 0 Then
                 KARAFOLDA = KARAFOLDA + Strings.Left(FolderPath, InStr(FolderPath, "\"))
@@ -554,11 +567,12 @@ L1:
             'ListBox4の内容を単一化する
             FolderPath = ListBox4.Items(L).ToString '通常用の_MATOMEと退避フォルダー
             ChanGoMoji = ListBox4.Items(L).ToString
-            ' Strips up to 11 leading folder parts, leaving the bare file name, e.g. "x.txt".
-            For K = 0 To 10 'Exit for
+            ' Strips every leading folder part, leaving the bare file name, e.g. "x.txt".
+            For K = 0 To Len(ChanGoMoji) 'Exit for
                 If InStr(ChanGoMoji, "\") = 0 Then Exit For
                 ChanGoMoji = Mid(ChanGoMoji, InStr(ChanGoMoji, "\") + 1)
             Next K
+            If Directory.Exists(FolderPath) Then Continue For
             ' A name not yet in the target folder is copied without any prompt, whatever the mode.
             If Dir(filePath + "\" + ChanGoMoji, FileAttribute.Normal) = "" Then
                 File.Copy(FolderPath, filePath + "\" + ChanGoMoji)
@@ -578,9 +592,9 @@ L1:
                                     KAKUNIN_MODO = 2
                                 End If
                             End If
-                            ' Creation times are compared, not last-write times. Continue For
+                            ' Last-write times are compared, not creation times. Continue For
                             ' moves on to the next dropped item when the source is not newer.
-                            If File.GetCreationTime(FolderPath) <= File.GetCreationTime(filePath + "\" + ChanGoMoji) Then Continue For
+                            If File.GetLastWriteTime(FolderPath) <= File.GetLastWriteTime(filePath + "\" + ChanGoMoji) Then Continue For
                             File.Copy(FolderPath, filePath + "\" + ChanGoMoji, True)
                         Case System.Windows.Forms.DialogResult.No
                             If ListBox4.Items.Count > 1 Then
@@ -598,14 +612,14 @@ L1:
                     End Select
                 Else
                     If KAKUNIN_MODO = 1 Then
-                        If File.GetCreationTime(FolderPath) > File.GetCreationTime(filePath + "\" + ChanGoMoji) Then
+                        If File.GetLastWriteTime(FolderPath) > File.GetLastWriteTime(filePath + "\" + ChanGoMoji) Then
                             File.Copy(FolderPath, filePath + "\" + ChanGoMoji, True)
                         End If
                     ElseIf KAKUNIN_MODO = 2 Then
                         If MessageBox.Show(ChanGoMoji & vbCr & "同名のファイルがあります。" & vbCr & vbCr & _
                                    "ファイルのタイムスタンプが新しい場合、" + vbCr + "複写しますか？", _
                                     "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                            If File.GetCreationTime(FolderPath) > File.GetCreationTime(filePath + "\" + ChanGoMoji) Then
+                            If File.GetLastWriteTime(FolderPath) > File.GetLastWriteTime(filePath + "\" + ChanGoMoji) Then
                                 File.Copy(FolderPath, filePath + "\" + ChanGoMoji, True)
                             End If
                         End If

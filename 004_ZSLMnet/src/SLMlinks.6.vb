@@ -25,6 +25,7 @@ Private Sub ListView1_QueryContinueDrag(ByVal sender As Object, ByVal e As Syste
         Else
             ' Dir returns an empty string when the file is missing, and in that case nothing
             ' happens.
+            If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
             If Dir(DRIVE_PATH & "\" & strTargetFileName) = "" Then
 
             Else
@@ -37,7 +38,12 @@ Private Sub ListView1_QueryContinueDrag(ByVal sender As Object, ByVal e As Syste
                 Else
                     ' RenameFile takes a bare new name, not a path. It throws if the name contains
                     ' a path or the target already exists.
-                    My.Computer.FileSystem.RenameFile(DRIVE_PATH & "\" & strTargetFileName, strAnswer)
+                    Try
+                        My.Computer.FileSystem.RenameFile(DRIVE_PATH & "\" & strTargetFileName, strAnswer)
+                    Catch ex As Exception
+                        MessageBox.Show("ファイル名を変更できませんでした。" & vbCr & vbCr & ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
+                    End Try
                     MessageBox.Show("ファイル名を変更しました。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Call re_flesh()
                 End If
@@ -56,6 +62,7 @@ Private Sub ListView1_QueryContinueDrag(ByVal sender As Object, ByVal e As Syste
         If ListView1.SelectedItems.Count = 0 Then
             MessageBox.Show("ファイルが選択されていません。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
+            If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
             If Dir(DRIVE_PATH & "\" & strTargetFileName) = "" Then
 
 

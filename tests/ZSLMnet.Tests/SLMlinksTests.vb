@@ -79,6 +79,20 @@ Public Class SLMlinksTests
     End Sub
 
     <Fact>
+    Public Sub Start_ReadsAFolderFileOfFewerThanTenLines()
+        Dim work = NewFolder()
+        SaveShortcuts()
+        File.WriteAllLines(FolderFile, {"Work;" & work})
+        Using d As New Dialogs()
+            Dim f = Start(d)
+            Assert.Equal("Work", f.Radio1.Text)
+            Assert.Equal("", f.Radio2.Text)
+            Assert.Equal({"a_new.txt", "b_old.txt", "c_mid.csv"}, Names(f))
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub List_SortsByNameOrDate_AscendingOrDescending()
         SaveShortcuts("Work;" & NewFolder())
         Using d As New Dialogs()
@@ -213,6 +227,24 @@ Public Class SLMlinksTests
             Assert.True(d.Saw("ファイルを削除しました。"))
             Assert.False(File.Exists(Path.Combine(work, "c_mid.csv")))
             Assert.Equal({"a_new.txt", "renamed.txt"}, Names(f))
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rename_KeepingTheSuggestedName_EndsWithAMessage()
+        Dim work = NewFolder()
+        SaveShortcuts("Work;" & work)
+        Using d As New Dialogs()
+            Dim f = Start(d)
+            ClickRow(f, "b_old.txt")
+            Using i As New InputAnswer("b_old.txt")
+                f.Buttonリネーム.PerformClick()
+                Dialogs.Pump()
+            End Using
+            Assert.True(d.Saw("ファイル名を変更できませんでした。"))
+            Assert.False(d.Saw("ファイル名を変更しました。"))
+            Assert.True(File.Exists(Path.Combine(work, "b_old.txt")))
             f.Dispose()
         End Using
     End Sub
