@@ -1,4 +1,4 @@
-' Issue 11: DATAlink, the file links of the jobs (Ｗｏｒｋｓ), opened from the menu or from DBnomoto as the program does.
+' DATAlink, the file links of the jobs (Ｗｏｒｋｓ), opened from the menu or from DBnomoto as the program does.
 Imports System.IO
 Imports System.Reflection
 Imports Xunit

@@ -1,4 +1,4 @@
-' Issue 9: the search DBkensaku, opened from the menu (検索) on records typed in through DBnomoto.
+' The search DBkensaku, opened from the menu (検索) on records typed in through DBnomoto.
 Imports System.IO
 Imports Xunit
 Imports WellaRa

@@ -1,4 +1,4 @@
-' Issue 9: the record form DBnomoto, opened from the menu (ＤＡＴＡ) as the program does.
+' The record form DBnomoto, opened from the menu (ＤＡＴＡ) as the program does.
 Imports System.IO
 Imports Xunit
 Imports WellaRa

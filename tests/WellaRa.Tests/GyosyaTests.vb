@@ -1,4 +1,4 @@
-' Issue 10: the contractor lists DBgyosya (元請業者 / 施工業者), opened from the record form DBnomoto
+' The contractor lists DBgyosya (元請業者 / 施工業者), opened from the record form DBnomoto
 ' (業者検索) as the program does.
 Imports System.IO
 Imports Xunit

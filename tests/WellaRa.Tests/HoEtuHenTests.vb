@@ -1,4 +1,4 @@
-' Issue 12: HoEtuHen (ＨＥＳ), the report and inspection-register editor, opened from the menu.
+' HoEtuHen (ＨＥＳ), the report and inspection-register editor, opened from the menu.
 Imports System.IO
 Imports System.Drawing.Printing
 Imports Xunit

@@ -1,4 +1,4 @@
-' Issue 8: WellaRa's start (M_Menu), its buttons, DBversion and the close.
+' WellaRa's start (M_Menu), its buttons, DBversion and the close.
 Imports System.IO
 Imports Xunit
 Imports WellaRa

@@ -1,4 +1,4 @@
-' Issue 10: the settings form DBkankyo (環境設定) and its folder picker DriveSansyo, opened from the menu
+' The settings form DBkankyo (環境設定) and its folder picker DriveSansyo, opened from the menu
 ' as the program does.
 Imports System.IO
 Imports System.Reflection

@@ -1,4 +1,4 @@
-' Issue 10: the XML import XMLyomokomi (新確認申請 data), opened from DBgyosya (新確認読) and from
+' The XML import XMLyomokomi (新確認申請 data), opened from DBgyosya (新確認読) and from
 ' DBnomoto (XML 読込) as the program does.
 Imports System.IO
 Imports System.Xml
