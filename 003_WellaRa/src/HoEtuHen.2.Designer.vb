@@ -1,4 +1,0 @@
-Partial Class HoEtuHen
-    Inherits System.Windows.Forms.Form
-
-End Class
