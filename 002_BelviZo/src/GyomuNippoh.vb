@@ -702,10 +702,11 @@ L0:
         If NippoUMUchk = False Then
         Else
             ' An unsaved edit must be saved before DbMark changes below, because 日報更新登録 writes to
-            ' the DBG file named by DbMark.
+            ' the DBG file named by DbMark. As on the entry grid, it is offered only while this
+            ' instance holds that project's lock.
             DataHenkouChk = False
             日報変更チェック()
-            If DataHenkouChk = True Then
+            If DataHenkouChk = True And HayaiMonoGati2 Then
                 If MessageBox.Show("ＤＡＴＡが、変更されています。" & vbCr & vbCr & "更新しますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                     日報更新登録()
                     'データ修正

@@ -214,6 +214,10 @@ Public Class BelviZoTests
             f.Text日報.Text = "上書き"
             f.ButtonＤ更新.PerformClick()
             Assert.True(d.Saw("優先権がないので、更新できません"))
+            ' A click on the project list does not offer to save the edit either.
+            d.Answer(DialogResult.Yes)
+            ClickRow(f.DataGrid業務ＤＢ, 0)
+            Assert.False(d.Saw("ＤＡＴＡが、変更されています"))
             Assert.Equal({"敷地確認"}, Query(ProjectDb("2026-001"), "SELECT メモ FROM 業務日報"))
             f.Text日報.Text = "敷地確認"
             f.Close()
