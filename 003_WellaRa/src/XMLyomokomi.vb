@@ -382,8 +382,16 @@ L0:
         ReDim YomiDATA(24)
 
         wk_doc = New XmlDocument
-        ' Load throws on a missing file or malformed XML, and the exception leaves Data_Read.
-        wk_doc.Load(Sinsei1_DRIVE_PATH & "\" & strTargetFileName)
+        ' A missing file or malformed XML is reported, and the file stays unread: DB書込 is off.
+        Try
+            wk_doc.Load(Sinsei1_DRIVE_PATH & "\" & strTargetFileName)
+        Catch ex As Exception
+            MessageBox.Show("「" & strTargetFileName & "」を、読み込めません。" & vbCr & vbCr & "読込を中止します。", "読込不良", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Button読込.Enabled = True
+            Button書込DB.Enabled = False
+            Button読込クリア.Enabled = False
+            Exit Sub
+        End Try
 
         '工事名称
         wk_XmlNodeList1 = wk_doc.SelectNodes("/申請書データ/第二面/備考/建築物の名称")

@@ -152,6 +152,14 @@ Public Class XmlTests
             x.Button読込.PerformClick()
             Assert.Equal("佐藤邸新築工事", Preview(x)(0))
             Assert.True(x.Button書込DB.Enabled)
+
+            ' A file cut short is reported, and nothing read can be written.
+            File.WriteAllText(Path.Combine(folder, "申請書データ.xml"), "<申請書データ><第二面>")
+            x.Button読込クリア.PerformClick()
+            pick("申請書データ.xml")
+            x.Button読込.PerformClick()
+            Assert.True(d.Saw("「申請書データ.xml」を、読み込めません"))
+            Assert.False(x.Button書込DB.Enabled)
         End Using
     End Sub
 End Class
