@@ -454,12 +454,12 @@ LP_読込まず:
                     GoTo LP_PROBLEM
                 Else
                     Meiten = CStr(MoziWk(0))
-                    ' Only the first line picks the layout. Exactly two commas, as in "a,b,c",
-                    ' jump to LP_3項目. One, three or more commas, as in "a,b,c,d", keep the
-                    ' five-column layout.
+                    ' Only the first line picks the layout. Two or three commas, as in "a,b,c"
+                    ' or "a,b,c,d", jump to LP_3項目 (名前２・郵便番号・住所１・住所２). One, four
+                    ' or more commas keep the five-column layout.
                     For i = 1 To 4
                         If InStr(Meiten, ",") = 0 Then
-                            If i = 3 Then
+                            If i >= 3 Then
                                 GoTo LP_3項目
 
                             Else

@@ -153,13 +153,15 @@ Public Class ValraLinTests
     End Sub
 
     <Fact>
-    Public Sub Import_ReadsCsvOfFiveAndOfThreeColumns_OverAnEarlierList()
+    Public Sub Import_ReadsCsvOfFiveThreeAndFourColumns_OverAnEarlierList()
         Dim csv5 As String = Path.Combine(Kihon, "five.csv")
         Dim csv3 As String = Path.Combine(Kihon, "three.csv")
+        Dim csv4 As String = Path.Combine(Kihon, "four.csv")
         Directory.CreateDirectory(Kihon)
-        ' A first line of four fields keeps the five-column layout: 名前１・名前２・郵便番号・住所１.
-        File.WriteAllLines(csv5, {"名前1a,名前2a,100-0001,住所1a", "名前1b,名前2b,100-0002,住所1b,住所2b"})
+        ' A first line of five fields, the last one empty, picks the five-column layout.
+        File.WriteAllLines(csv5, {"名前1a,名前2a,100-0001,住所1a,", "名前1b,名前2b,100-0002,住所1b,住所2b"})
         File.WriteAllLines(csv3, {"名前2c,100-0003,住所1c", "名前2d,100-0004,住所1d"})
+        File.WriteAllLines(csv4, {"名前2e,100-0005,住所1e,住所2e"})
         Using d As New Dialogs()
             Dim f = StartForm()
             AddEntry(f, "100-0008", "住所X", "ビルX", "名前X")
@@ -189,6 +191,14 @@ Public Class ValraLinTests
                          {f.TextBox4.Text, f.TextBox5.Text, f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
             f.ToolStripMenuItem3.PerformClick()
             Assert.Equal({"", "名前2d", "100-0004", "住所1d", ""},
+                         {f.TextBox4.Text, f.TextBox5.Text, f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
+
+            ' Four fields: 名前２・郵便番号・住所１・住所２, the other layout the prompt offers.
+            d.Answer(DialogResult.Yes)
+            Using New FileAnswers(f.OpenFileDialog1, csv4)
+                f.インポートToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal({"", "名前2e", "100-0005", "住所1e", "住所2e"},
                          {f.TextBox4.Text, f.TextBox5.Text, f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
             Assert.False(d.Saw("ファイルの形式が違います"))
             f.Dispose()
