@@ -491,8 +491,9 @@ L1:
     Private Sub ListView1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         'ファイルを開く
         If ListView1.SelectedItems.Count > 1 Then Exit Sub
-        ' Uses the name kept by the preceding Click, and the file opens with its associated
-        ' program. Afterwards all checks and selections are cleared.
+        If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
+        ' The selected row's file opens with its associated program. Afterwards all checks and
+        ' selections are cleared.
         OpenWithShell(DRIVE_PATH + "\" + strTargetFileName)
 
         Dim L As Integer
@@ -505,6 +506,7 @@ L1:
     Private Sub ListView2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView2.DoubleClick
         'ファイルを開く
         If ListView2.SelectedItems.Count > 1 Then Exit Sub
+        If ListView2.SelectedItems.Count = 1 Then strTargetFileName2 = ListView2.SelectedItems(0).Text
         OpenWithShell(DRIVE_PATH2 + "\" + strTargetFileName2)
 
         Dim L As Integer

@@ -268,9 +268,9 @@ L0:
         If Me.PassWord <> "YOUR_PASSWORD_HERE" Then Exit Sub
 
         If ListView1.SelectedItems.Count > 1 Then Exit Sub
+        If ListView1.SelectedItems.Count = 1 Then strTargetFileName = ListView1.SelectedItems(0).Text
 
-        ' The shell opens the file with its associated program. The name is the one recorded by
-        ' the last single click, not necessarily the row that was double-clicked.
+        ' The shell opens the file with its associated program: the selected row's file.
         ' Mono's shell does not open a document: elsewhere than on Windows xdg-open does, given the
         ' "/" path as one quoted argument.
         If Environment.OSVersion.Platform <> PlatformID.Unix Then

@@ -230,6 +230,11 @@ Public Class DATAlinkTests
             Raise(f.ListView2, "OnDoubleClick", EventArgs.Empty)
             Assert.Equal({Path.Combine(a, "作業 報告's.txt"), Path.Combine(b, "y.doc")}, opener.Opened(2))
             Assert.Empty(f.ListView2.SelectedItems)
+            ' With a row ticked, the clicked row is the one that opens.
+            f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "作業 報告's.txt").Checked = True
+            ClickRow(f.ListView1, "x.txt")
+            Raise(f.ListView1, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal(Path.Combine(a, "x.txt"), opener.Opened(3).Last())
             Dialogs.Pump()
             Assert.False(f.IsDisposed)
             Assert.False(d.Saw("今の設定を保持します"))
